@@ -1,0 +1,274 @@
+Option Explicit On
+
+Module SettingsFile
+
+#Region "Publics"
+    ' ----- ■Module Local Settings● ---------
+
+    ' 設定項目 構造体
+    Public Structure SetStr
+        Public AfOpacityIndex As Integer
+        Public AfColorIndex As Integer
+        Public AmOpacityIndex As Integer
+        Public AmColorIndex As Integer
+        Public nCboDblWait As Integer
+        Public SourceEnabled As Boolean
+        Public SourceFilePath As String
+    End Structure
+
+    ' 設定項目
+    Public o1Set As SetStr
+
+#End Region
+
+#Region "ファイルI/O"
+    ' ------------------------------------------------------------------------
+    '   ■ i/oファイルをロードする処理
+    ' ------------------------------------------------------------------------
+    Public Function LoadSettings(qKnd As String) As Boolean
+        Dim bRet As Boolean = False
+        Dim nErr As Integer = 0
+        Dim qErr As String = ""
+        ' Repeats the same load until it succeeds or b_ErrRetry returns False, so a retry reruns
+        ' every slot of that kind from slot 1.
+        Do
+            Select Case qKnd
+                Case "aaf"
+                    bRet = bZzf_LodAaf(nErr, qErr)
+                Case "aam"
+                    bRet = bZzf_LodAam(nErr, qErr)
+                Case "aax"
+                    bRet = bZzf_LodAax(nErr, qErr)
+                Case "set"
+                    bRet = bZzf_LodSet(nErr, qErr)
+            End Select
+        Loop While Not bRet AndAlso My.Forms.MessageBoxForm.b_ErrRetry(nErr, "ファイルエラー", qErr)
+        Return bRet
+    End Function
+
+    Public Function SaveSettings(qKnd As String) As Boolean
+        Dim bRet As Boolean = False
+        Dim nErr As Integer = 0
+        Dim qErr As String = ""
+        ' Repeats the whole save until it succeeds or b_ErrRetry returns False; slots written on
+        ' an earlier pass are written again.
+        Do
+            Select Case qKnd
+                Case "aaf"
+                    bRet = bZzf_SveAaf(nErr, qErr)
+                Case "aam"
+                    bRet = bZzf_SveAam(nErr, qErr)
+                Case "aax"
+                    bRet = bZzf_SveAax(nErr, qErr)
+                Case "set"
+                    bRet = bZzf_SveSet(nErr, qErr)
+            End Select
+        Loop While Not bRet AndAlso My.Forms.MessageBoxForm.b_ErrRetry(nErr, "ファイルエラー", qErr)
+        Return bRet
+    End Function
+
+    Private Function bZzf_LodAaf(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bExist As Boolean
+        Dim bRet As Boolean
+        ' A slot whose file does not exist keeps its current clip text.
+        For nIdx As Integer = 1 To 8
+            Dim qDat As String = ""
+            If AppFileHelpers.b_Dir1(AppStartup.FileFirstNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr) Then
+                    qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
+                    ' A decode failure ends the load at this slot; clips for earlier slots have
+                    ' already been replaced.
+                    If bErr Then
+                        Return False
+                    End If
+                    AppStartup.ClipFirstNames(nIdx) = qDat
+                End If
+            End If
+        Next
+        ' Success is judged only by nRetErr after the last slot, not by each call's own result.
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_LodAam(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bExist As Boolean
+        Dim bRet As Boolean
+        For nIdx As Integer = 1 To 8
+            Dim qDat As String = ""
+            If AppFileHelpers.b_Dir1(AppStartup.FileMiddleNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr) Then
+                    qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
+                    If bErr Then
+                        Return False
+                    End If
+                    AppStartup.ClipMiddleNames(nIdx) = qDat
+                End If
+            End If
+        Next
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_LodAax(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bExist As Boolean
+        Dim bRet As Boolean
+        For nIdx As Integer = 1 To 8
+            Dim qDat As String = ""
+            If AppFileHelpers.b_Dir1(AppStartup.FileLastNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr) Then
+                    qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
+                    If bErr Then
+                        Return False
+                    End If
+                    AppStartup.ClipLastNames(nIdx) = qDat
+                End If
+            End If
+        Next
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_LodSet(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bExist As Boolean
+        Dim bRet As Boolean
+        Dim qPath As String = ""
+        qPath = AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl"
+        If AppFileHelpers.b_Dir1(qPath, bExist, nRetErr, qRetErr) Then
+            ' No settings file yet counts as success and leaves o1Set as it was.
+            If Not bExist Then
+                bRet = True
+            Else
+                Try
+                    Dim oSr As New System.IO.StreamReader(qPath, System.Text.Encoding.GetEncoding("shift_jis"))
+                    ' Lines are read in the order bZzf_SveSet writes them; fields read before a
+                    ' failing line keep their new values.
+                    o1Set.AfOpacityIndex = CInt(oSr.ReadLine())
+                    o1Set.AfColorIndex = CInt(oSr.ReadLine())
+                    o1Set.AmOpacityIndex = CInt(oSr.ReadLine())
+                    o1Set.AmColorIndex = CInt(oSr.ReadLine())
+                    o1Set.nCboDblWait = CInt(oSr.ReadLine())
+                    ' CBool accepts the "True"/"False" text that WriteLine produces for a Boolean.
+                    o1Set.SourceEnabled = CBool(oSr.ReadLine())
+                    o1Set.SourceFilePath = oSr.ReadLine()
+                    oSr.Close()
+                    oSr.Dispose()
+                    oSr = Nothing
+                Catch ex As Exception
+                    ' Error 13 is the VB type-mismatch error, raised when a line cannot be
+                    ' converted, as with an empty line from a short file; the file is then
+                    ' accepted with whatever fields were already read.
+                    If Err.Number = 13 Then
+                        Return True
+                    End If
+                    AppFileHelpers.q0Msg = "ご使用PCで、軽微なファイルエラーがありました。" & vbCrLf & vbCrLf & "そのまま無視して続行しても、あまり問題ありません。" & vbCrLf & vbCrLf & "無視して、続行しますか？" & vbCrLf & "（無視しない場合、エラー内容の確認と再試行を選べます）"
+                    AppFileHelpers.q0Ttl = "■ ファイルエラー ■"
+                    Dim nAns As Integer = My.Forms.MessageBoxForm.n_MsgBox(2, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+                    ' Only answer 2 passes the error back to the retry loop; any other answer
+                    ' treats the load as successful.
+                    If nAns = 2 Then
+                        With Err()
+                            nRetErr = .Number
+                            qRetErr = .Description
+                        End With
+                        Return False
+                    End If
+                End Try
+                bRet = True
+            End If
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_SveAaf(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bRet As Boolean
+        Dim qDat As String
+        ' The loop keeps going after a failed write, so the outcome depends on nRetErr after the
+        ' last slot.
+        For nIdx As Integer = 1 To AppStartup.FrameCount
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipFirstNames(nIdx), bErr)
+            If bErr Then
+                Return False
+            End If
+            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr)
+        Next
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_SveAam(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bRet As Boolean
+        Dim qDat As String
+        For nIdx As Integer = 1 To AppStartup.FrameCount
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipMiddleNames(nIdx), bErr)
+            If bErr Then
+                Return False
+            End If
+            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr)
+        Next
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_SveAax(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bErr As Boolean
+        Dim bRet As Boolean
+        Dim qDat As String
+        For nIdx As Integer = 1 To AppStartup.FrameCount
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipLastNames(nIdx), bErr)
+            If bErr Then
+                Return False
+            End If
+            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr)
+        Next
+        If nRetErr = 0 Then
+            bRet = True
+        End If
+        Return bRet
+    End Function
+
+    Private Function bZzf_SveSet(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+        Dim bRet As Boolean = False
+        Dim qPath As String = ""
+        qPath = AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl"
+        Try
+            ' False overwrites the file instead of appending, so the file always holds exactly one
+            ' set of lines.
+            Dim oSw As New System.IO.StreamWriter(qPath, False, System.Text.Encoding.GetEncoding("shift_jis"))
+            oSw.WriteLine(o1Set.AfOpacityIndex)
+            oSw.WriteLine(o1Set.AfColorIndex)
+            oSw.WriteLine(o1Set.AmOpacityIndex)
+            oSw.WriteLine(o1Set.AmColorIndex)
+            oSw.WriteLine(o1Set.nCboDblWait)
+            oSw.WriteLine(o1Set.SourceEnabled)
+            oSw.WriteLine(o1Set.SourceFilePath)
+            oSw.Close()
+            oSw.Dispose()
+        Catch ex As Exception
+            With Err()
+                nRetErr = .Number
+                qRetErr = .Description
+            End With
+            Return False
+        End Try
+        bRet = True
+        Return bRet
+    End Function
+
+#End Region
+
+End Module
