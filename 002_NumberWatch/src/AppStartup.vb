@@ -532,13 +532,13 @@ AppExit:
             ' 設定（自動初期化無しで２０２４年２月１０日に確定、つまり、一括置き換えした）
             With SettingsFile.o1Set
                 ' 標準数値開き方
-                .AfOpacityIndex = 5
+                .nCboAf0Opa = 5
                 ' 標準数値背景色
-                .AfColorIndex = 6
+                .nCboAf0Clr = 6
                 ' 標準背景色開き方
-                .AmOpacityIndex = 5
+                .nCboAm0Opa = 5
                 ' 標準背景色
-                .AmColorIndex = 4
+                .nCboAm0Clr = 4
                 ' ダブりクリック上限時間（のみ、初期値数値１０設定）　１（0.1秒）～
                 .nCboDblWait = 10
                 ' 音声再生の有無

@@ -54,7 +54,7 @@ Module InputHelper
   Public [Function] As FncStr
 
   Public Structure FncStr
-    Dim ShowAd As Boolean
+    Dim bAd1 As Boolean
   End Structure
 
   '*******************************************************************

@@ -7,10 +7,10 @@ Module SettingsFile
 
     ' 設定項目 構造体
     Public Structure SetStr
-        Public AfOpacityIndex As Integer
-        Public AfColorIndex As Integer
-        Public AmOpacityIndex As Integer
-        Public AmColorIndex As Integer
+        Public nCboAf0Opa As Integer
+        Public nCboAf0Clr As Integer
+        Public nCboAm0Opa As Integer
+        Public nCboAm0Clr As Integer
         Public nCboDblWait As Integer
         Public SourceEnabled As Boolean
         Public SourceFilePath As String
@@ -151,10 +151,10 @@ Module SettingsFile
                     Dim oSr As New System.IO.StreamReader(qPath, System.Text.Encoding.GetEncoding("shift_jis"))
                     ' Lines are read in the order bZzf_SveSet writes them; fields read before a
                     ' failing line keep their new values.
-                    o1Set.AfOpacityIndex = CInt(oSr.ReadLine())
-                    o1Set.AfColorIndex = CInt(oSr.ReadLine())
-                    o1Set.AmOpacityIndex = CInt(oSr.ReadLine())
-                    o1Set.AmColorIndex = CInt(oSr.ReadLine())
+                    o1Set.nCboAf0Opa = CInt(oSr.ReadLine())
+                    o1Set.nCboAf0Clr = CInt(oSr.ReadLine())
+                    o1Set.nCboAm0Opa = CInt(oSr.ReadLine())
+                    o1Set.nCboAm0Clr = CInt(oSr.ReadLine())
                     o1Set.nCboDblWait = CInt(oSr.ReadLine())
                     ' CBool accepts the "True"/"False" text that WriteLine produces for a Boolean.
                     o1Set.SourceEnabled = CBool(oSr.ReadLine())
@@ -249,10 +249,10 @@ Module SettingsFile
             ' False overwrites the file instead of appending, so the file always holds exactly one
             ' set of lines.
             Dim oSw As New System.IO.StreamWriter(qPath, False, System.Text.Encoding.GetEncoding("shift_jis"))
-            oSw.WriteLine(o1Set.AfOpacityIndex)
-            oSw.WriteLine(o1Set.AfColorIndex)
-            oSw.WriteLine(o1Set.AmOpacityIndex)
-            oSw.WriteLine(o1Set.AmColorIndex)
+            oSw.WriteLine(o1Set.nCboAf0Opa)
+            oSw.WriteLine(o1Set.nCboAf0Clr)
+            oSw.WriteLine(o1Set.nCboAm0Opa)
+            oSw.WriteLine(o1Set.nCboAm0Clr)
             oSw.WriteLine(o1Set.nCboDblWait)
             oSw.WriteLine(o1Set.SourceEnabled)
             oSw.WriteLine(o1Set.SourceFilePath)

@@ -177,10 +177,10 @@ Public Class SettingsForm
             With SettingsFile.o1Set
                 ' The row numbers here must match those read back in aSet_SetDat and the row
                 ' headers in the designer: opacity, colour, opacity, colour, click wait.
-                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 1, .AfOpacityIndex)
-                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 2, .AfColorIndex)
-                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 3, .AmOpacityIndex)
-                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 4, .AmColorIndex)
+                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 1, .nCboAf0Opa)
+                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 2, .nCboAf0Clr)
+                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 3, .nCboAm0Opa)
+                SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 4, .nCboAm0Clr)
                 SpreadHelper.aXss_SetCboIdx(XssGen1, 1, 5, .nCboDblWait)
             End With
             .ResumeLayout()
@@ -197,10 +197,10 @@ Public Class SettingsForm
     End Sub
     Private Sub aSet_SetDat()
         With SettingsFile.o1Set
-            .AfOpacityIndex = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 1)
-            .AfColorIndex = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 2)
-            .AmOpacityIndex = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 3)
-            .AmColorIndex = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 4)
+            .nCboAf0Opa = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 1)
+            .nCboAf0Clr = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 2)
+            .nCboAm0Opa = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 3)
+            .nCboAm0Clr = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 4)
             .nCboDblWait = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 5)
             .SourceEnabled = SpreadHelper.bXss_GetChk(XssSou1, 1, 1)
             ' An empty path is saved as is, and playback then does nothing.
