@@ -72,7 +72,7 @@ Module DataStorage
         bFil = b_Dir1(qPath, bDir, nRetErr, qRetErr)
         If bFil Then
             If bDir Then
-                bFil = b_FilDioI(qPath, qBuf, nRetErr, qRetErr)
+                bFil = ReadFileText(qPath, qBuf, nRetErr, qRetErr)
                 If bFil Then
                     ' Mode 2 must match the q_PwdEnc call in bZzf_SveStr, or saved data will not
                     ' decode.
@@ -102,7 +102,7 @@ Module DataStorage
         bFil = b_Dir1(qPath, bDir, nRetErr, qRetErr)
         If bFil Then
             If bDir Then
-                bFil = b_FilDioI(qPath, qBuf, nRetErr, qRetErr)
+                bFil = ReadFileText(qPath, qBuf, nRetErr, qRetErr)
                 If bFil Then
                     qBuf = q_PwdDec(2, qBuf, bPwd)
                     If bPwd Then Exit Function
@@ -125,7 +125,7 @@ Module DataStorage
         qBuf = q_PwdEnc(2, q1ClpStr, bPwd)
         If Not bPwd Then
             ' The write's return value is ignored, and success is judged by nRetErr alone.
-            b0Dmy = b_FilDioO(qPath, qBuf, nRetErr, qRetErr)
+            b0Dmy = WriteFileText(qPath, qBuf, nRetErr, qRetErr)
             If nRetErr = 0 Then bZzf_SveStr = True
         End If
     End Function
@@ -139,7 +139,7 @@ Module DataStorage
         qPath = q_AppPth(True) & DataFolder & z1FilNum
         qBuf = q_PwdEnc(2, q1ClpNum, bPwd)
         If Not bPwd Then
-            b0Dmy = b_FilDioO(qPath, qBuf, nRetErr, qRetErr)
+            b0Dmy = WriteFileText(qPath, qBuf, nRetErr, qRetErr)
             If nRetErr = 0 Then bZzf_SveNum = True
         End If
     End Function

@@ -17,7 +17,7 @@ Module Program
     Public Const z1AppVer   As String = "1.0.0.02.a"
 
 'System Folder, File Name ----------------------------------------------
-    Public Const DataFolder   As String = "dat\"
+    Public Const DataFolder   As String = "dat/"
     Public Const LclExtension As String = ".lcl"
     Public Const z1FilNum   As String = "smb1xn" & LclExtension
     Public Const z1FilStr   As String = "smb1xs" & LclExtension
@@ -46,7 +46,7 @@ Module Program
             Application.EnableVisualStyles()
             ' The temp path is absolute, so this step does not depend on the current folder set
             ' next.
-            a_DelTmp("C:\ProgramWaTmp\")
+            a_DelTmp("C:/ProgramWaTmp/")
 
     '全ての処理の基準となるカレントフォルダ 移動・検出避け
             Environment.CurrentDirectory = q_AppPth(True)

@@ -54,8 +54,8 @@ Module AppStartup
     Public Const z1FilStxPng As String = "stx.png"                  ' 文字コード取得 数値 png
     Public Const z1FilStzPng As String = "stz.png"                  ' 文字コード取得 背景色 png
     ' データ素材格納フォルダ
-    Public Const DataFolderName As String = "dat\"
-    Public Const z1FolTmp As String = "tmp\"
+    Public Const DataFolderName As String = "dat/"
+    Public Const z1FolTmp As String = "tmp/"
     ' 無料版1日使用回数
     Public Const z1FreUseS As Integer = 3
     ' 無料版使用時間（秒）
@@ -222,7 +222,7 @@ Module AppStartup
         ' 画面のスタイルを設定します
         System.Windows.Forms.Application.EnableVisualStyles()
         ' 一時ファイル廃棄
-        Call AppFileHelpers.a_DelTmp("C:\ProgramWaTmp\")
+        Call AppFileHelpers.a_DelTmp("C:/ProgramWaTmp/")
         ' 二重起動、ドライブチェック
         If (AppFileHelpers.b_Dev() OrElse AppFileHelpers.b_AppOne("stt", z1AppId, z1AppNme, True)) AndAlso
            AppFileHelpers.CheckDriveType(z1AppNme) Then
@@ -256,9 +256,9 @@ Module AppStartup
                               "ftp-user", "<FTP_PASSWORD>")
             ' 文字コード取得フォルダ作成、その後対象ファイル削除
             '（エラーは容認）
-            AppFileHelpers.FolderDeleted = AppFileHelpers.CreateHiddenFolder("C:\TempWO\")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:\TempWO\", "*.dat", 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:\TempWO\", "*.png", 0, "")
+            AppFileHelpers.FolderDeleted = AppFileHelpers.CreateHiddenFolder("C:/TempWO/")
+            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
+            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
             ' 【暫定】日本語変換付き英数字取得処理（ＯＣＲ、命令送信版）
             Call OcrHelper.aOcr_Exe(AppFileHelpers.q_AppPth(True))
             ' 無料版の場合、１日使用回数の判定
@@ -310,11 +310,11 @@ Module AppStartup
                 ' 
                 ' ウインドウロゴ画像取得（補正ファイル）
                 ' ファイルＮａｍｅ
-                Window0FileName = "C:\TempWO\" & AppFileHelpers.n_Dte("now").ToString & AppFileHelpers.n_Tme("now").ToString & ".png"
+                Window0FileName = "C:/TempWO/" & AppFileHelpers.n_Dte("now").ToString & AppFileHelpers.n_Tme("now").ToString & ".png"
                 FormLauncher.RunCommand("aaa1", 0, False)
                 ' テンポラリフォルダ削除
-                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:\TempWO\", "*.dat", 0, "")
-                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:\TempWO\", "*.png", 0, "")
+                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
+                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
             End If
         End If
 AppExit:
@@ -449,8 +449,8 @@ AppExit:
             ' 以下、このシステムは MDB（パスワードマスターソース１を使用） 効率的に
             .qPwdMdb = ""
             ' インベントリー情報
-            .qMyPc = ""
-            .qMacAdr = ""
+            .qMyPc = System.Environment.MachineName
+            .qMacAdr = AppFileHelpers.q_MacAdr()
             ' 双方向メール送受信用
             .qAdrFrom = ""
             .qNmeFrom = ""

@@ -573,7 +573,7 @@ Module InputHelper
         End If
         ' The retry count is part of the name, so each retry within one second still gets a
         ' different file name.
-        Window0FileName = "C:\TempWO\" & n_Dte("now").ToString & n_Tme("now").ToString & err_count.ToString & ".png"
+        Window0FileName = "C:/TempWO/" & n_Dte("now").ToString & n_Tme("now").ToString & err_count.ToString & ".png"
       End Try
     Loop
 

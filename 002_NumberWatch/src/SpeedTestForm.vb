@@ -91,10 +91,10 @@ Public Class SpeedTestForm
 
         ' Upload用の一時フォルダーを作成する
 
-        Call a_DelTmp("C:\ProgramWxTmp\")
+        Call a_DelTmp("C:/ProgramWxTmp/")
         ' The download writes the test file into this folder and the upload sends that same file,
         ' so the upload runs only after a successful download.
-        FolderDeleted = CreateFolder("C:\ProgramWxTmp\", 0, "")
+        FolderDeleted = CreateFolder("C:/ProgramWxTmp/", 0, "")
 
         ' Download開始
 
@@ -119,11 +119,11 @@ Public Class SpeedTestForm
 
         ' テスト用ファイル削除
 
-        FolderDeleted = b_FilDel("C:\ProgramWxTmp\" & qFilSpd, 0, "")
+        FolderDeleted = b_FilDel("C:/ProgramWxTmp/" & qFilSpd, 0, "")
 
         ' Upload用の一時フォルダーを削除する
 
-        Call a_DelTmp("C:\ProgramWxTmp\")
+        Call a_DelTmp("C:/ProgramWxTmp/")
 
         DisplayLabel.BackColor = Color.DarkSlateGray
         BtnClo1.Enabled = True
@@ -159,7 +159,7 @@ Public Class SpeedTestForm
             If b_WebFtpDwl(q0SkyFtpSpdRot, _
                            "YOUR_FTP_USER", _
                            "YOUR_FTP_PASSWORD", _
-                           "C:\ProgramWxTmp\", _
+                           "C:/ProgramWxTmp/", _
                            qFilSpd, _
                            nRetErr, _
                            qRetErr) = True Then
@@ -218,7 +218,7 @@ Public Class SpeedTestForm
             If b_WebFtpUplRen(q0SkyFtpSpdTst, _
                                  "YOUR_FTP_USER", _
                                  "YOUR_FTP_PASSWORD", _
-                                 "C:\ProgramWxTmp\", _
+                                 "C:/ProgramWxTmp/", _
                                  qFilSpd, _
                                  qFilRen, _
                                  nRetErr, _

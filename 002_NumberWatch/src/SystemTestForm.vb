@@ -382,7 +382,7 @@ Public Class SystemTestForm
                 Catch ex1 As Exception
                     nCnt += 1
                     If nCnt > 10 Then Exit Do
-                    Window0FileName = "C:\TempWO\" & n_Dte("now").ToString & n_Tme("now").ToString & nCnt.ToString & ".png"
+                    Window0FileName = "C:/TempWO/" & n_Dte("now").ToString & n_Tme("now").ToString & nCnt.ToString & ".png"
                     Continue Do
                 End Try
 

@@ -269,7 +269,7 @@ Module SystemTools
 
     'ralteNix m OSバージョン取得
     '　OSバージョン取得する
-    Public Function GetOsVersion(ByRef jRetVer As Decimal) As String
+    Public Function q_OsVer(ByRef jRetVer As Decimal) As String
         Dim qVer As String
 
         ' ralteNix m WMI(Windows Management Instrumentation)にてOS情報取得
