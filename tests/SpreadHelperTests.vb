@@ -48,9 +48,9 @@ Public Class SpreadHelperTests
         Dim o As FpSpread = MouseGrid()
         SpreadHelper.aXss_SetChk(o, 2, AppStartup.z1AamRowExi, True)
 
-        SpreadHelper.aXss_SetClp(o, 2, 1, 2, AppStartup.z1AamRowExi, InputHelper.DefaultClickClipboard() & vbCrLf, False, True)
+        SpreadHelper.aXss_SetClp(o, 2, 1, 2, AppStartup.z1AamRowExi, "1" & vbCrLf & "2" & vbCrLf, False, True)
 
-        Assert.Equal(InputHelper.DefaultClickClipboard(), SpreadHelper.qXss_GetClp(o, 2, 1, 2, AppStartup.z1AamRowTst, False))
+        Assert.Equal("1" & vbCrLf & "2" & vbCrLf, SpreadHelper.qXss_GetClp(o, 2, 1, 2, 3, False))
         Assert.True(SpreadHelper.bXss_GetChk(o, 2, AppStartup.z1AamRowExi))
     End Sub
 
@@ -151,7 +151,7 @@ Public Class SpreadHelperTests
         FormatReadingSheet(o, 2)
         FormatReadingSheet(o, 3)
 
-        Assert.Equal(InputHelper.DefaultConditionClipboard(), SpreadHelper.qXss_GetClp(o, 2, 1, 2, 9, False))
+        Assert.Equal(InputHelper.DefaultConditionClipboard(), SpreadHelper.qXss_GetClp(o, 2, 1, 2, 10, False))
     End Sub
 
 End Class

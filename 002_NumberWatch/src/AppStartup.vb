@@ -449,8 +449,8 @@ AppExit:
             ' 以下、このシステムは MDB（パスワードマスターソース１を使用） 効率的に
             .qPwdMdb = ""
             ' インベントリー情報
-            .qMyPc = System.Environment.MachineName
-            .qMacAdr = AppFileHelpers.q_MacAdr()
+            .qMyPc = ""
+            .qMacAdr = ""
             ' 双方向メール送受信用
             .qAdrFrom = ""
             .qNmeFrom = ""

@@ -88,7 +88,7 @@ Public Class AuxSpreadHolder
             Dim oGaf = Graphics.FromImage(oBmp)
             ' Copies from screen coordinates into the bitmap's origin. A zero width or height
             ' makes the Bitmap constructor throw.
-            oGaf.CopyFromScreen(New Point(.Left, .nTop), New Point(0, 0), oBmp.Size)        '画面コピーをとる
+            aZzc_ScrCpy(oGaf, New Rectangle(.Left, .nTop, .Width, .Height))        '画面コピーをとる
             PicImg1.Image = oBmp
         End With
     End Sub
@@ -140,6 +140,7 @@ Public Class AuxSpreadHolder
         ' The frame is hidden during the capture so its own window is not copied into the image;
         ' it is shown again once the number is read.
         RunCommand("af01", nCol, False)
+        a_DoEvents() : a_Sleep(0.15) : a_DoEvents()                 '枠が消えた画面を取り込むため（X11）
         ' ReadRegions must be refreshed before aAaf_ImgDsp, which reads this column's coordinates
         ' from it.
         LoadReadRegions()                                           '管理用配列に枠の座標を渡す

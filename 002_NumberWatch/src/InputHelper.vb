@@ -17,8 +17,6 @@ Module InputHelper
   '*******************************************************************
   'INPUT 構造体 ( winuser.h )  
   'https://docs.microsoft.com/en-us/previous-versions/windows/desktop/legacy/ms646270(v=vs.85)
-  Public Declare Auto Sub SendInput Lib "user32.dll" Alias "SendInput" (ByVal nInputs As Integer, _
-        ByRef pInputs As INPUT, ByVal cbsize As Integer)
 
   '*******************************************************************
   'INPUT マウスタイプ 
@@ -491,12 +489,12 @@ Module InputHelper
     'データ帯域取得（＝画像の取得元）
     'ビットマップへ取得元のデータ帯域から転送したグラフィックに転送して取得
 
-    oGrf.CopyFromScreen(New Point(oAfu.Left, oAfu.nTop), _
-                         New Point(0, 0), oBmp.Size)
+    Call aZzc_ScrCpy(oGrf, New Rectangle(oAfu.Left, oAfu.nTop, _
+                         oAfu.Width, oAfu.Height))
     ' Drawing the bitmap onto itself at s times its size leaves only its top-left Width x Height
     ' part visible, enlarged s times. That part is the region proper, so the result is the region
     ' magnified by s.
-    oGrf.DrawImage(oBmp, 0, 0, nGW, nGH) 'ビットマップのイメージ元を取得均等に切り出したイメージイメージでビットマップへ転送
+    oGrf.DrawImage(CType(oBmp.Clone(), Bitmap), 0, 0, nGW, nGH) 'ビットマップのイメージ元を取得均等に切り出したイメージイメージでビットマップへ転送
 
     '****************************************************
     '濃度調整（画像補正）
@@ -578,6 +576,13 @@ Module InputHelper
     Loop
 
     Exit Sub
+  End Sub
+  '画面の矩形を描画先の(0,0)へ取り込む（画面外の部分は取り込まない：Monoでは画面外を含むとエラー）
+  Public Sub aZzc_ScrCpy(ByVal oGrf As Graphics, ByVal oRct As Rectangle)
+    Dim oScr As Rectangle = Rectangle.Intersect(oRct, SystemInformation.VirtualScreen)
+    If oScr.Width > 0 And oScr.Height > 0 Then
+      oGrf.CopyFromScreen(oScr.Location, New Point(oScr.Left - oRct.Left, oScr.Top - oRct.Top), oScr.Size)
+    End If
   End Sub
   Public Sub aZzc_RedImgUpb( _
                               ByVal nCboUpb As Integer, _
@@ -1090,12 +1095,13 @@ Module InputHelper
 
     qDel = ControlChars.CrLf
 
-    ' Eight CrLf-separated fields. "クリック" maps to code 2, a single left click.
+    ' Nine CrLf-separated fields. "クリック" maps to code 2, a single left click.
     qCli = qDel & qDel & qDel _
              & 1.ToString & qDel _
              & 1.ToString & qDel _
              & "クリック" & qDel _
              & "True" & qDel _
+             & qDel _
              & "False"
 
     Return qCli
@@ -1109,7 +1115,7 @@ Module InputHelper
 
     qDel = ControlChars.CrLf
 
-    ' Nine CrLf-separated fields. "－", "AND判定" and "しない" all map to code 1 in their converters.
+    ' Ten CrLf-separated fields. "－", "AND判定" and "しない" all map to code 1 in their converters.
     qRep = 0.ToString & qDel _
              & "－" & qDel _
              & "AND判定" & qDel _
@@ -1117,6 +1123,7 @@ Module InputHelper
              & "－" & qDel _
              & "しない" & qDel _
              & qDel _
+             & 0.ToString & qDel _
              & 0.ToString & qDel _
              & "実行前"
 

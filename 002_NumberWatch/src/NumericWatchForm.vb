@@ -398,6 +398,7 @@ Loop1E: ''処理終了（メイン終了）
         ' A missing or unplayable file only means no sound. The exception is swallowed.
         Try
             oPly = New System.Media.SoundPlayer(qFilSou)
+            oPly.Load()
             oPly.Play()
 
         Catch ex As Exception

@@ -225,6 +225,7 @@ Public Class SettingsForm
         If oPly IsNot Nothing Then aSet_SouStp(oPly)
         Try
             oPly = New System.Media.SoundPlayer(LblSou1.Text)
+            oPly.Load()
             oPly.Play()
         Catch ex As Exception
         End Try

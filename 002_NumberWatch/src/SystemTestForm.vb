@@ -45,7 +45,7 @@ Public Class SystemTestForm
             BottomPanel.Visible = False
 
             ' Shrinking the form cuts off the bottom panel, which starts at client y 371.
-            Me.Height = 412
+            Me.ClientSize = New Size(Me.ClientSize.Width, BottomPanel.Top) '文字の拡大縮小後の位置で切る
 
         End If
 
@@ -196,7 +196,7 @@ Public Class SystemTestForm
             Dim canvas As New Bitmap(.Width, .Height)
             'ImageオブジェクトのGraphicsオブジェクトを作成する
             Dim g As Graphics = Graphics.FromImage(canvas)
-            g.CopyFromScreen(New Point(.Left, .nTop), New Point(0, 0), canvas.Size)
+            Call aZzc_ScrCpy(g, New Rectangle(.Left, .nTop, .Width, .Height))
 
             '表示
             PicRed1.Image = canvas
@@ -246,6 +246,7 @@ Public Class SystemTestForm
         '読取実行
 
         LblNum1.Text = "読取中です・・・" : Call RunCommand("af01", 0, False)
+        Call a_DoEvents() : Call a_Sleep(0.15F) : Call a_DoEvents() '枠⓪が消えた画面を取り込むため（X11）
 
         With TempReadRegion
 
@@ -302,8 +303,8 @@ Public Class SystemTestForm
             'ImageオブジェクトのGraphicsオブジェクトを作成する
             Dim g As Graphics = Graphics.FromImage(canvas)
 
-            g.CopyFromScreen(New Point(.Left, .nTop), New Point(0, 0), canvas.Size)
-            g.DrawImage(canvas, 0, 0, nDstWid, nDstHei)
+            Call aZzc_ScrCpy(g, New Rectangle(.Left, .nTop, .Width, .Height))
+            g.DrawImage(CType(canvas.Clone(), Bitmap), 0, 0, nDstWid, nDstHei)
 
             '色補正（下限補正）ビット列取得（白と黒でビット列を作成したい場合に使用）
             Call aZzc_RedImgUpk(.UpkMode, .SpecialCode, sngThd)
