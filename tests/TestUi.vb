@@ -26,6 +26,11 @@ Public Class DialogAnswer
         oTmr.Start()
     End Sub
 
+    ''' <summary>Stops waiting: an answer its test no longer needs.</summary>
+    Public Sub [Stop]()
+        oTmr.Stop()
+    End Sub
+
     ''' <summary>The button named, or captioned, so.</summary>
     Private Shared Function FindButton(ByVal oParent As Control, ByVal qButton As String) As Button
         For Each oCtl As Control In oParent.Controls

@@ -101,7 +101,7 @@ Public Class MainForm
     Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
 
         Dim oFrm As Form = MainWindow
-        ShowHelpFor(oFrm, MainWindow.ActiveMdiChild.Name)
+        ShowHelpFor(oFrm, qAaa_HlpKnd())
         ' MainWindow is put back after the help call, so whatever ShowHelpFor leaves in it does
         ' not last.
         MainWindow = oFrm
@@ -297,6 +297,15 @@ Public Class MainForm
         End With
 
     End Sub 'AttachChildForms
+
+    ''' <summary>
+    ''' The help key of the view on show, as ShowHelpFor takes it: "aaf1", "aam1" or "aax1".
+    ''' </summary>
+    Friend Function qAaa_HlpKnd() As String
+        If ProfileWindow.Visible Then Return "aaf1"
+        If ModeWindow.Visible Then Return "aam1"
+        Return "aax1"
+    End Function
 
     Private Sub ApplyOfflineMode()
 

@@ -258,11 +258,11 @@ Exit_Function:
     '/ 　　　　　　　　　　 ： 　"保存"・"アップロード"
     '/ -------------------------------------------------------------------
     '/　戻値 ： -1      ： 　アンロードしない
-    '/ 　　　   -2      ： 　キャンセル
+    '/ 　　　   -2      ： 　破棄（0 ： 　キャンセル）
     '/ ===================================================================
     Public Function n_UnloadCnf(bChg As Boolean, Optional ByRef qDsp As String = "保存") As Integer
 
-        ' With bChg False the cancel value, -2, is returned without showing a dialog.
+        ' With bChg False the discard value, -2, is returned without showing a dialog.
         n_UnloadCnf = -2
 
         Dim qMsg As String
@@ -284,14 +284,14 @@ Exit_Function:
 
                 n_UnloadCnf = -1    ' [保存] 二進数1
 
-            ElseIf nDlg = 3 Then
+            ElseIf nDlg = 2 Then    ' [いいえ]
 
-                n_UnloadCnf = -2    ' [キャンセル] 二進数10=2
+                n_UnloadCnf = -2    ' [破棄] 二進数10=2
 
-            Else  ' [いいえ]
+            Else  ' [キャンセル]
 
                 ' A timeout or window close also gives nDlg 0 and lands here, returning 0.
-                n_UnloadCnf = 0     ' [破棄] 二進数00=0
+                n_UnloadCnf = 0     ' [現在の処理に戻る] 二進数00=0
 
             End If
 
