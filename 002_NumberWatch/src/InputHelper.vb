@@ -367,7 +367,19 @@ Module InputHelper
           qFolPth = q_AppPth(False)
       End Select
 
-      Call System.Diagnostics.Process.Start("EXPLORER.EXE", "/e, " & qFolPth)
+      ' Explorer is Windows' own; elsewhere xdg-open hands the folder to the desktop's file manager.
+      ' A start that fails (no xdg-open) is reported and the form stays open.
+      Try
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+          Call System.Diagnostics.Process.Start("EXPLORER.EXE", "/e, " & qFolPth)
+        Else
+          Call System.Diagnostics.Process.Start("xdg-open", qFolPth)
+        End If
+      Catch ex As Exception
+        q0Msg = "フォルダーを開けませんでした。" & ControlChars.CrLf & ControlChars.CrLf & "エラー内容： " & ex.Message
+        BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+        Exit Sub
+      End Try
 
       ' The calling form closes only after Explorer has been started.
       oFrm.Close()
