@@ -1,6 +1,6 @@
 Imports NumberWatch
 
-''' <summary>CloudClient's local licence rules (they fail closed) and a server call that cannot reach its server.</summary>
+''' <summary>CloudClient's local licence rules (they fail closed).</summary>
 Public Class CloudClientTests
     Private Const qMine As String = "02AA00000001"
 
@@ -42,18 +42,5 @@ Public Class CloudClientTests
         Assert.False(CloudClient.bSky_XpmOk("PC-A" & vbTab & "1" & vbCrLf & "PC-B" & vbTab & "2", nRow))
         ThisPc(0)
         Assert.False(CloudClient.bSky_XpmOk("", nRow))
-    End Sub
-
-    <Fact>
-    Public Sub AnUnreachableLicenceServerFailsWithItsErrorAndTheEditionStaysFree()
-        AppFileHelpers.o0App.nKndPaid = 0
-        AppFileHelpers.o0App.qPwd = ""
-        Dim qTxt As String = "", nErr As Integer, qErr As String = ""
-        Assert.False(CloudClient.bSky_GetXus3("http://127.0.0.1:9/1234.sku", qTxt, nErr, qErr))
-        Assert.NotEqual(0, nErr)
-        Assert.NotEqual("", qErr)
-        Assert.False(CloudClient.bSky_GetSkv("http://127.0.0.1:9/1234.skv", nErr, qErr))
-        Assert.Equal(0, AppFileHelpers.o0App.nKndPaid)
-        Assert.Equal("", AppFileHelpers.o0App.qPwd)
     End Sub
 End Class

@@ -167,4 +167,15 @@ Public Class NumberFrameTests
         Assert.False(FormLauncher.PanelWindow00.Visible)
     End Sub
 
+    <Fact>
+    Public Sub AnEmptyStxDatEndsTheSystemTestWithItsMessageAndLeavesNoFrameZero()
+        AppStartup.TextDataFilePath = Path.Combine(qTmp, "stx.dat")
+        File.WriteAllText(AppStartup.TextDataFilePath, "")
+        Dim oAns As New DialogAnswer("MessageBoxForm", "OkButton")
+        FormLauncher.RunCommand("stx1", 1, False)
+        Assert.Equal(1, oAns.Seen)
+        Assert.StartsWith("ファイルエラーで「システムテスト」を実行できない", AppFileHelpers.q0Msg)
+        Assert.False(FormLauncher.PanelWindow00.Visible)
+    End Sub
+
 End Class

@@ -47,7 +47,10 @@ Public Class Smb1numTests
             Assert.True(oFrm.LblNum1.Font.Bold)
             Assert.Equal(20.0F, oFrm.LblNum1.Font.Size)
             Assert.False(oFrm.XssNum1.Enabled)
-            DialogAnswer.Pump(1500)
+            For nTurn As Integer = 1 To 1000                ' turns of 10 ms or more: the 1 s timer ticks within 100
+                DialogAnswer.Pump(10)
+                If oFrm.LblNum1.Text <> "10" Then Exit For
+            Next
             Assert.Equal("12.5", oFrm.LblNum1.Text)
             Assert.Equal("50", oFrm.LblNum2.Text)           ' interval 0: number 2 stays still
             oFrm.BtnStp1.PerformClick()

@@ -142,7 +142,7 @@ Public Class WatchRunTests
         SetConditions("20", "以上", "AND判定", "0", "－", "10秒後")
         ClearColumn()
         Dim oTmr As Timer = FormLauncher.AboutWindow.ResumeTimer1
-        Dim oEnd As DateTime = DateTime.Now.AddMilliseconds(10000)
+        Dim nTicks As Integer
         Run("25", Sub()
                       Select Case Row(AppStartup.ConditionFormRowCount)
                           Case "1"
@@ -151,7 +151,10 @@ Public Class WatchRunTests
                           Case "2"
                               FormLauncher.AboutWindow.BtnStp1.PerformClick()
                       End Select
-                      If DateTime.Now > oEnd Then FormLauncher.AboutWindow.BtnStp1.PerformClick()
+                      ' A bound in ticks, not in time: no tick comes while a read runs, and the 200 ms
+                      ' resume is due within a few 100 ms ticks however slow the machine.
+                      nTicks += 1
+                      If nTicks = 100 Then FormLauncher.AboutWindow.BtnStp1.PerformClick()
                   End Sub)
         oTmr.Enabled = False
         Assert.Equal("2", Row(AppStartup.ConditionFormRowCount))

@@ -64,6 +64,7 @@ Public Class SystemTestForm
     Private Sub SystemTestForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         Call aStx_SetCon()
+        If b1DevStx = False And q2Clp = "" Then Exit Sub 'ファイルエラーで閉じた
 
         ' This is cleared only after aStx_SetCon, because that routine and qStx_FilClp read it to
         ' decide whether a missing file is an error.

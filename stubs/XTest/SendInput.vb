@@ -11,7 +11,7 @@ Partial Module InputHelper
         ByRef pInputs As INPUT, ByVal cbsize As Integer)
 
   Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal qDisplay As IntPtr) As IntPtr
-  Private Declare Function XFlush Lib "libX11.so.6" (ByVal oDisplay As IntPtr) As Integer
+  Private Declare Function XSync Lib "libX11.so.6" (ByVal oDisplay As IntPtr, ByVal nDiscard As Integer) As Integer
   Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (ByVal oDisplay As IntPtr, ByVal nButton As UInteger, _
         ByVal nIsPress As Integer, ByVal nDelay As UIntPtr) As Integer
 
@@ -44,7 +44,9 @@ Partial Module InputHelper
 
     XTestFakeButtonEvent(o2XDisplay, nButton, 1, UIntPtr.Zero)
     If nInputs >= 2 Then XTestFakeButtonEvent(o2XDisplay, nButton, 0, UIntPtr.Zero)
-    XFlush(o2XDisplay)
+    ' As SendInput has the events in the input stream when it returns, wait until the X server has
+    ' taken them: a cursor move that follows on Mono's own connection then comes after the click.
+    XSync(o2XDisplay, 0)
 
   End Sub
 
