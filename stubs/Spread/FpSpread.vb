@@ -43,6 +43,7 @@ Namespace FarPoint.Win.Spread
         Private bStopping As Boolean
         Private ePolH, ePolV As ScrollBarPolicy
         Private nSizCol As Integer = -1
+        Private oBtnCel As New Point(-1, -1)   'the button cell pressed (column, row): it clicks on release
         Private nSizX As Integer
         Private sSizW As Single
         ' Geometry of the last Measure: header sizes, column/row edges from the data origin, spans.
@@ -342,7 +343,11 @@ Namespace FarPoint.Win.Spread
             ActiveSheet.SetActiveCell(r, c)
             RaiseEvent CellClick(Me, New CellClickEventArgs(r))
             Dim t As ICellType = ActiveSheet.GetCellType(r, c)
-            If TypeOf t Is ButtonCellType OrElse TypeOf t Is CheckBoxCellType OrElse TypeOf t Is ComboBoxCellType OrElse bWasActive Then Activate(Nothing)
+            If TypeOf t Is ButtonCellType Then
+                oBtnCel = New Point(c, r)
+            ElseIf TypeOf t Is CheckBoxCellType OrElse TypeOf t Is ComboBoxCellType OrElse bWasActive Then
+                Activate(Nothing)
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
@@ -356,8 +361,12 @@ Namespace FarPoint.Win.Spread
             End If
         End Sub
 
+        ''' <summary>A button cell clicks when the button is let go over it, as a button does (the mouse is then free).</summary>
         Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
             MyBase.OnMouseUp(e)
+            Dim oPrs As Point = oBtnCel, r, c As Integer
+            oBtnCel = New Point(-1, -1)
+            If oPrs.X >= 0 AndAlso HitTest(e.Location, r, c) = 1 AndAlso oPrs = New Point(c, r) Then Activate(Nothing)
             If nSizCol < 0 Then Return
             nSizCol = -1
             RaiseEvent ColumnWidthChanged(Me, New ColumnWidthChangedEventArgs())

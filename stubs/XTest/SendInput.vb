@@ -41,6 +41,10 @@ Partial Module InputHelper
     For Each oFrm As Form In Application.OpenForms
       aXTest_EndCapture(oFrm)
     Next
+    ' Mono sends that release, and the cursor move before this call, on its own X connection
+    ' without waiting. Reading the cursor position is a round trip on that connection, so both
+    ' have reached the X server before the press below.
+    Dim oPos As Point = Cursor.Position
 
     XTestFakeButtonEvent(o2XDisplay, nButton, 1, UIntPtr.Zero)
     If nInputs >= 2 Then XTestFakeButtonEvent(o2XDisplay, nButton, 0, UIntPtr.Zero)
