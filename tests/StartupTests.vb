@@ -67,6 +67,36 @@ Public Class StartupTests
         File.Delete(AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl")
     End Sub
 
+    ''' <summary>Another start holds the single-start mutex (a thread of its own here): this start shows its message
+    ''' and ends at once, leaving the other's registry record as it was. An owner that ended without releasing
+    ''' lets the next start run.</summary>
+    <Fact>
+    Public Sub ASecondStartEndsWritingNothingAndAnAbandonedLockLetsTheNextStartRun()
+        ForgetInstall()
+        Dim qPad As String = AppFileHelpers.q_PwdEnc(2, "1", False)
+        AppFileHelpers.b_Reg(2, AppStartup.z1AppId, "app", "pad", qPad)
+        Dim oHeld As New Threading.ManualResetEvent(False), oDone As New Threading.ManualResetEvent(False)
+        Dim oOther As New Threading.Thread(
+            Sub()
+                AppFileHelpers.b_AppOne("stt", AppStartup.z1AppId, AppStartup.z1AppNme, False)
+                oHeld.Set()
+                oDone.WaitOne()
+            End Sub)
+        oOther.Start()
+        oHeld.WaitOne()
+        Dim oAns As New DialogAnswer("MessageBoxForm", "OK")
+        AppStartup.Main()
+        oDone.Set()
+        oOther.Join()
+        Assert.Equal(1, oAns.Seen)
+        Dim qVal As String = ""
+        AppFileHelpers.b_Reg(1, AppStartup.z1AppId, "app", "pad", qVal)
+        Assert.Equal(qPad, qVal)
+        ForgetInstall()
+        Assert.True(AppFileHelpers.b_AppOne("stt", AppStartup.z1AppId, AppStartup.z1AppNme, False))
+        AppFileHelpers.b_AppOne("end", AppStartup.z1AppId, AppStartup.z1AppNme, False)
+    End Sub
+
     <Fact>
     Public Sub TheOsCheckPassesWindows10AndRefusesWindows7()
         RunStep("aZza_Ini2")

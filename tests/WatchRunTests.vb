@@ -52,6 +52,7 @@ Public Class WatchRunTests
     <Theory>
     <InlineData("AND判定", "以上", "10", "以下", "20", "FTF")>
     <InlineData("OR判定", "以下", "10", "以上", "20", "TFT")>
+    <InlineData("OR判定", "以上", "10", "－", "20", "FTT")>
     <InlineData("条件１のみ判定", "以上", "10", "以上", "20", "FTT")>
     <InlineData("条件２のみ判定", "以上", "20", "以上", "10", "FTT")>
     Public Sub EachCombinationJudges5And15And25(ByVal qMode As String, ByVal qCmp1 As String, ByVal qNum1 As String,

@@ -483,7 +483,7 @@ ENDRET:
     ''' （すでにフォルダが存在する場合は、なにもしない）
     ''' </remarks>
     Public Function CreateHiddenFolder(ByVal qFol As String) As Boolean
-        Dim bRet As Boolean = True
+        Dim bRet As Boolean = False
 
         'フォルダ作成
         Try

@@ -60,7 +60,8 @@ Partial Module AppFileHelpers
 
         Dim bSts As Boolean = False
 
-        ' Any exception from creating or waiting on the mutex ends up with a False return.
+        ' Any exception from creating or waiting on the mutex ends up with a False return, but an
+        ' abandoned mutex, which the wait has taken over.
         Try
 
             ' Static means one Mutex per process, created on the first call, so qAppId on later
@@ -98,6 +99,9 @@ Partial Module AppFileHelpers
 
             End Select
 
+        Catch ex As AbandonedMutexException
+            ' The owner before ended without releasing; the wait has taken ownership all the same.
+            bSts = True
         Catch ex As Exception
 
         End Try
@@ -245,7 +249,7 @@ Partial Module AppFileHelpers
         '
         '  戻り値：  True:正常     False:異常
         '----------------------------------------------------------------------------------------------------
-        Dim bSt As Boolean = True
+        Dim bSt As Boolean = False
         Dim nIconType As Integer = 0
         Const SHGFI_Icon As Integer = &H100
         Const SHGFI_LargeIcon As Integer = &H0
@@ -264,11 +268,14 @@ Partial Module AppFileHelpers
 
             Dim shfi As New SHFILEINFO()
             ' SHGFI_Icon (&H100) asks for an icon handle, and OR-ing &H0 or &H1 picks large or
-            ' small. On a zero return oRetIco keeps whatever the caller passed in.
+            ' small. On a zero return oRetIco keeps whatever the caller passed in, and False is
+            ' returned.
             If Not SHGetFileInfo(qPthFil, 0, shfi, Marshal.SizeOf(shfi), SHGFI_Icon Or nIconType).Equals(IntPtr.Zero) Then
                 ' Icon.FromHandle does not take ownership of the HICON, so disposing the Icon does
                 ' not free shfi.hIcon.
                 oRetIco = Icon.FromHandle(shfi.hIcon)
+            Else
+                GoTo ExitRtn
             End If
 
         Catch ex As Exception

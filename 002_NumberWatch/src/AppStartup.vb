@@ -316,6 +316,9 @@ Module AppStartup
                 AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
                 AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
             End If
+        Else
+            ' 二重起動・ドライブエラー：何も読み込んでいないので、書き込み・解放をせずに終了
+            Exit Sub
         End If
 AppExit:
         ' ログ送信

@@ -8,9 +8,10 @@ Public Class MainForm
 
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Saved so that Shown can put the window back here on the next start.
-        o0App.nMdiLft = Me.Left
-        o0App.nMdiTop = Me.Top
+        ' Saved so that Shown can put the window back here on the next start; a minimized or
+        ' maximized window saves its normal place.
+        o0App.nMdiLft = If(Me.WindowState = FormWindowState.Normal, Me.Left, Me.RestoreBounds.Left)
+        o0App.nMdiTop = If(Me.WindowState = FormWindowState.Normal, Me.Top, Me.RestoreBounds.Top)
 
         SaveClipboardData(5)
 

@@ -207,6 +207,8 @@ Public Class MainMenuForm
                     q0Msg = "弊社クラウドサーバーへ バックアップを完了いたしました。"
                     q0Ttl = "■ バックアップ ■"
                     BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+                Else
+                    Call MessageBoxForm.a_ErrDsp(n1Err, "クラウドエラー", s1Err)
                 End If
             End With
 

@@ -45,10 +45,11 @@ Public Class MessageBoxForm
     Public Sub a_MailExe(qAdrTo As String, qAdrCc As String, qAdrBcc As String, qSubject As String, qBody As String, qMsg As String)
 
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("shift_jis")
-        ' Subject and body are encoded as Shift_JIS bytes. The addresses below are inserted as
-        ' given, and the cc and bcc keys are added even when empty.
-        qSubject = System.Web.HttpUtility.UrlEncode(qSubject, enc)
-        qBody = System.Web.HttpUtility.UrlEncode(qBody, enc)
+        ' Subject and body are encoded as Shift_JIS bytes, a space as %20 (a mailto link shows a
+        ' plus sign as it is). The addresses below are inserted as given, and the cc and bcc keys
+        ' are added even when empty.
+        qSubject = System.Web.HttpUtility.UrlEncode(qSubject, enc).Replace("+", "%20")
+        qBody = System.Web.HttpUtility.UrlEncode(qBody, enc).Replace("+", "%20")
 
         If qMsg <> "" Then
 
@@ -63,10 +64,15 @@ Public Class MessageBoxForm
 
         End If
 
-        System.Diagnostics.Process.Start(
-            String.Format("mailto:{0}?subject={1}&body={2}&cc={3}&bcc={4}",
-                           qAdrTo, qSubject, qBody, qAdrCc, qAdrBcc)
-        )
+        Try
+            System.Diagnostics.Process.Start(
+                String.Format("mailto:{0}?subject={1}&body={2}&cc={3}&bcc={4}",
+                               qAdrTo, qSubject, qBody, qAdrCc, qAdrBcc)
+            )
+        Catch ex As Exception
+            ' No mail program opens the link: the error is shown, as a_ErrDsp shows others.
+            a_ErrDsp(Err.Number, "メーラー起動エラー", Err.Description)
+        End Try
 
 Exit_Sub:
 

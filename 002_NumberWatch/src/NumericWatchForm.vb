@@ -572,9 +572,10 @@ Loop1E: ''処理終了（メイン終了）
                         If b2LwrOK Then bCndOK = True
                     End If
                 Case 2 'OR
-                    If b1UprOK Then
+                    ' An unset condition ("－") does not satisfy OR on its own.
+                    If b1UprOK And .Condition1Code <> 1 Then
                         bCndOK = True
-                    ElseIf b2LwrOK Then
+                    ElseIf b2LwrOK And .Condition2Code <> 1 Then
                         bCndOK = True
                     End If
                 Case 3 '条件１のみ

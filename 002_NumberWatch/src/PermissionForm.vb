@@ -24,12 +24,13 @@ Public Class PermissionForm
     Private Sub PermissionForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Focus()
         ' On -1 the upload runs and this close is cancelled. After a good upload aXpm_Ent clears
-        ' b2Chg and calls Close again, so the second pass sees no change. On 0 the form stays
-        ' open. Any other answer drops the edits.
+        ' b2Chg and calls Close again, so the second pass sees no change; after a failed one b2Chg
+        ' stays set. On 0 the form stays open. Any other answer drops the edits.
         Select Case MessageBoxForm.n_UnloadCnf(b2Chg, "決定")
             Case -1
                 Call aXpm_Ent()               '実行ボタン処理へ
                 e.Cancel = True
+                Exit Sub
 
             Case 0
                 e.Cancel = True
