@@ -27,7 +27,7 @@ Public Class AboutDialog
 
   '--------------------------------------------------------------------------------------------------------------------------------------[AboutDialog:ピクチャー_アイコン]
   Private Sub PicImg1_Click(sender As Object, e As EventArgs) Handles PicImg1.Click
-    ' Keep this version string the same as the detailed version in aVer_Prp; both read 1.0.0.02.a.
+    ' The full version, 1.0.0.02.a; the detailed version in aVer_Prp, as in the other windows, shows its first 8 characters.
     AppFileHelpers.a_HidVer("『数値見張り番』", "1.0.0.02" & "." & "a")
   End Sub
 

@@ -248,6 +248,7 @@ ENDRET:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            FileClose(nFN)
             bRet = False
         End Try
 
@@ -296,6 +297,7 @@ ENDRET:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            FileClose(nFN)
             bRet = False
         End Try
 

@@ -328,7 +328,7 @@ Partial Module AppFileHelpers
         End If
 
         Try
-            If InStr(qRetClp, qFilNme) > 0 Then
+            If InStr(vbLf & qRetClp.Replace(vbCr, "") & vbLf, vbLf & qFilNme & vbLf) > 0 Then  '一覧の1行全体で一致
                 bRetExi = True      '存在するとき
             Else
                 bRetExi = False     '存在しないとき

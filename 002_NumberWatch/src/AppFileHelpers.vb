@@ -353,6 +353,7 @@ ExitRtn:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            FileClose(nFilNum)
             bSts = False
 
         End Try
@@ -692,9 +693,9 @@ ExitRtn:
 
         nRetExiS = 0                '件数を初期化
         Try
-            ' On failure this returns early with nRetExiS still 0 and b_FilDiv's error fields set.
+            ' On failure this returns False early, with nRetExiS still 0 and b_FilDiv's error fields set.
             If b_FilDiv(qPthFil, qPth, qFil, "", "", nRetErr, qRetErr) = False Then
-                Return bSts
+                Return False
             End If
             qPth = q_AddYen(qPth)
             ' GetFiles throws for a directory that does not exist, and that is reported through
@@ -738,7 +739,7 @@ ExitRtn:
         nRetExiS = 0                '件数を初期化
         Try
             If b_FilDiv(qPthFil, qPth, qFil, "", "", nRetErr, qRetErr) = False Then
-                Return bSts
+                Return False
             End If
             qPth = q_AddYen(qPth)
             For Each s As String In Directory.GetFiles(qPth, qFil)
@@ -918,7 +919,7 @@ ExitRtn:
 
         Try
             If b_FilDiv(qPthFil, qPth, "", qNme, qExt, nRetErr, qRetErr) = False Then
-                Return bSts
+                Return False
             End If
             qPth = q_AddYen(qPth)
             qPthFilBef = qPth & qNme & qExt         'コンバートするのファイル名

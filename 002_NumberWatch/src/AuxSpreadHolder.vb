@@ -89,6 +89,8 @@ Public Class AuxSpreadHolder
             ' Copies from screen coordinates into the bitmap's origin. A zero width or height
             ' makes the Bitmap constructor throw.
             aZzc_ScrCpy(oGaf, New Rectangle(.Left, .nTop, .Width, .Height))        '画面コピーをとる
+            oGaf.Dispose()
+            If PicImg1.Image IsNot Nothing Then PicImg1.Image.Dispose()
             PicImg1.Image = oBmp
         End With
     End Sub

@@ -507,6 +507,7 @@ Module InputHelper
     ' part visible, enlarged s times. That part is the region proper, so the result is the region
     ' magnified by s.
     oGrf.DrawImage(CType(oBmp.Clone(), Bitmap), 0, 0, nGW, nGH) 'ビットマップのイメージ元を取得均等に切り出したイメージイメージでビットマップへ転送
+    oGrf.Dispose()
 
     '****************************************************
     '濃度調整（画像補正）
@@ -557,6 +558,7 @@ Module InputHelper
         .UnlockBits(revInfo)
 
         ' From here on the 1-bit bitmap is the one shown and saved.
+        oBmp.Dispose()
         oBmp = oBmp2
 
       End With
@@ -565,6 +567,7 @@ Module InputHelper
 
     If oPic Is Nothing = False Then
       ' The picture box and the saved file share the same bitmap object.
+      If oPic.Image IsNot Nothing Then oPic.Image.Dispose()
       oPic.Image = oBmp
     End If
 

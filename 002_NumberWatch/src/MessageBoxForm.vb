@@ -54,8 +54,8 @@ Public Class MessageBoxForm
         If qMsg <> "" Then
 
             q0Msg = qMsg
-            ' q0Ttl is not set here, so the title is whatever the last caller left in it. Any
-            ' answer other than Yes skips the launch, including a timeout (0).
+            q0Ttl = "■ メーラー起動 ■"
+            ' Any answer other than Yes skips the launch, including a timeout (0).
             If n_MsgBox(2, q0Msg, q0Ttl) <> 1 Then
 
                 GoTo Exit_Sub

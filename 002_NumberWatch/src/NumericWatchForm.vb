@@ -522,14 +522,15 @@ Loop1E: ''処理終了（メイン終了）
     End Sub
 
     ''' <summary>
-    ''' Buttons are restored at once. The loop sees b2End at the start of its next frame, then sets
-    ''' the stopped label.
+    ''' Buttons are restored at once, but for the start button: the loop sees b2End at the start of
+    ''' its next frame, then enables it and sets the stopped label.
     ''' </summary>
     Private Sub aAax_Stp()
         b2End = True    '実行停止
 
         'ボタンとラベル
         Call aAax_ExeBtn(False)
+        BtnExe1.Enabled = False     '読取ループを抜けるまで再実行しない
     End Sub
 
     Private Function bAax_ExeCnd(ByVal nFra As Integer, ByVal qRedNum As String) As Boolean

@@ -198,8 +198,10 @@ Public Class SystemTestForm
             'ImageオブジェクトのGraphicsオブジェクトを作成する
             Dim g As Graphics = Graphics.FromImage(canvas)
             Call aZzc_ScrCpy(g, New Rectangle(.Left, .nTop, .Width, .Height))
+            g.Dispose()
 
             '表示
+            If PicRed1.Image IsNot Nothing Then PicRed1.Image.Dispose()
             PicRed1.Image = canvas
 
         End With
@@ -306,6 +308,7 @@ Public Class SystemTestForm
 
             Call aZzc_ScrCpy(g, New Rectangle(.Left, .nTop, .Width, .Height))
             g.DrawImage(CType(canvas.Clone(), Bitmap), 0, 0, nDstWid, nDstHei)
+            g.Dispose()
 
             '色補正（下限補正）ビット列取得（白と黒でビット列を作成したい場合に使用）
             Call aZzc_RedImgUpk(.UpkMode, .SpecialCode, sngThd)
@@ -365,6 +368,7 @@ Public Class SystemTestForm
                 newBmp.UnlockBits(bmpData)
 
                 ' From here on the one-bit image is the one shown and saved.
+                canvas.Dispose()
                 canvas = newBmp
 
             End If
@@ -486,7 +490,9 @@ LOOP00:
             Dim canvas As New Bitmap(.Width, .Height)
             ' These are screen coordinates. The Move handler keeps the form at (0,0), so this
             ' point lies in the form's own area.
-            Graphics.FromImage(canvas).CopyFromScreen(New Point(8, 1), New Point(0, 0), canvas.Size) '1x1の点に注意
+            Using g As Graphics = Graphics.FromImage(canvas)
+                g.CopyFromScreen(New Point(8, 1), New Point(0, 0), canvas.Size) '1x1の点に注意
+            End Using
             .Image = canvas
 
             Try
