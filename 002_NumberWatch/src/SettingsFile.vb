@@ -147,8 +147,9 @@ Module SettingsFile
             If Not bExist Then
                 bRet = True
             Else
+                Dim oSr As System.IO.StreamReader = Nothing
                 Try
-                    Dim oSr As New System.IO.StreamReader(qPath, System.Text.Encoding.GetEncoding("shift_jis"))
+                    oSr = New System.IO.StreamReader(qPath, System.Text.Encoding.GetEncoding("shift_jis"))
                     ' Lines are read in the order bZzf_SveSet writes them; fields read before a
                     ' failing line keep their new values.
                     o1Set.nCboAf0Opa = CInt(oSr.ReadLine())
@@ -163,6 +164,7 @@ Module SettingsFile
                     oSr.Dispose()
                     oSr = Nothing
                 Catch ex As Exception
+                    If oSr IsNot Nothing Then oSr.Close()
                     ' Error 13 is the VB type-mismatch error, raised when a line cannot be
                     ' converted, as with an empty line from a short file; the file is then
                     ' accepted with whatever fields were already read.
