@@ -579,11 +579,12 @@ ENDRET:
     ''' </remarks>
     Public Function b_ImgChgSiz(ByVal nKndImg As Integer, ByVal qImgOrg As String, ByVal qImgChg As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
         Dim bRet As Boolean = True
+        Dim bmpImgOrg As Bitmap = Nothing
 
         Try
             ' The Bitmap keeps the source file open until Dispose, so qImgChg must not be the same
             ' path as qImgOrg.
-            Dim bmpImgOrg As New Bitmap(qImgOrg)
+            bmpImgOrg = New Bitmap(qImgOrg)
 
             '形式を指定して保存
             Select Case nKndImg
@@ -615,6 +616,7 @@ ENDRET:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If bmpImgOrg IsNot Nothing Then bmpImgOrg.Dispose()
             bRet = False
         End Try
 
@@ -652,10 +654,11 @@ ENDRET:
         Dim bRet As Boolean = True
         Dim nSizWid As Integer = 0
         Dim nSIzHei As Integer = 0
+        Dim bmpImgOrg As Bitmap = Nothing
+        Dim siz As Image = Nothing
 
         Try
-            Dim bmpImgOrg As New Bitmap(qImgOrg)
-            Dim siz As Image
+            bmpImgOrg = New Bitmap(qImgOrg)
 
             Select Case nKndSIz
                 Case 2 '幅、高さそれぞれの比率
@@ -702,6 +705,8 @@ ENDRET:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If bmpImgOrg IsNot Nothing Then bmpImgOrg.Dispose()
+            If siz IsNot Nothing Then siz.Dispose()
             bRet = False
         End Try
 
