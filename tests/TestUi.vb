@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Answers the next modal dialog that opens on the test's thread: a timer, ticking inside the dialog's own
-''' message loop, clicks the named button of the first open form whose type name is given.
+''' message loop, clicks the named button, once it shows, of the first open form whose type name is given.
 ''' </summary>
 Public Class DialogAnswer
     Private ReadOnly oTmr As New Timer With {.Interval = 100}
@@ -13,7 +13,7 @@ Public Class DialogAnswer
                 For Each oFrm As Form In Application.OpenForms
                     If oFrm.GetType().Name = qFormType AndAlso oFrm.Visible Then
                         Dim oBtn As Button = FindButton(oFrm, qButton)
-                        If oBtn IsNot Nothing Then
+                        If oBtn IsNot Nothing AndAlso oBtn.Visible Then
                             Seen += 1
                             oTmr.Stop()
                             If fBefore IsNot Nothing Then fBefore()
