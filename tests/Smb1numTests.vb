@@ -121,7 +121,7 @@ Public Class Smb1numTests
         Try
             oFrm.BtnMov1.PerformClick()
             Assert.Equal(New Point(0, 0), oFrm.Location)
-            oFrm.BtnMve2.PerformClick()
+            oFrm.BtnMov2.PerformClick()
             Dim oScr As Rectangle = Screen.PrimaryScreen.WorkingArea
             Assert.Equal(oScr.Left + (oScr.Width - oFrm.Width) \ 2, oFrm.Left)
         Finally

@@ -52,7 +52,7 @@ Partial Class NumberWatchForm
         Me.NumberTimerOne = New System.Windows.Forms.Timer(Me.components)
         Me.NumberTimerTwo = New System.Windows.Forms.Timer(Me.components)
         Me.BtnMov1 = New System.Windows.Forms.Button()
-        Me.BtnMve2 = New System.Windows.Forms.Button()
+        Me.BtnMov2 = New System.Windows.Forms.Button()
         CType(Me.XssStr1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.XssStr1_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.XssNum1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -353,24 +353,24 @@ Partial Class NumberWatchForm
         Me.BtnMov1.Text = "画面左上に移動"
         Me.BtnMov1.UseVisualStyleBackColor = True
         '
-        'BtnMve2
+        'BtnMov2
         '
-        Me.BtnMve2.Font = New System.Drawing.Font("MS UI Gothic", 9.75!)
-        Me.BtnMve2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.BtnMve2.Location = New System.Drawing.Point(709, 350)
-        Me.BtnMve2.Margin = New System.Windows.Forms.Padding(0)
-        Me.BtnMve2.Name = "BtnMve2"
-        Me.BtnMve2.Size = New System.Drawing.Size(114, 28)
-        Me.BtnMve2.TabIndex = 92
-        Me.BtnMve2.Text = "画面中央に移動"
-        Me.BtnMve2.UseVisualStyleBackColor = True
+        Me.BtnMov2.Font = New System.Drawing.Font("MS UI Gothic", 9.75!)
+        Me.BtnMov2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnMov2.Location = New System.Drawing.Point(709, 350)
+        Me.BtnMov2.Margin = New System.Windows.Forms.Padding(0)
+        Me.BtnMov2.Name = "BtnMov2"
+        Me.BtnMov2.Size = New System.Drawing.Size(114, 28)
+        Me.BtnMov2.TabIndex = 92
+        Me.BtnMov2.Text = "画面中央に移動"
+        Me.BtnMov2.UseVisualStyleBackColor = True
         '
         'NumberWatchForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(836, 414)
-        Me.Controls.Add(Me.BtnMve2)
+        Me.Controls.Add(Me.BtnMov2)
         Me.Controls.Add(Me.BtnMov1)
         Me.Controls.Add(Me.BtnRst0)
         Me.Controls.Add(Me.BtnStp1)
@@ -428,5 +428,5 @@ Partial Class NumberWatchForm
     Friend WithEvents NumberTimerOne As System.Windows.Forms.Timer
     Friend WithEvents NumberTimerTwo As System.Windows.Forms.Timer
     Friend WithEvents BtnMov1 As System.Windows.Forms.Button
-    Friend WithEvents BtnMve2 As System.Windows.Forms.Button
+    Friend WithEvents BtnMov2 As System.Windows.Forms.Button
 End Class

@@ -77,7 +77,7 @@ Public Class NumberWatchForm
         Me.Top = 0
 
     End Sub
-    Private Sub BtnMve2_Click(sender As Object, e As EventArgs) Handles BtnMve2.Click
+    Private Sub BtnMov2_Click(sender As Object, e As EventArgs) Handles BtnMov2.Click
         '------------------------------------------------------------------------------------------------------------------------------------------------------
         '　フォームを中央に移動
         '------------------------------------------------------------------------------------------------------------------------------------------------------
