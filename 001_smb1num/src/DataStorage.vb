@@ -30,7 +30,7 @@ Module DataStorage
                 Case "num"
                     bOK = bZzf_LodNum(nRetErr, qRetErr)
             End Select
-        Loop Until bOK OrElse Not MessageDialog.b_ErrRetry(nRetErr, "ファイルエラー", qRetErr)
+        Loop Until bOK OrElse Not MessageBoxForm.b_ErrRetry(nRetErr, "ファイルエラー", qRetErr)
 
         ' False means the user declined a retry, and the buffer keeps whatever value it held
         ' before.
@@ -54,7 +54,7 @@ Module DataStorage
                 Case "num"
                     bOK = bZzf_SveNum(nRetErr, qRetErr)
             End Select
-        Loop Until bOK OrElse Not MessageDialog.b_ErrRetry(nRetErr, "ファイルエラー", qRetErr)
+        Loop Until bOK OrElse Not MessageBoxForm.b_ErrRetry(nRetErr, "ファイルエラー", qRetErr)
 
         SaveData = bOK
     End Function

@@ -26,14 +26,14 @@ Public Class NumberWatchForm
     ''' The sheet contents are read into Program.q1ClpStr and Program.q1ClpNum before the two
     ''' SaveData calls, so the save calls run after those fields hold this session's values. XssStr1
     ''' is read over columns 1–2 of every row, XssNum1 over column 1. SaveData's return value goes
-    ''' to FormHelper.b0Dmy and is not checked.
+    ''' to AppFileHelpers.b0Dmy and is not checked.
     ''' </summary>
     Private Sub NumberWatchForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '--------------------------------------------------------------------------------------------------------------------------------------------------------
         Program.q1ClpStr = SpreadHelper.qXss_GetClp(XssStr1, 1, 1, 2, XssStr1.ActiveSheet.RowCount, False) '文字シートクリップボード用文字列取得
         Program.q1ClpNum = SpreadHelper.qXss_GetClp(XssNum1, 1, 1, 1, XssNum1.ActiveSheet.RowCount, False) '数値シートクリップボード用文字列取得
-        FormHelper.b0Dmy = DataStorage.SaveData("str")                      '変数保存（例：文字列）(キー項目無し)
-        FormHelper.b0Dmy = DataStorage.SaveData("num")                      '変数保存（例：文字列）(キー項目無し)
+        AppFileHelpers.b0Dmy = DataStorage.SaveData("str")                      '変数保存（例：文字列）(キー項目無し)
+        AppFileHelpers.b0Dmy = DataStorage.SaveData("num")                      '変数保存（例：文字列）(キー項目無し)
 
     End Sub
     ''' <summary>
@@ -42,7 +42,7 @@ Public Class NumberWatchForm
     ''' </summary>
     Private Sub NumberWatchForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         '--------------------------------------------------------------------------------------------------------------------------------------------------------
-        FormHelper.a_FrmHid(Me, True)                           'ロード時フォーム非表示
+        AppFileHelpers.a_FrmHid(Me, True)                           'ロード時フォーム非表示
         aNum_Prp()
     End Sub
     ''' <summary>
@@ -54,7 +54,7 @@ Public Class NumberWatchForm
         aNum_SetCon()
         aNum_ClrPaint()
         BtnExe1.Focus()
-        Call FormHelper.a_FrmCtr(Me, False)                     'フォーム中央表示
+        Call AppFileHelpers.a_FrmCtr(Me, False)                     'フォーム中央表示
         Me.Cursor = Cursors.Default                             'マウスカーソルを通常にする
     End Sub
     Private Sub BtnClo1_Click(sender As Object, e As EventArgs) Handles BtnClo1.Click
@@ -81,7 +81,7 @@ Public Class NumberWatchForm
         '------------------------------------------------------------------------------------------------------------------------------------------------------
         '　フォームを中央に移動
         '------------------------------------------------------------------------------------------------------------------------------------------------------
-        Call FormHelper.a_FrmCtr(Me, False)                     'フォーム中央表示
+        Call AppFileHelpers.a_FrmCtr(Me, False)                     'フォーム中央表示
 
     End Sub
     Private Sub BtnStp1_Click(sender As Object, e As EventArgs) Handles BtnStp1.Click
@@ -207,7 +207,7 @@ Public Class NumberWatchForm
         '-------------------------------------------------------------------------------------------------------------------------------------------------------------
         '　数値を加算してもう一度画面表示
         '-------------------------------------------------------------------------------------------------------------------------------------------------------------
-        Dim j1 As Decimal = FormHelper.j_Cchg(oLbl.Text)
+        Dim j1 As Decimal = AppFileHelpers.j_Cchg(oLbl.Text)
         j1 += jChg
         oLbl.Text = j1.ToString
     End Sub
@@ -232,9 +232,9 @@ Public Class NumberWatchForm
                 s = SpreadHelper.qXss_GetTxt(XssStr1, 2, i1)
                 If s = "" Then Continue For
                 'RGB値の抽出
-                n(1) = FormHelper.n_Cchg(FormHelper.q_MidB(s, 1, 3))     'R部分文字列抽出
-                n(2) = FormHelper.n_Cchg(FormHelper.q_MidB(s, 4, 3))     'G部分文字列抽出
-                n(3) = FormHelper.n_Cchg(FormHelper.q_MidB(s, 7, 3))     'B部分文字列抽出
+                n(1) = AppFileHelpers.n_Cchg(AppFileHelpers.q_MidB(s, 1, 3))     'R部分文字列抽出
+                n(2) = AppFileHelpers.n_Cchg(AppFileHelpers.q_MidB(s, 4, 3))     'G部分文字列抽出
+                n(3) = AppFileHelpers.n_Cchg(AppFileHelpers.q_MidB(s, 7, 3))     'B部分文字列抽出
                 k0 = ColorTranslator.FromOle(RGB(n(1), n(2), n(3)))
                 ' The helpers take 1-based (column, row). Cells takes 0-based (row, column), hence
                 ' i1 - 1 and column 0.
@@ -291,11 +291,11 @@ Public Class NumberWatchForm
                     .ForeColor = k
                     .BackColor = k
                 End With
-                Call FormHelper.a_DivRGB(k, n2Clr(1), n2Clr(2), n2Clr(3))
+                Call AppFileHelpers.a_DivRGB(k, n2Clr(1), n2Clr(2), n2Clr(3))
                 ' Adding 1000 and taking characters 2–4 zero-pads each part to three digits, e.g.
                 ' 7 → "1007" → "007". This builds the nine-digit string that aNum_ClrPaint reads
                 ' back.
-                s2Clr = FormHelper.q_Mid((n2Clr(1) + 1000).ToString, 2, 3) & FormHelper.q_Mid((n2Clr(2) + 1000).ToString, 2, 3) & FormHelper.q_Mid((n2Clr(3) + 1000).ToString, 2, 3)
+                s2Clr = AppFileHelpers.q_Mid((n2Clr(1) + 1000).ToString, 2, 3) & AppFileHelpers.q_Mid((n2Clr(2) + 1000).ToString, 2, 3) & AppFileHelpers.q_Mid((n2Clr(3) + 1000).ToString, 2, 3)
                 Call SpreadHelper.aXss_SetTxt(XssStr1, 2, nRow, s2Clr)
             End If
         End With
@@ -461,11 +461,11 @@ Public Class NumberWatchForm
         '--------------------------------------------------------------------------------------------------------------------------------------------------------
         'データリセット
         '--------------------------------------------------------------------------------------------------------------------------------------------------------
-        FormHelper.q0Msg = "文字データと数値データをリセットします。" & vbCrLf & "リセットしてよろしいですか？"
-        FormHelper.q0Ttl = "■ 文字＆数値データリセット ■"
+        AppFileHelpers.q0Msg = "文字データと数値データをリセットします。" & vbCrLf & "リセットしてよろしいですか？"
+        AppFileHelpers.q0Ttl = "■ 文字＆数値データリセット ■"
 
         ' Nothing is reset unless the dialog returns 1.
-        If MessageDialog.n_MsgBox(2, FormHelper.q0Msg, FormHelper.q0Ttl, 120, True) = 1 Then
+        If MessageBoxForm.n_MsgBox(2, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 120, True) = 1 Then
             ' The Program fields are replaced with the default strings before being written, so
             ' both the sheets and the fields hold the defaults.
             Program.q1ClpStr = Program.qZza_ClpStr()
