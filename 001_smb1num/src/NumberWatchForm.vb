@@ -225,7 +225,7 @@ Public Class NumberWatchForm
         ' Only indices 1–3 are used.
         ReDim n(4)
 
-        Dim k0 As Drawing.Color = Nothing
+        Dim k0 As Drawing.Color
 
         Try
             For i1 = 1 To 2
@@ -252,7 +252,7 @@ Public Class NumberWatchForm
         '-------------------------------------------------------------------------------------------------------------------------------------------------------------
         '　文字列指定時ドロップダウンリスト
         '-------------------------------------------------------------------------------------------------------------------------------------------------------------
-        Dim f2EdtOn As Boolean = Nothing
+        Dim f2EdtOn As Boolean
         ' Row 1 is text colour, row 2 background colour, row 3 font. Any other row opens no dialog
         ' and does not start EditTimer.
         Select Case nRow
@@ -277,7 +277,7 @@ Public Class NumberWatchForm
         '-------------------------------------------------------------------------------------------------------------------------------------------------------------
         Dim s2Clr As String                             'sRGB 文字列
         Dim n2Clr(4) As Integer                         'nRGB カラー値
-        Dim k As Color = Nothing                        'oRGB Color
+        Dim k As Color                                  'oRGB Color
         With ColorChooser
             ' The dialog opens on the colour the swatch currently shows.
             .Color = XssStr1.ActiveSheet.Cells(nRow - 1, 0).BackColor
@@ -307,8 +307,6 @@ Public Class NumberWatchForm
         Dim n As Integer
         Dim s As String
 
-        Dim f As Font = Nothing
-
         With FontChooser
             .AllowVerticalFonts = False
             .FontMustExist = True
@@ -321,8 +319,7 @@ Public Class NumberWatchForm
             ' The size is always read from row 4, whichever row was clicked.
             n = SpreadHelper.nXss_GetNum(XssStr1, 1, 4)
 
-            f = New Font(s, n)
-            .Font = f
+            .Font = New Font(s, n)
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Only the font name is stored. A size or style picked in the dialog is not kept.
                 Call SpreadHelper.aXss_SetTxt(XssStr1, 1, nRow, .Font.Name)
@@ -345,14 +342,14 @@ Public Class NumberWatchForm
         Dim j1 As Decimal
         Dim n1, n2 As Integer
         Dim s1 As String
-        ' f28 stays Regular unless the bold check in row 5 is set.
+        ' oFntSty stays Regular unless the bold check in row 5 is set.
         Dim l1 As Single
-        Dim f28 As System.Drawing.FontStyle
+        Dim oFntSty As System.Drawing.FontStyle
         '　数値１指定セル取得
         s1 = SpreadHelper.qXss_GetTxt(XssStr1, 1, 3)
         l1 = SpreadHelper.sXss_GetNum(XssStr1, 1, 4)
         If SpreadHelper.bXss_GetChk(XssStr1, 1, 5) = True Then
-            f28 = FontStyle.Bold
+            oFntSty = FontStyle.Bold
         End If
 
         '　数値１表示セル制御
@@ -361,7 +358,7 @@ Public Class NumberWatchForm
             ' back to the same chosen colour.
             .ForeColor = XssStr1.ActiveSheet.Cells(0, 0).BackColor
             .BackColor = XssStr1.ActiveSheet.Cells(1, 0).BackColor
-            .Font = New Font(s1, l1, f28)
+            .Font = New Font(s1, l1, oFntSty)
             j1 = SpreadHelper.jXss_GetNum(XssNum1, 1, 1)
             ' Each run restarts from the start value, not from the value the label last showed.
             .Text = j1.ToString
@@ -371,7 +368,7 @@ Public Class NumberWatchForm
             ' Number 2 uses the same colours and font as number 1.
             .ForeColor = LblNum1.ForeColor
             .BackColor = LblNum1.BackColor
-            .Font = New Font(s1, l1, f28)
+            .Font = New Font(s1, l1, oFntSty)
             j1 = SpreadHelper.jXss_GetNum(XssNum1, 1, 4)
             .Text = j1.ToString
         End With
