@@ -16,9 +16,6 @@ Partial Module AppFileHelpers
     '例外表示メッセージ
     Public Const z0PgeErr As String = "ページが見つかりません！"
 
-    'ダミー
-    Public FolderDeleted As Boolean         'OK/NG
-
     'ダイアログ用メッセージ・タイトル
 
 #Region "WebFTP"
@@ -103,7 +100,7 @@ Partial Module AppFileHelpers
         Next i
 
         'フォルダー削除（作成した作業フォルダー）
-        FolderDeleted = b_FolDel(qFolTmp)
+        b0Dmy = b_FolDel(qFolTmp)
 
         b_WebFtpCpy = True
 
@@ -974,7 +971,7 @@ Partial Module AppFileHelpers
                                     vbCr & vbLf & vbCr & vbLf &
                                     "インターネット接続環境等をご確認ください。"
                                 q0Ttl = "■ ブラウザー起動エラー ■"
-                                BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, z0MinCol, True)
+                                n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, z0MinCol, True)
                             End With
                         End Try
                     End If

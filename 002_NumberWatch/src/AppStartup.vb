@@ -231,16 +231,16 @@ Module AppStartup
             ' 初期状態設定系
             aZza_Ini1()
             ' フォルダ作成（データフォルダ）
-            AppFileHelpers.FolderDeleted = AppFileHelpers.CreateFolder(AppFileHelpers.o0App.qFolDatE, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.CreateFolder(AppFileHelpers.o0App.qFolDatE, 0, "")
             ' フォルダ作成（テンポラリフォルダ）
             Call AppFileHelpers.a_FolDelMak(AppFileHelpers.o0App.qFolTmp)
             ' レジストリー読み込み
             aZza_RegGet()
             ' ユーザープロファイル読み込み
-            AppFileHelpers.FolderDeleted = SettingsFile.LoadSettings("aaf")
-            AppFileHelpers.FolderDeleted = SettingsFile.LoadSettings("aam")
-            AppFileHelpers.FolderDeleted = SettingsFile.LoadSettings("aax")
-            AppFileHelpers.FolderDeleted = SettingsFile.LoadSettings("set")
+            AppFileHelpers.b0Dmy = SettingsFile.LoadSettings("aaf")
+            AppFileHelpers.b0Dmy = SettingsFile.LoadSettings("aam")
+            AppFileHelpers.b0Dmy = SettingsFile.LoadSettings("aax")
+            AppFileHelpers.b0Dmy = SettingsFile.LoadSettings("set")
             ' ファイル転送サーバー設定
             Call CloudClient.aSky_SetBas(z1FtpSmb101, z1FtpSmb1Aco, z1FtpSmb1Log, z1FtpSmb1Aco, z1FtpSmb1Log, "ftp-user", "<FTP_PASSWORD>",
                  z1UrlSmb1Rot, z1UrlSmb1Aco, z1UrlSmb1Aco, FileHeader, "", False)
@@ -256,9 +256,9 @@ Module AppStartup
                               "ftp-user", "<FTP_PASSWORD>")
             ' 文字コード取得フォルダ作成、その後対象ファイル削除
             '（エラーは容認）
-            AppFileHelpers.FolderDeleted = AppFileHelpers.CreateHiddenFolder("C:/TempWO/")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.CreateHiddenFolder("C:/TempWO/")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
             ' 【暫定】日本語変換付き英数字取得処理（ＯＣＲ、命令送信版）
             Call OcrHelper.aOcr_Exe(AppFileHelpers.q_AppPth(True))
             ' 無料版の場合、１日使用回数の判定
@@ -271,7 +271,7 @@ Module AppStartup
                                 "（有料版は、無制限となります）" & vbCrLf & vbCrLf &
                                 "翌日になりますと リセットされ、無料版ご使用が可能となります。"
                         AppFileHelpers.q0Ttl = "■ 無料版 使用回数制限 ■"
-                        AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, z1Af0MinH, True)
+                        AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, z1Af0MinH, True)
                         GoTo AppExit
                     End If
             End Select
@@ -313,8 +313,8 @@ Module AppStartup
                 Window0FileName = "C:/TempWO/" & AppFileHelpers.n_Dte("now").ToString & AppFileHelpers.n_Tme("now").ToString & ".png"
                 FormLauncher.RunCommand("aaa1", 0, False)
                 ' テンポラリフォルダ削除
-                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
-                AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
+                AppFileHelpers.b0Dmy = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.dat", 0, "")
+                AppFileHelpers.b0Dmy = AppFileHelpers.b_FilDelWil("C:/TempWO/", "*.png", 0, "")
             End If
         Else
             ' 二重起動・ドライブエラー：何も読み込んでいないので、書き込み・解放をせずに終了
@@ -323,16 +323,16 @@ Module AppStartup
 AppExit:
         ' ログ送信
         If Not (AppFileHelpers.o0App.bOfflin) Then                                 ' オフラインでない場合、実行
-            AppFileHelpers.FolderDeleted = CloudClient.bSky_AcsUpl2(z1AppId, 0, "")
+            AppFileHelpers.b0Dmy = CloudClient.bSky_AcsUpl2(z1AppId, 0, "")
         End If
         ' レジストリー書き込み
         aZza_RegSet()
         ' OCRコントロール終了
         Call OcrHelper.aOcr_CtlEnd()
         ' 二重起動：終了
-        If Not (AppFileHelpers.b_Dev()) Then AppFileHelpers.FolderDeleted = AppFileHelpers.b_AppOne("end", z1AppId, z1AppNme, True)
+        If Not (AppFileHelpers.b_Dev()) Then AppFileHelpers.b0Dmy = AppFileHelpers.b_AppOne("end", z1AppId, z1AppNme, True)
         ' フォルダ削除（テンポラリフォルダ）
-        AppFileHelpers.FolderDeleted = AppFileHelpers.b_FolDel(AppFileHelpers.o0App.qFolTmp, 0, "")
+        AppFileHelpers.b0Dmy = AppFileHelpers.b_FolDel(AppFileHelpers.o0App.qFolTmp, 0, "")
         '
         System.Windows.Forms.Application.Exit()
         End
@@ -352,65 +352,65 @@ AppExit:
         '
         With AppFileHelpers.o0App
             ' パッケージ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "pad", AppFileHelpers.q_PwdEnc(2, (.nKndPaid).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "pad", AppFileHelpers.q_PwdEnc(2, (.nKndPaid).ToString, False), 0, "")
             ' 製品バージョン
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "prd", AppFileHelpers.q_PwdEnc(2, (.nKndPrd).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "prd", AppFileHelpers.q_PwdEnc(2, (.nKndPrd).ToString, False), 0, "")
             ' ナビックス
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "nbx", AppFileHelpers.q_PwdEnc(2, .qNbx, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "nbx", AppFileHelpers.q_PwdEnc(2, .qNbx, False), 0, "")
             ' 制限時間
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "lmt", AppFileHelpers.q_PwdEnc(2, (.nLmt).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "lmt", AppFileHelpers.q_PwdEnc(2, (.nLmt).ToString, False), 0, "")
             ' エディション
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "edi", AppFileHelpers.q_PwdEnc(2, .qEdi, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "edi", AppFileHelpers.q_PwdEnc(2, .qEdi, False), 0, "")
             ' 契約ライセンス数
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "ist", AppFileHelpers.q_PwdEnc(2, (.nIstS).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "ist", AppFileHelpers.q_PwdEnc(2, (.nIstS).ToString, False), 0, "")
             ' ユーザー名
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "nme", AppFileHelpers.q_PwdEnc(2, .qUsrNme, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "nme", AppFileHelpers.q_PwdEnc(2, .qUsrNme, False), 0, "")
             ' ユーザメールアドレス
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "mal", AppFileHelpers.q_PwdEnc(2, .qUsrMal, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "mal", AppFileHelpers.q_PwdEnc(2, .qUsrMal, False), 0, "")
             ' パスワード
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "pwd", AppFileHelpers.q_PwdEnc(2, AppFileHelpers.q_PwdEnc(1, .qPwd, False), False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "pwd", AppFileHelpers.q_PwdEnc(2, AppFileHelpers.q_PwdEnc(1, .qPwd, False), False), 0, "")
             ' ログインサーバ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "svr", AppFileHelpers.q_PwdEnc(2, (.nSvrNbr).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "svr", AppFileHelpers.q_PwdEnc(2, (.nSvrNbr).ToString, False), 0, "")
             ' カスタマイズ作成者コード
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "cst", AppFileHelpers.q_PwdEnc(2, .qCst, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "cst", AppFileHelpers.q_PwdEnc(2, .qCst, False), 0, "")
             ' 有料サービス契約者コード
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "pay", AppFileHelpers.q_PwdEnc(2, .qPay, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "pay", AppFileHelpers.q_PwdEnc(2, .qPay, False), 0, "")
             ' アプリケーション
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "app", AppFileHelpers.q_PwdEnc(2, .qAppNme, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "app", AppFileHelpers.q_PwdEnc(2, .qAppNme, False), 0, "")
             ' ライセンス情報
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "lif", AppFileHelpers.q_PwdEnc(2, .qLicInf, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "lif", AppFileHelpers.q_PwdEnc(2, .qLicInf, False), 0, "")
             ' ユーザー登録
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "reg", AppFileHelpers.q_PwdEnc(2, .qUsrReg, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "reg", AppFileHelpers.q_PwdEnc(2, .qUsrReg, False), 0, "")
             ' メッセージ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "mes", AppFileHelpers.q_PwdEnc(2, .qMesDtx, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "mes", AppFileHelpers.q_PwdEnc(2, .qMesDtx, False), 0, "")
             ' バックアップ雛形
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "bak", AppFileHelpers.q_PwdEnc(2, .qCldBak, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "bak", AppFileHelpers.q_PwdEnc(2, .qCldBak, False), 0, "")
             ' バックアップ雛形追加分
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "bax", AppFileHelpers.q_PwdEnc(2, .qCldBax, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "bax", AppFileHelpers.q_PwdEnc(2, .qCldBax, False), 0, "")
             ' バックアップ使用中雛形
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "baq", AppFileHelpers.q_PwdEnc(2, .qCldBaq, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "baq", AppFileHelpers.q_PwdEnc(2, .qCldBaq, False), 0, "")
             ' パスワードマスター
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "pwm", AppFileHelpers.q_PwdEnc(2, .qPwdMry, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "pwm", AppFileHelpers.q_PwdEnc(2, .qPwdMry, False), 0, "")
             ' グループ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "grp", (.nGrpNow).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "grp", (.nGrpNow).ToString, 0, "")
             ' カテゴリー
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "ctg", (.nCtg).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "ctg", (.nCtg).ToString, 0, "")
             ' 累計使用回数
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "uss", AppFileHelpers.q_PwdEnc(2, (.mUseS).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "uss", AppFileHelpers.q_PwdEnc(2, (.mUseS).ToString, False), 0, "")
             ' 更新年月日
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "udt", AppFileHelpers.q_PwdEnc(2, .qUseDte, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "udt", AppFileHelpers.q_PwdEnc(2, .qUseDte, False), 0, "")
             ' 当日使用回数
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "uds", AppFileHelpers.q_PwdEnc(2, (.nUseDteS).ToString, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "uds", AppFileHelpers.q_PwdEnc(2, (.nUseDteS).ToString, False), 0, "")
             ' 新版情報
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "new", AppFileHelpers.q_PwdEnc(2, .qInfNew, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "new", AppFileHelpers.q_PwdEnc(2, .qInfNew, False), 0, "")
             ' データフォルダ位置
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "fol", AppFileHelpers.q_PwdEnc(2, .qFolDatE, False), 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "fol", AppFileHelpers.q_PwdEnc(2, .qFolDatE, False), 0, "")
             ' ウインドウサイズ・位置
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "mdi", (.nMdiWin).ToString, 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "lft", (.nMdiLft).ToString, 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "top", (.nMdiTop).ToString, 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "wid", (.nMdiWid).ToString, 0, "")
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "app", "hei", (.nMdiHei).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "mdi", (.nMdiWin).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "lft", (.nMdiLft).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "top", (.nMdiTop).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "wid", (.nMdiWid).ToString, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "app", "hei", (.nMdiHei).ToString, 0, "")
 
         End With
 
@@ -623,11 +623,11 @@ AppExit:
 
         '
         ' 事前設定（初回起動確認）
-        AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "zzz", "app", qRetRegDat, 0, "")
+        AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "zzz", "app", qRetRegDat, 0, "")
         If qRetRegDat = "" Then bRetFst = True
 
         ' 起動フォルダ記録
-        AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(2, z1AppId, "zzz", "app", My.Application.Info.DirectoryPath, 0, "")
+        AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(2, z1AppId, "zzz", "app", My.Application.Info.DirectoryPath, 0, "")
 
     End Sub
     '
@@ -644,14 +644,14 @@ AppExit:
         With AppFileHelpers.o0App
             ' パッケージ
             .nKndPaid = 0
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "pad", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "pad", qRet, 0, "")
             Select Case AppFileHelpers.q_PwdDec(2, qRet, False)
                 Case "1"
                     .nKndPaid = 1
             End Select
             ' 製品バージョン
             .nKndPrd = 0
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "prd", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "prd", qRet, 0, "")
             Select Case AppFileHelpers.q_PwdDec(2, qRet, False)
                 Case "1"
                     .nKndPrd = 1
@@ -660,93 +660,93 @@ AppExit:
             End Select
             ' ナビックス
             .qNbx = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "nbx", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "nbx", qRet, 0, "")
             If qRet <> "" Then .qNbx = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' 制限時間
             .nLmt = 0
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "lmt", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "lmt", qRet, 0, "")
             If qRet <> "" Then .nLmt = AppFileHelpers.n_Cchg(AppFileHelpers.q_PwdDec(2, qRet, False))
             ' エディション
             .qEdi = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "edi", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "edi", qRet, 0, "")
             If qRet <> "" Then .qEdi = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' 契約ライセンス数
             .nIstS = 1
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "ist", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "ist", qRet, 0, "")
             If qRet <> "" Then .nIstS = AppFileHelpers.n_Cchg(AppFileHelpers.q_PwdDec(2, qRet, False))
             '
             ' ユーザー名
             .qUsrNme = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "nme", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "nme", qRet, 0, "")
             If qRet <> "" Then .qUsrNme = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' ユーザメールアドレス
             .qUsrMal = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "mal", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "mal", qRet, 0, "")
             If qRet <> "" Then .qUsrMal = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' パスワード
             .qPwd = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "pwd", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "pwd", qRet, 0, "")
             ' ２重化（保存して取り出し→保存して取り出し）
             If qRet <> "" Then qRet = AppFileHelpers.q_PwdDec(2, qRet, False) : .qPwd = AppFileHelpers.q_PwdDec(1, qRet, False)
             ' ログインサーバ
             .nSvrNbr = 0
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "svr", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "svr", qRet, 0, "")
             If qRet <> "" Then .nSvrNbr = AppFileHelpers.n_Cchg(AppFileHelpers.q_PwdDec(2, qRet, False))
             ' カスタマイズ作成者コード
             .qCst = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "cst", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "cst", qRet, 0, "")
             If qRet <> "" Then .qCst = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' 有料サービス契約者コード
             .qPay = ""
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "pay", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "pay", qRet, 0, "")
             If qRet <> "" Then .qPay = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' アプリケーション
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "app", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "app", qRet, 0, "")
             If qRet <> "" Then .qAppNme = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' ライセンス情報
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "lif", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "lif", qRet, 0, "")
             If qRet <> "" Then .qLicInf = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' ユーザー登録
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "reg", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "reg", qRet, 0, "")
             If qRet <> "" Then .qUsrReg = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' メッセージ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "mes", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "mes", qRet, 0, "")
             If qRet <> "" Then .qMesDtx = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' バックアップ雛形
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "bak", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "bak", qRet, 0, "")
             If qRet <> "" Then .qCldBak = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' バックアップ雛形追加分
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "bax", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "bax", qRet, 0, "")
             If qRet <> "" Then .qCldBax = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' バックアップ使用中雛形
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "baq", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "baq", qRet, 0, "")
             If qRet <> "" Then .qCldBaq = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' パスワードマスター
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "pwm", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "pwm", qRet, 0, "")
             If qRet <> "" Then .qPwdMry = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' グループ
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "grp", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "grp", qRet, 0, "")
             If qRet <> "" Then .nGrpNow = AppFileHelpers.n_Cchg(qRet)
             If .nGrpNow = 0 Then .nGrpNow = 1
             ' カテゴリー
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "ctg", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "ctg", qRet, 0, "")
             If qRet <> "" Then .nCtg = AppFileHelpers.n_Cchg(qRet)
             ' 累計使用回数
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "uss", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "uss", qRet, 0, "")
             If qRet <> "" Then .mUseS = AppFileHelpers.m_Cchg(AppFileHelpers.q_PwdDec(2, qRet, False))
             ' 使用回数加算
             .mUseS += 1
             ' 使用回数(Long)と日・使用回数(Int32)処理　nUseDteSは自動加算設定、それ以外は１版前で使用できるかで分けた
             Call AppFileHelpers.a_UseDte(z1AppId, "app", "udt", "uds", .qUseDte, .nUseDteS)
             ' 新版情報
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "new", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "new", qRet, 0, "")
             If qRet <> "" Then .qInfNew = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' データフォルダ位置
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "fol", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "fol", qRet, 0, "")
             If qRet <> "" Then .qFolDatE = AppFileHelpers.q_PwdDec(2, qRet, False)
             ' ウインドウサイズ・位置
             .nMdiWin = 2  ' Max
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "mdi", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "mdi", qRet, 0, "")
             If qRet <> "" Then
                 .nMdiWin = AppFileHelpers.n_Cchg(qRet)
                 Select Case .nMdiWin
@@ -756,21 +756,21 @@ AppExit:
                         .nMdiWin = 2
                 End Select
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "lft", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "lft", qRet, 0, "")
             If qRet <> "" Then
                 .nMdiLft = AppFileHelpers.n_Cchg(qRet)
                 ' 0は、may be nothing等で使用（念のため）
                 If .nMdiLft < 1 OrElse .nMdiLft > Dmy.Width - z1Af0MinH Then .nMdiLft = 0
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "top", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "top", qRet, 0, "")
             If qRet <> "" Then
                 .nMdiTop = AppFileHelpers.n_Cchg(qRet)
                 ' 0は、may be nothing等で使用（念のため）
                 If .nMdiTop < 1 OrElse .nMdiTop > Dmy.Height - z1Af0MinH Then .nMdiTop = 0
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "wid", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "wid", qRet, 0, "")
             If qRet <> "" AndAlso AppFileHelpers.n_Cchg(qRet) > 0 Then .nMdiWid = AppFileHelpers.n_Cchg(qRet)
-            AppFileHelpers.FolderDeleted = AppFileHelpers.b_Reg(1, z1AppId, "app", "hei", qRet, 0, "")
+            AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "hei", qRet, 0, "")
             If qRet <> "" AndAlso AppFileHelpers.n_Cchg(qRet) > 0 Then .nMdiHei = AppFileHelpers.n_Cchg(qRet)
 
         End With

@@ -132,7 +132,7 @@ Public Class AuxSpreadHolder
             q0Msg = "数値枠フォームが非表示です。" & vbCrLf & vbCrLf & _
                     "数値枠フォームを表示して、数値を読み取る部分に配置してください。"
             q0Ttl = "■ 数値枠フォーム非表示 ■"
-            BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 300, True)
+            n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 300, True)
             Exit Sub
         End If
 #End Region

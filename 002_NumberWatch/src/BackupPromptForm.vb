@@ -15,7 +15,7 @@ Public Class BackupPromptForm
 
             q0Msg = "ダイアログ内のいずれかのボタンを選んでください。"
             q0Ttl = "■ クラウドバックアップ ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
         End If
     End Sub
 
@@ -43,7 +43,7 @@ Public Class BackupPromptForm
                 "万が一の事態に備え、クラウドバックアップは大切な処理となります。" & vbCrLf &
                 "次回以降は、推奨処理を実行していただけますよう お願い申しあげます。"
         q0Ttl = "■ クラウドバックアップ ■"
-        BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+        n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
 
         b2Clo = True                                                            'ダイアログClose可（通常ボタン）
         Me.Close()
@@ -74,11 +74,11 @@ Public Class BackupPromptForm
             If b32wsh = bDebug Then
                 q0Msg = "クラウドバックアップが成功しました。"
                 q0Ttl = "■ クラウドバックアップ成功 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 900, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 900, True)
             Else
                 q0Msg = "クラウドバックアップを終了しました(" & nErrSky.ToString & ")。"
                 q0Ttl = "■ クラウドバックアップ終了 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 900, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 900, True)
             End If
         End If
 

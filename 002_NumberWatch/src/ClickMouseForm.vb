@@ -268,9 +268,8 @@ Public Class ClickMouseForm
                     vbNewLine & _
                     "クリックマウスフォームを表示して、クリックする位置に配置してください。"
             q0Ttl = "■ クリックマウスフォーム非表示 ■"
-            BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 300, True)
-            ' A hidden marker is never test-clicked. The message result is kept in
-            ' BrowserErrorReply.
+            n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 300, True)
+            ' A hidden marker is never test-clicked.
             Exit Sub
         End If
 

@@ -161,7 +161,7 @@ Module CloudClient
         AppFileHelpers.q0Msg = "ご登録のメールアドレスが正しくないため、処理できません。" & vbCrLf & vbCrLf &
                                "（" & AppFileHelpers.o0App.qUsrMal & "）"
         AppFileHelpers.q0Ttl = "■ " & qFrmTtl & " ■"
-        AppFileHelpers.BrowserErrorReply = MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+        AppFileHelpers.n0Dmy = MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
         Return False
     End Function
 

@@ -397,9 +397,7 @@ Module FormLauncher
                   vbCrLf + _
                   "エラー（" + Err.Number.ToString() + "）：" + Err.Description
                 AppFileHelpers.q0Ttl = "■ 「数値変化ツール」エラー ■"
-                ' The reply to the error box is stored in BrowserErrorReply, which replaces any
-                ' earlier value.
-                AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+                AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
             End Try
         End If
 

@@ -64,7 +64,7 @@ Public Class FreeEditionForm
 #Region " □－－－クリック"
     Private Sub BtnBuy1_Click(
              sender As Object, e As EventArgs) Handles BtnBuy1.Click
-        FolderDeleted = OpenWebsite(False, "https://www.vendor-site.example/smb1/SmbBuy.html", True)
+        b0Dmy = OpenWebsite(False, "https://www.vendor-site.example/smb1/SmbBuy.html", True)
     End Sub
     Private Sub BtnEnd1_Click(
              sender As Object, e As EventArgs) Handles BtnEnd1.Click
@@ -91,22 +91,22 @@ Public Class FreeEditionForm
 
     Private Sub BtnSitQ_Click(
              sender As Object, e As EventArgs) Handles BtnSitQ.Click
-        FolderDeleted = OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslBfr.html", False)
+        b0Dmy = OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslBfr.html", False)
     End Sub
 
     Private Sub BtnSitS_Click(
              sender As Object, e As EventArgs) Handles BtnSitS.Click
-        FolderDeleted = OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
+        b0Dmy = OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
     End Sub
 
     Private Sub BtnSitW_Click(
              sender As Object, e As EventArgs) Handles BtnSitW.Click
-        FolderDeleted = OpenWebsite(True, "https://www.vendor-site.example/", False)
+        b0Dmy = OpenWebsite(True, "https://www.vendor-site.example/", False)
     End Sub
 
     Private Sub BtnSitZ_Click(
              sender As Object, e As EventArgs) Handles BtnSitZ.Click
-        FolderDeleted = OpenWebsite(True, "https://www.vendor-site.example/bas/BasSec.html", False)
+        b0Dmy = OpenWebsite(True, "https://www.vendor-site.example/bas/BasSec.html", False)
     End Sub
 
     Private Sub BtnStt1_Click(
@@ -184,7 +184,7 @@ Public Class FreeEditionForm
                 "有料版変更で、エラー（" & n_Rty.ToString & "）がありました" & vbCrLf & vbCrLf &
                 "お客様番号を確認し、もし問題なければ 弊社にご連絡ください。")
             q0Ttl = "■ 有料版変更 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
             Exit Sub
         End If
         '----- スカイパス：.skv ---------------------------------
@@ -194,7 +194,7 @@ Public Class FreeEditionForm
                 "有料版変更で、エラー（" & n_Rty.ToString & "）がありました" & vbCrLf & vbCrLf &
                 "お客様番号を確認し、もし問題なければ 弊社にご連絡ください。")
             q0Ttl = "■ 有料版変更 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
             Exit Sub
         End If
         '--------------------------------------------------------
@@ -214,7 +214,7 @@ Public Class FreeEditionForm
                 "環境等整合性のため、『数値見張り番』を一度終了します。" & vbCrLf & vbCrLf &
                 "お手数ですが、終了後『数値見張り番』を起動していただけますでしょうか。")
             q0Ttl = "■ 有料版変更 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
             '-------------------------------------------
             Me.Close()
         End If
@@ -249,7 +249,7 @@ Public Class FreeEditionForm
                 "環境リセットしました。" & vbCrLf & vbCrLf &
                 "整合性保持のため、『数値見張り番』を終了します。")
             q0Ttl = "■ 環境リセット ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
             '-------------------------------------------
             Me.Close()
         End If
@@ -279,14 +279,14 @@ Public Class FreeEditionForm
                 Case 1 To 3
                     q0Msg = "パスワードが異なります。"
                     q0Ttl = "■ パスワード不合致 ■"
-                    BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                    n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
                 ' This branch closes the form but still returns False.
                 Case Else
                     q0Msg = (
                         "パスワード不合致が3回をこえましたので、『数値見張り番』を一度終了します。" & vbCrLf & vbCrLf &
                         "問題ない場合は、『数値見張り番』を再起動して 再試行してください。")
                     q0Ttl = "■ パスワード不合致 ■"
-                    BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                    n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
                     '-------------------------------------------
                     Cursor = Cursors.WaitCursor
                     StatusLabel.Text = "　強制終了中です・・・"

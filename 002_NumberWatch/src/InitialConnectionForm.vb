@@ -132,14 +132,14 @@ Public Class InitialConnectionForm
         '
         '有効期限延長＜サイト＞ボタン
         '
-        FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/SmbBuy.html", False)
+        b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/SmbBuy.html", False)
     End Sub
 
     Private Sub BtnSitQ_Click(sender As Object, e As EventArgs) Handles BtnSitQ.Click
         '
         'お問い合わせ＜サイト＞ボタン
         '
-        FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
+        b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
 
     End Sub
 
@@ -147,20 +147,20 @@ Public Class InitialConnectionForm
         '
         '『数値見張り番』サイトボタン
         '
-        FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
+        b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
     End Sub
 
     Private Sub BtnSitW_Click(sender As Object, e As EventArgs) Handles BtnSitW.Click
         '
         'メーカーサイトボタン
         '
-        FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/", False)
+        b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/", False)
     End Sub
     Private Sub BtnSitZ_Click(sender As Object, e As EventArgs) Handles BtnSitZ.Click
         '
         'セキュリティボタン押下時処理
         '
-        FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/bas/BasSec.html", False)
+        b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/bas/BasSec.html", False)
     End Sub
     Private Sub BtnStx1_Click(sender As Object, e As EventArgs) Handles BtnStx1.Click
         '
@@ -207,7 +207,7 @@ Public Class InitialConnectionForm
         If Not CloudClient.bSky_GetXus3(qUrl, qCnt, nCloud, qCloud) Then
             q0Msg = "クラウド接続で、エラー（" & nCloud.ToString & "）がありました" & vbCrLf & vbCrLf & "お客様番号を確認し、もし問題なければ 弊社にご連絡ください。"
             q0Ttl = "■ クラウドエラー ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
             Exit Sub
         End If
 
@@ -215,7 +215,7 @@ Public Class InitialConnectionForm
         If Not CloudClient.bSky_GetSkv(qPth & qFil & ".skv", nCloud, qCloud) Then
             q0Msg = "クラウド接続で、エラー（" & nCloud.ToString & "）がありました" & vbCrLf & vbCrLf & "お客様番号を確認し、もし問題なければ 弊社にご連絡ください。"
             q0Ttl = "■ クラウドエラー ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
 
             Exit Sub
         End If
@@ -244,7 +244,7 @@ Public Class InitialConnectionForm
             If Not CloudClient.bSky_Lmt(o0App.nLmt) Then
                 q0Msg = "有効期限が過ぎています。" & vbCrLf & vbCrLf & "有効期限：" & q_Dte(o0App.nLmt, False, 11) & vbCrLf & vbCrLf & "お手数をおかけいたしますが、弊社までご連絡いただけますでしょうか。"
                 q0Ttl = "■ 有効期限 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
 
                 Exit Sub
             End If
@@ -391,14 +391,14 @@ Public Class InitialConnectionForm
                     Case n2InpS >= 1 And n2InpS <= 3
                         q0Msg = "パスワードが異なります。"
                         q0Ttl = "■ パスワード不合致 ■"
-                        BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                        n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
                     Case Else
 
                         '強制終了
                         q0Msg = "パスワード不合致が3回をこえましたので、『数値見張り番』を一度終了します。" & vbCrLf & vbCrLf &
                             "問題ない場合は、『数値見張り番』を再起動して 再試行してください。"
                         q0Ttl = "■ パスワード不合致 ■"
-                        BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                        n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
 
                         Me.Cursor = Cursors.WaitCursor                          '処理中カーソル
 

@@ -377,7 +377,7 @@ Module InputHelper
         End If
       Catch ex As Exception
         q0Msg = "フォルダーを開けませんでした。" & ControlChars.CrLf & ControlChars.CrLf & "エラー内容： " & ex.Message
-        BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+        n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
         Exit Sub
       End Try
 
@@ -467,7 +467,7 @@ Module InputHelper
           ControlChars.CrLf & "※メンテナンス終了後は、起動後 ウインドウ下部の『数値見張り番』" & _
           "最新情報でその説明を記させていただきます。"
         q0Ttl = "■ " & "弊社サーバーメンテ中" & " ■"
-        BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 600, True)
+        n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 600, True)
         oTmr.Enabled = True
       End If
     End If
@@ -705,7 +705,7 @@ Module InputHelper
 
           If b_Dir1(qFilFrm, bExi, 0, "") = True Then
             If bExi = True Then
-              FolderDeleted = CopyFile(True, qFilFrm, qFilFrm2, 0, "")
+              b0Dmy = CopyFile(True, qFilFrm, qFilFrm2, 0, "")
             End If
           End If
         Next
@@ -757,7 +757,7 @@ Module InputHelper
         ClipFirstNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.XssAaf1, nR, 1, nR, z1AafRowExi, False)
       Next
       oFrm = Nothing
-      FolderDeleted = NumberWatch.SettingsFile.SaveSettings("aaf")
+      b0Dmy = NumberWatch.SettingsFile.SaveSettings("aaf")
     End If
 
     If nKnd = 2 OrElse nKnd = 5 Then
@@ -766,7 +766,7 @@ Module InputHelper
         ClipMiddleNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.MouseSpread, nR, 1, nR, z1AamRowExi, False)
       Next
       oFrm = Nothing
-      FolderDeleted = NumberWatch.SettingsFile.SaveSettings("aam")
+      b0Dmy = NumberWatch.SettingsFile.SaveSettings("aam")
     End If
 
 
@@ -776,7 +776,7 @@ Module InputHelper
         ClipLastNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, ConditionFormRowContinue, False)
       Next
       oFrm = Nothing
-      FolderDeleted = NumberWatch.SettingsFile.SaveSettings("aax")
+      b0Dmy = NumberWatch.SettingsFile.SaveSettings("aax")
     End If
 
     Exit Sub
@@ -954,7 +954,7 @@ Module InputHelper
                oErr.Description & ControlChars.CrLf & _
                ControlChars.CrLf & "インターネット接続環境等をご確認ください。"
       q0Ttl = "■ " & "ブラウザー起動エラー" & " ■"
-      BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+      n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
     End Try
 
     ' True means the launch was attempted, even if the browser could not be started.

@@ -89,7 +89,7 @@ Public Class MainForm
 
     Private Sub BtnBuy1_Click(sender As Object, e As EventArgs) Handles BtnBuy1.Click
 
-        FolderDeleted = OpenWebsite(True, "https://www.vendor.example/product/buy.html", False)
+        b0Dmy = OpenWebsite(True, "https://www.vendor.example/product/buy.html", False)
 
     End Sub
 

@@ -75,7 +75,7 @@ Public Class MainMenuForm
 
         q0Msg = o0App.qLicInf
         q0Ttl = "■ ライセンス情報 ■"
-        BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 0, True)    ' PCのライセンス情報を表示
+        n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 0, True)    ' PCのライセンス情報を表示
     End Sub
 
     Private Sub BtnLix1_Click(sender As Object, e As EventArgs) Handles BtnLix1.Click
@@ -206,7 +206,7 @@ Public Class MainMenuForm
 
                     q0Msg = "弊社クラウドサーバーへ バックアップを完了いたしました。"
                     q0Ttl = "■ バックアップ ■"
-                    BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+                    n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
                 Else
                     Call MessageBoxForm.a_ErrDsp(n1Err, "クラウドエラー", s1Err)
                 End If
@@ -267,7 +267,7 @@ LblEnd:
                             q0Msg = q0Msg & vbCrLf
                             q0Msg = q0Msg & "もしおかしいと感じる場合は、弊社までお問い合わせください。"
                             q0Ttl = "■ リストア ■"
-                            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
+                            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 120, True)
                             GoTo LblEnd
                         End If
                     End If
@@ -303,7 +303,7 @@ LblExp:
             q0Msg = q0Msg & vbCrLf
             q0Msg = q0Msg & "整合性保持のため、『数値見張り番』を終了します。"
             q0Ttl = "■ リストア ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
 
             ' Close does not end this method, so the cleanup after LblEnd still runs.
             Me.Close()
@@ -342,13 +342,13 @@ LblEnd:
                 q0Msg = q0Msg & vbCrLf
                 q0Msg = q0Msg & "ライセンスがないので、『数値見張り番』を終了します。"
                 q0Ttl = "■ ライセンス削除 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
             Else
                 q0Msg = "ライセンス削除処理でエラーがありました。" & vbCrLf
                 q0Msg = q0Msg & vbCrLf
                 q0Msg = q0Msg & "エラー内容(" & n1Err.ToString & ")： " & s1Err
                 q0Ttl = "■ ライセンス削除 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
 
                 Exit Sub
             End If
@@ -386,7 +386,7 @@ LblEnd:
 
                 q0Msg = "パスワードが異なります。"
                 q0Ttl = "■ パスワード不合致 ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
                 ' Pauses after a wrong password before control returns to the menu.
                 Call a_Sleep(3)
 
@@ -415,7 +415,7 @@ LblEnd:
         q0Ttl = "■ ブラウザー起動 ■"
         If MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 30, True) = 1 Then
 
-            FolderDeleted = OpenWebsite(False, "https://www.vendor.example/qfrm/SslReg.html", False)
+            b0Dmy = OpenWebsite(False, "https://www.vendor.example/qfrm/SslReg.html", False)
             Call a_Sleep(3)
         End If
 
@@ -443,7 +443,7 @@ LblEnd:
             q0Msg = q0Msg & vbCrLf
             q0Msg = q0Msg & "整合性保持のため、『数値見張り番』を終了します。"
             q0Ttl = "■ 環境リセット ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
 
             Me.Close()
         End If
@@ -460,7 +460,7 @@ LblEnd:
             q0Msg = "現在ご使用のPCは、使用許可PCでありません。" & vbCrLf
             q0Msg = q0Msg & vbCrLf & "ウインドウの使用許可枠で、使用許可PCに設定してください。"
             q0Ttl = "■ 使用未許可PC ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
             PermitButton.Focus()
 
             Exit Sub
@@ -469,7 +469,7 @@ LblEnd:
         ' 初回起動の場合、ユーザー登録依頼
         If o0App.qUsrReg = "" Then Call aFst_UsrReg()
 
-        FolderDeleted = bSky_UseSttEnd2(2, o0App.qNbx, 0, 0, o0App.qClpXpm, 0, "")        ' サーバーに使用アリを通知
+        b0Dmy = bSky_UseSttEnd2(2, o0App.qNbx, 0, 0, o0App.qClpXpm, 0, "")        ' サーバーに使用アリを通知
 
         ' The only place FlowState becomes "nxt"; it tells this close apart from every other close
         ' of the menu.
@@ -499,7 +499,7 @@ LblEnd:
                 q0Msg = q0Msg & vbCrLf
                 q0Msg = q0Msg & "ウインドウの使用許可枠で、使用許可PCに設定してください。"
                 q0Ttl = "■ 使用未許可PC ■"
-                BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
                 PermitButton.Focus()
 
             Else
@@ -554,7 +554,7 @@ LblEnd:
                             q0Msg = q0Msg & vbCrLf & "整合性保持のため、『数値見張り番』を一度終了します。"
                         End If
                         q0Ttl = "■ 使用許可 ■"
-                        BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 0, True)
+                        n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 0, True)
 
                         z_Msg = True
                     Else
@@ -565,7 +565,7 @@ LblEnd:
                         q0Msg = q0Msg & vbCrLf
                         q0Msg = q0Msg & "エラー内容(" & n1Err.ToString & ")： " & s1Err
                         q0Ttl = "■ 使用許可失敗 ■"
-                        BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                        n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
                     End If
 
                     StatusLabel.Text = sMemo

@@ -24,9 +24,8 @@ Public Class MessageBoxForm
 
         q0Ttl = "■ " & qDsp & " ■"
 
-        ' nKnd 4 shows the error icon and the OK button only. The reply, 0 or 1, is stored in
-        ' BrowserErrorReply.
-        BrowserErrorReply = n_MsgBox(4, q0Msg, q0Ttl)
+        ' nKnd 4 shows the error icon and the OK button only.
+        n0Dmy = n_MsgBox(4, q0Msg, q0Ttl)
 
     End Sub
     '/ ===================================================================

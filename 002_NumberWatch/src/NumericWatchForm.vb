@@ -468,7 +468,7 @@ Loop1E: ''処理終了（メイン終了）
                     .TimeLabel.BackColor = Color.Red
                     AppFileHelpers.q0Msg = "無料版の使用時間が終了しました。"
                     AppFileHelpers.q0Ttl = "■ 無料版 終了 ■"
-                    AppFileHelpers.BrowserErrorReply = MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+                    AppFileHelpers.n0Dmy = MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
                     .Close()
             End Select
         End With

@@ -107,7 +107,7 @@ Public Class PasswordChangeForm
         If nErr <> 0 Then
             AppFileHelpers.q0Msg = qMsg
             AppFileHelpers.q0Ttl = "■ パスワード不正 ■"
-            AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 180, True)
+            AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 180, True)
             If nErr = -2 Then
                 Call TxtPwd2.Focus()
             Else
@@ -152,7 +152,7 @@ Public Class PasswordChangeForm
                         "エラー内容(" & nErr.ToString & ")： " & qErr & vbCrLf & vbCrLf &
                         "考えられる対策を施してから、再試行してください。"
             AppFileHelpers.q0Ttl = "■ パスワード変更エラー ■"
-            AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 180, True)
+            AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 180, True)
             Exit Sub
         End If
         '--------------------------------------------------
@@ -167,7 +167,7 @@ Public Class PasswordChangeForm
             AppFileHelpers.q0Msg = AppFileHelpers.q0Msg & vbCrLf & vbCrLf & "パスワード変更確認用に、ご登録のメールアドレスにメール送信いたしました。"
         End If
         AppFileHelpers.q0Ttl = "■ パスワード変更 ■"
-        AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+        AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
         '--------------------------------------------------
         '   オブジェクト用使用ファイル設定
         '--------------------------------------------------
@@ -211,7 +211,7 @@ Public Class PasswordChangeForm
                             "エラー内容(" & nErr.ToString & ")： " & qErr & vbCrLf & vbCrLf &
                             "考えられる対策を施してから、再試行してください。"
             AppFileHelpers.q0Ttl = "■ クラウドエラー ■"
-            AppFileHelpers.BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
+            AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
         Else
             bSet = True
         End If

@@ -201,7 +201,7 @@ Module SettingsFile
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True
@@ -218,7 +218,7 @@ Module SettingsFile
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True
@@ -235,7 +235,7 @@ Module SettingsFile
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.FolderDeleted = AppFileHelpers.WriteFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True

@@ -41,27 +41,27 @@ Public Class SettingsForm
         InputHelper.ShowHelpFor(Me, "set1")
     End Sub
     Private Sub BtnPay1_Click(sender As Object, e As EventArgs) Handles BtnPay1.Click
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
     End Sub
     Private Sub BtnRqt1_Click(sender As Object, e As EventArgs) Handles BtnRqt1.Click
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslSmb.html", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslSmb.html", False)
     End Sub
     Private Sub BtnSitQ_Click(sender As Object, e As EventArgs) Handles BtnSitQ.Click
 
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/qfrm/SslUsr.html", False)
     End Sub
     Private Sub BtnSitS_Click(sender As Object, e As EventArgs) Handles BtnSitS.Click
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/", False)
 
     End Sub
     Private Sub BtnSitU_Click(sender As Object, e As EventArgs) Handles BtnSitU.Click
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/SmbUpd.html", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/smb1/SmbUpd.html", False)
     End Sub
     Private Sub BtnSitW_Click(sender As Object, e As EventArgs) Handles BtnSitW.Click
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor-site.example/", False)
     End Sub
     Private Sub BtnSve1_Click(sender As Object, e As EventArgs) Handles BtnSve1.Click
-        AppFileHelpers.FolderDeleted = bSet_Sve()
+        AppFileHelpers.b0Dmy = bSet_Sve()
     End Sub
     Private Sub BtnVer1_Click(sender As Object, e As EventArgs) Handles BtnVer1.Click
         FormLauncher.RunCommand("ver1", 0, False)
@@ -235,7 +235,7 @@ Public Class SettingsForm
         Dim qFil, qFol As String
         Dim qSou As String = LblSou1.Text
         ' Splits the current path into folder and file to seed the open dialog.
-        AppFileHelpers.FolderDeleted = AppFileHelpers.b_FilDiv(qSou, qFol, qFil, "", "", 0, "")
+        AppFileHelpers.b0Dmy = AppFileHelpers.b_FilDiv(qSou, qFol, qFil, "", "", 0, "")
         ' The label and changed flag are updated only when the dialog returns True. Cancelling
         ' keeps the previous path.
         If AppFileHelpers.ShowOpenFileDialog(71, qFol, qFil, qSou, False, "") = True Then
@@ -257,7 +257,7 @@ Public Class SettingsForm
             b2Chg = False
             AppFileHelpers.q0Msg = "保存しました。"
             AppFileHelpers.q0Ttl = "■ ファイル保存 ■"
-            AppFileHelpers.BrowserErrorReply = MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 10, True)
+            AppFileHelpers.n0Dmy = MessageBoxForm.n_MsgBox(1, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 10, True)
             bSet_Sve = True
         End If
     End Function

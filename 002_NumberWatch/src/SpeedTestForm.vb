@@ -94,7 +94,7 @@ Public Class SpeedTestForm
         Call a_DelTmp("C:/ProgramWxTmp/")
         ' The download writes the test file into this folder and the upload sends that same file,
         ' so the upload runs only after a successful download.
-        FolderDeleted = CreateFolder("C:/ProgramWxTmp/", 0, "")
+        b0Dmy = CreateFolder("C:/ProgramWxTmp/", 0, "")
 
         ' Download開始
 
@@ -102,7 +102,7 @@ Public Class SpeedTestForm
             q0Msg = "ダウンロードで、エラーが発生しました。" & vbCrLf & vbCrLf & _
                     "エラー内容(" & nRetErr.ToString & ")： " & qRetErr
             q0Ttl = "■ 通信速度確認エラー ■"
-            BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+            n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
         Else
 
             Call a_DoEvents()
@@ -113,13 +113,13 @@ Public Class SpeedTestForm
                 q0Msg = "アップロードで、エラーが発生しました。" & vbCrLf & vbCrLf & _
                         "エラー内容(" & nRetErr.ToString & ")： " & qRetErr
                 q0Ttl = "■ 通信速度確認エラー ■"
-                BrowserErrorReply = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
             End If
         End If
 
         ' テスト用ファイル削除
 
-        FolderDeleted = b_FilDel("C:/ProgramWxTmp/" & qFilSpd, 0, "")
+        b0Dmy = b_FilDel("C:/ProgramWxTmp/" & qFilSpd, 0, "")
 
         ' Upload用の一時フォルダーを削除する
 

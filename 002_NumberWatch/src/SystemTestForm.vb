@@ -116,7 +116,7 @@ Public Class SystemTestForm
 
         'システムテストを保存する
 
-        FolderDeleted = bStx_Sve() '戻り値を使わない場合の書き方
+        b0Dmy = bStx_Sve() '戻り値を使わない場合の書き方
 
     End Sub
 
@@ -168,15 +168,13 @@ Public Class SystemTestForm
         If MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 120, True) = 1 Then
 
             q1FilNme = TextDataFilePath
-            ' Each file is deleted on its own, so FolderDeleted ends up holding only the last
-            ' result.
-            FolderDeleted = b_FilDel(q1FilNme, 0, "")
+            b0Dmy = b_FilDel(q1FilNme, 0, "")
 
             q1FilNme = q1FilStxPng
-            FolderDeleted = b_FilDel(q1FilNme, 0, "")
+            b0Dmy = b_FilDel(q1FilNme, 0, "")
 
             q1FilNme = q1FilStzPng
-            FolderDeleted = b_FilDel(q1FilNme, 0, "")
+            b0Dmy = b_FilDel(q1FilNme, 0, "")
 
             Me.Close()
 
@@ -458,7 +456,7 @@ Public Class SystemTestForm
             q0Msg = "ファイルエラーで「システムテスト」を実行できないため、終了します。" & vbCrLf & vbCrLf _
                      & "再度試しても うまくいかない場合は、弊社までお問い合わせください。"
             q0Ttl = "■ システムテスト不正 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 120, True)
 
             Me.Close()
 
@@ -517,13 +515,13 @@ ERR00:
 
             q0Msg = "保存しました。"
             q0Ttl = "■ 保存成功 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
 
         Else
 
             q0Msg = "保存できませんでした。"
             q0Ttl = "■ 保存失敗 ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
 
         End If
 

@@ -185,7 +185,7 @@ Module SystemTools
                 "" & vbCrLf & _
                 "安全のため、" & qAppNme & "を終了します。"
             q0Ttl = "■ システムエラー ■"
-            BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
         Else
             ' Major and minor form a decimal to compare against the inclusive bounds, e.g. 6 and 3
             ' give "6.3", which is 6.3.
@@ -246,13 +246,13 @@ Module SystemTools
                                                 "エラー内容(" & .Number.ToString & ")： " & .Description & vbCrLf & vbCrLf & _
                                                 "インターネット接続環境等をご確認ください。"
                                         q0Ttl = "■ ブラウザ起動エラー ■"
-                                        BrowserErrorReply = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+                                        n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
                                     End With 'Err()
                                 End Try 'Try
                             End If 'If nAns = 1 Then
                         End If 'If nAns = 1 Then
                     Case Else ' ralteNix m 問い合わせNG
-                        BrowserErrorReply = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                        n0Dmy = MessageBoxForm.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
                 End Select
             Else ' ralteNix m OK
                 ' True only on this path. Every error path returns False, even after the support

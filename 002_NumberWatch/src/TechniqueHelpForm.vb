@@ -64,7 +64,7 @@ Public Class TechniqueHelpForm
     Private Sub RequestButton_Click(sender As Object, e As EventArgs) Handles RequestButton.Click
 
         ' URL起動処理
-        AppFileHelpers.FolderDeleted = InputHelper.OpenWebsite(True, "https://www.vendor.example/qfrm/SslSmb.html", False)
+        AppFileHelpers.b0Dmy = InputHelper.OpenWebsite(True, "https://www.vendor.example/qfrm/SslSmb.html", False)
 
     End Sub
 
