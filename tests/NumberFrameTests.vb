@@ -10,7 +10,7 @@ Public Class NumberFrameTests
 
     Private ReadOnly qTmp As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "NumberFrameTests" & Guid.NewGuid.ToString("N"))).FullName
     Private ReadOnly oOld As Object() = {AppStartup.FrameCount, AppStartup.Window0FileName, AppStartup.ClipFirstNames, AppStartup.FileFirstNames,
-        SettingsFile.o1Set, FormLauncher.ProfileWindow, FormLauncher.PanelWindow01, FormLauncher.StxWindow, FormLauncher.PanelWindow00,
+        SettingsFile.o1Set, FormLauncher.NumberFrameWindow, FormLauncher.FrameWindow01, FormLauncher.StxWindow, FormLauncher.FrameWindow00,
         AppStartup.TextDataFilePath, AppStartup.q1FilStxPng, AppStartup.q1FilStzPng}
     Private ReadOnly oShown As New List(Of Form)
 
@@ -24,19 +24,19 @@ Public Class NumberFrameTests
         AppStartup.Window0FileName = Path.Combine(qTmp, "w0.png")
         AppStartup.Window0Changed = True
         OcrHelper.aOcr_Exe(AppFileHelpers.q_AppPth(True))
-        FormLauncher.ProfileWindow = New AuxSpreadHolder : FormLauncher.PanelWindow01 = New CircleOneFrame
-        FormLauncher.StxWindow = New SystemTestForm : FormLauncher.PanelWindow00 = New CircleZeroFrame
+        FormLauncher.NumberFrameWindow = New AuxSpreadHolder : FormLauncher.FrameWindow01 = New CircleOneFrame
+        FormLauncher.StxWindow = New SystemTestForm : FormLauncher.FrameWindow00 = New CircleZeroFrame
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oFrm As Form In oShown.Concat({FormLauncher.PanelWindow01, FormLauncher.ProfileWindow, FormLauncher.PanelWindow00, FormLauncher.StxWindow})
+        For Each oFrm As Form In oShown.Concat({FormLauncher.FrameWindow01, FormLauncher.NumberFrameWindow, FormLauncher.FrameWindow00, FormLauncher.StxWindow})
             oFrm.Dispose()
         Next
         AppStartup.FrameCount = CInt(oOld(0)) : AppStartup.Window0FileName = CStr(oOld(1))
         AppStartup.ClipFirstNames = CType(oOld(2), String()) : AppStartup.FileFirstNames = CType(oOld(3), String())
         SettingsFile.o1Set = CType(oOld(4), SettingsFile.SetStr)
-        FormLauncher.ProfileWindow = CType(oOld(5), AuxSpreadHolder) : FormLauncher.PanelWindow01 = CType(oOld(6), CircleOneFrame)
-        FormLauncher.StxWindow = CType(oOld(7), SystemTestForm) : FormLauncher.PanelWindow00 = CType(oOld(8), CircleZeroFrame)
+        FormLauncher.NumberFrameWindow = CType(oOld(5), AuxSpreadHolder) : FormLauncher.FrameWindow01 = CType(oOld(6), CircleOneFrame)
+        FormLauncher.StxWindow = CType(oOld(7), SystemTestForm) : FormLauncher.FrameWindow00 = CType(oOld(8), CircleZeroFrame)
         AppStartup.TextDataFilePath = CStr(oOld(9)) : AppStartup.q1FilStxPng = CStr(oOld(10)) : AppStartup.q1FilStzPng = CStr(oOld(11))
         Directory.Delete(qTmp, True)
     End Sub
@@ -59,7 +59,7 @@ Public Class NumberFrameTests
     ''' is shown, then MainForm's first ChangeView("aaf") pastes the profile into the grid.
     ''' </summary>
     Private Function OpenFrameView(ByVal oRct As Rectangle, Optional ByVal qUpb As String = "通常", Optional ByVal qUpk As String = "通常") As AuxSpreadHolder
-        Dim oAaf As AuxSpreadHolder = FormLauncher.ProfileWindow
+        Dim oAaf As AuxSpreadHolder = FormLauncher.NumberFrameWindow
         oAaf.StartPosition = FormStartPosition.Manual : oAaf.Location = Point.Empty
         ShowForm(oAaf)
         AppStartup.ClipFirstNames(1) = String.Join(vbCrLf, {"", "", "", oRct.Left, oRct.Top, oRct.Width, oRct.Height, qUpb, qUpk, "0", "", "False"})
@@ -90,7 +90,7 @@ Public Class NumberFrameTests
 
         Assert.Equal("8352", oAaf.LblNum1.Text)
         Assert.Equal(New Size(oRct.Width - 14, oRct.Height - 7), oAaf.PicImg1.Image.Size)
-        Assert.True(FormLauncher.PanelWindow01.Visible)
+        Assert.True(FormLauncher.FrameWindow01.Visible)
     End Sub
 
     <Fact>
@@ -119,7 +119,7 @@ Public Class NumberFrameTests
         Dim oAaf As AuxSpreadHolder = OpenFrameView(New Rectangle(100, 100, 80, 40))
         GridInput.ClickCell(oAaf.XssAaf1, AppStartup.z1AafRowDsp - 1, 0)
         DialogAnswer.Pump(300)
-        Dim oFra As Form = FormLauncher.PanelWindow01
+        Dim oFra As Form = FormLauncher.FrameWindow01
 
         DragFrame(oFra, 50, 25)
         Assert.Equal({"150", "125", "80", "40"}, GridRows(oAaf.XssAaf1, AppStartup.z1AafRowLft, AppStartup.z1AafRowHei))
@@ -145,7 +145,7 @@ Public Class NumberFrameTests
         ' reads it (row 8 「↓読取実行」) and closes.
         Dim oAns As New DialogAnswer("SystemTestForm", "BtnClo1",
             Sub()
-                Dim oStx As SystemTestForm = FormLauncher.StxWindow, oFra As Form = FormLauncher.PanelWindow00
+                Dim oStx As SystemTestForm = FormLauncher.StxWindow, oFra As Form = FormLauncher.FrameWindow00
                 DialogAnswer.Pump(300)
                 oGrd = GridRows(oStx.SpreadGrid, oStx.z2RowLft, oStx.z2RowSpe)
                 oFraRct = oFra.Bounds : bFraVis = oFra.Visible
@@ -164,7 +164,7 @@ Public Class NumberFrameTests
         Assert.True(bFraVis)
         Assert.Equal({oPic.X.ToString, oPic.Y.ToString}, oMov)
         Assert.Equal("4567", qNum)
-        Assert.False(FormLauncher.PanelWindow00.Visible)
+        Assert.False(FormLauncher.FrameWindow00.Visible)
     End Sub
 
     <Fact>
@@ -175,7 +175,7 @@ Public Class NumberFrameTests
         FormLauncher.RunCommand("stx1", 1, False)
         Assert.Equal(1, oAns.Seen)
         Assert.StartsWith("ファイルエラーで「システムテスト」を実行できない", AppFileHelpers.q0Msg)
-        Assert.False(FormLauncher.PanelWindow00.Visible)
+        Assert.False(FormLauncher.FrameWindow00.Visible)
     End Sub
 
 End Class

@@ -13,7 +13,7 @@ Public Class WatchRunTests
 
     Private Shared ReadOnly Property Sheet As FarPoint.Win.Spread.FpSpread
         Get
-            Return FormLauncher.AboutWindow.ReadingSheet
+            Return FormLauncher.NumericWatchWindow.ReadingSheet
         End Get
     End Property
 
@@ -30,7 +30,7 @@ Public Class WatchRunTests
     ''' <summary>The run's judgement of one reading (the form's own, private, so called by name).</summary>
     Private Shared Function Judge(ByVal qReading As String) As Boolean
         InputHelper.LoadConditionRules()
-        Return CBool(GetType(NumericWatchForm).GetMethod("bAax_ExeCnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(FormLauncher.AboutWindow, {1, qReading}))
+        Return CBool(GetType(NumericWatchForm).GetMethod("bAax_ExeCnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(FormLauncher.NumericWatchWindow, {1, qReading}))
     End Function
 
     Private Shared Function Judged(ByVal ParamArray qReadings() As String) As String
@@ -73,10 +73,10 @@ Public Class WatchRunTests
         Dim oTmr As New Timer With {.Interval = 100}
         Try
             PlaceMarkerOver(oBtn)
-            SpreadHelper.aXss_SetTxt(FormLauncher.ModeWindow.MouseSpread, 1, AppStartup.z1AamRowClk, "クリック")
-            SpreadHelper.aXss_SetChk(FormLauncher.ModeWindow.MouseSpread, 1, AppStartup.z1AamRowRtn, False)
+            SpreadHelper.aXss_SetTxt(FormLauncher.ClickMouseWindow.MouseSpread, 1, AppStartup.z1AamRowClk, "クリック")
+            SpreadHelper.aXss_SetChk(FormLauncher.ClickMouseWindow.MouseSpread, 1, AppStartup.z1AamRowRtn, False)
             ShowView(Function(m) m.NumberFrameButton)
-            Dim oAaf As FarPoint.Win.Spread.FpSpread = FormLauncher.ProfileWindow.XssAaf1
+            Dim oAaf As FarPoint.Win.Spread.FpSpread = FormLauncher.NumberFrameWindow.XssAaf1
             Dim oRct As Rectangle = oLbl.RectangleToScreen(oLbl.ClientRectangle)
             Dim nRows() As Integer = {oRct.X - 6 - 7, oRct.Y - 6, oRct.Width + 12 + 14, oRct.Height + 12 + 7}
             For nRow As Integer = AppStartup.z1AafRowLft To AppStartup.z1AafRowHei
@@ -88,12 +88,12 @@ Public Class WatchRunTests
             ShowView(Function(m) m.RunButton)
             If fTick IsNot Nothing Then AddHandler oTmr.Tick, Sub() fTick()
             oTmr.Start()
-            FormLauncher.AboutWindow.BtnExe1.PerformClick()
+            FormLauncher.NumericWatchWindow.BtnExe1.PerformClick()
             oTmr.Stop()
             DialogAnswer.Pump(300)
         Finally
             oTmr.Dispose()
-            SpreadHelper.aXss_SetChk(FormLauncher.ProfileWindow.XssAaf1, 1, AppStartup.z1AafRowExi, False)
+            SpreadHelper.aXss_SetChk(FormLauncher.NumberFrameWindow.XssAaf1, 1, AppStartup.z1AafRowExi, False)
             oFrm.Close() : oFrm.Dispose()
         End Try
     End Sub
@@ -124,7 +124,7 @@ Public Class WatchRunTests
         Assert.Matches("^\d\d:\d\d:\d\d 適合\(1\)\r\n数値読取終了", Row(AppStartup.z1AaxRowSta))
         Assert.Equal(1, nClicks)
         Assert.False(SpreadHelper.bXss_GetChk(Sheet, 1, AppStartup.z1AaxRowExe))
-        Assert.True(FormLauncher.AboutWindow.BtnExe1.Enabled)
+        Assert.True(FormLauncher.NumericWatchWindow.BtnExe1.Enabled)
     End Sub
 
     <Fact>
@@ -132,7 +132,7 @@ Public Class WatchRunTests
         SetConditions("0", "同値", "AND判定", "0", "－")
         ClearColumn()
         Dim oEnd As DateTime = DateTime.Now.AddMilliseconds(2000)
-        Run("0.00", Sub() If DateTime.Now > oEnd Then FormLauncher.AboutWindow.BtnStp1.PerformClick())
+        Run("0.00", Sub() If DateTime.Now > oEnd Then FormLauncher.NumericWatchWindow.BtnStp1.PerformClick())
         Assert.Equal("0.00", Row(AppStartup.z1AaxRowNum))
         Assert.Equal("", Row(AppStartup.ConditionFormRowCount))
         Assert.Equal(0, nClicks)
@@ -142,7 +142,7 @@ Public Class WatchRunTests
     Public Sub TheResumeTimerSetsTheFrameGoingAgain()
         SetConditions("20", "以上", "AND判定", "0", "－", "10秒後")
         ClearColumn()
-        Dim oTmr As Timer = FormLauncher.AboutWindow.ResumeTimer1
+        Dim oTmr As Timer = FormLauncher.NumericWatchWindow.ResumeTimer1
         Dim nTicks As Integer
         Run("25", Sub()
                       Select Case Row(AppStartup.ConditionFormRowCount)
@@ -150,12 +150,12 @@ Public Class WatchRunTests
                               ' Armed for 10 s, with the frame's run flag cleared; the test lets the time pass.
                               If oTmr.Interval = 10000 AndAlso Not SpreadHelper.bXss_GetChk(Sheet, 1, AppStartup.z1AaxRowExe) Then oTmr.Interval = 200
                           Case "2"
-                              FormLauncher.AboutWindow.BtnStp1.PerformClick()
+                              FormLauncher.NumericWatchWindow.BtnStp1.PerformClick()
                       End Select
                       ' A bound in ticks, not in time: no tick comes while a read runs, and the 200 ms
                       ' resume is due within a few 100 ms ticks however slow the machine.
                       nTicks += 1
-                      If nTicks = 100 Then FormLauncher.AboutWindow.BtnStp1.PerformClick()
+                      If nTicks = 100 Then FormLauncher.NumericWatchWindow.BtnStp1.PerformClick()
                   End Sub)
         oTmr.Enabled = False
         Assert.Equal("2", Row(AppStartup.ConditionFormRowCount))

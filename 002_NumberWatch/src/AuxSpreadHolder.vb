@@ -159,21 +159,21 @@ Public Class AuxSpreadHolder
         Dim sMst As String, oFrm As Form
         Select Case nCol
             Case 1
-                sMst = "①" : oFrm = PanelWindow01
+                sMst = "①" : oFrm = FrameWindow01
             Case 2
-                sMst = "②" : oFrm = PanelWindow02
+                sMst = "②" : oFrm = FrameWindow02
             Case 3
-                sMst = "③" : oFrm = PanelWindow03
+                sMst = "③" : oFrm = FrameWindow03
             Case 4
-                sMst = "④" : oFrm = PanelWindow04
+                sMst = "④" : oFrm = FrameWindow04
             Case 5
-                sMst = "⑤" : oFrm = PanelWindow05
+                sMst = "⑤" : oFrm = FrameWindow05
             Case 6
-                sMst = "⑥" : oFrm = PanelWindow06
+                sMst = "⑥" : oFrm = FrameWindow06
             Case 7
-                sMst = "⑦" : oFrm = PanelWindow07
+                sMst = "⑦" : oFrm = FrameWindow07
             Case 8
-                sMst = "⑧" : oFrm = PanelWindow08
+                sMst = "⑧" : oFrm = FrameWindow08
             Case Else
                 ' Any other column does nothing.
                 Exit Sub

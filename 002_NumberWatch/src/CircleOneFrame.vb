@@ -58,7 +58,7 @@ Public Class CircleOneFrame
     Me.BackColor = InputHelper.ReadRegionBackColor(SettingsFile.o1Set.nCboAf0Clr)
     Me.Opacity = InputHelper.ReadRegionOpacity(SettingsFile.o1Set.nCboAf0Opa)
     Me.TopMost = True
-    With FormLauncher.ProfileWindow
+    With FormLauncher.NumberFrameWindow
       ' The grid column is z2Knd, and rows 4 to 7 hold left, top, width and height.
       Me.Left = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 4)
       Me.Top = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 5)
@@ -70,7 +70,7 @@ Public Class CircleOneFrame
     ' A left or top below 1 is raised to 1, which moves the window before it is saved.
     If Me.Left < 1 Then Me.Left = 1
     If Me.Top < 1 Then Me.Top = 1
-    With FormLauncher.ProfileWindow
+    With FormLauncher.NumberFrameWindow
       SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 4, Me.Left.ToString)
       SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 5, Me.Top.ToString)
       SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 6, Me.Width.ToString)

@@ -192,28 +192,28 @@ Public Class ClickMouseForm
         Select Case nCol
             Case Is = 1
                 s4Num = "①"
-                o1Frm = ModePanelWindow01
+                o1Frm = MarkerWindow01
             Case Is = 2
                 s4Num = "②"
-                o1Frm = ModePanelWindow02
+                o1Frm = MarkerWindow02
             Case Is = 3
                 s4Num = "③"
-                o1Frm = ModePanelWindow03
+                o1Frm = MarkerWindow03
             Case Is = 4
                 s4Num = "④"
-                o1Frm = ModePanelWindow04
+                o1Frm = MarkerWindow04
             Case Is = 5
                 s4Num = "⑤"
-                o1Frm = ModePanelWindow05
+                o1Frm = MarkerWindow05
             Case Is = 6
                 s4Num = "⑥"
-                o1Frm = ModePanelWindow06
+                o1Frm = MarkerWindow06
             Case Is = 7
                 s4Num = "⑦"
-                o1Frm = ModePanelWindow07
+                o1Frm = MarkerWindow07
             Case Is = 8
                 s4Num = "⑧"
-                o1Frm = ModePanelWindow08
+                o1Frm = MarkerWindow08
             Case Else
                 Exit Sub
         End Select

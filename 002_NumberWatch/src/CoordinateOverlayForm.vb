@@ -57,7 +57,7 @@ Public Class CoordinateOverlayForm
         BackColor = InputHelper.ClickRegionBackColor(SettingsFile.o1Set.nCboAm0Clr)
         Opacity = InputHelper.ClickRegionOpacity(SettingsFile.o1Set.nCboAm0Opa)
         TopMost = True
-        With FormLauncher.ModeWindow
+        With FormLauncher.ClickMouseWindow
             ' Columns 4 and 5 of row z2Knd hold Left and Top; aMfx_SetCoo writes the same cells.
             Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 4)
             Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 5)
@@ -75,7 +75,7 @@ Public Class CoordinateOverlayForm
         If (Top < 1) Then
             Top = 1
         End If
-        With FormLauncher.ModeWindow
+        With FormLauncher.ClickMouseWindow
             SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 4, Left.ToString)
             SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 5, Top.ToString)
         End With

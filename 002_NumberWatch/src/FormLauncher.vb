@@ -11,30 +11,30 @@ Module FormLauncher
     ''' These module-level forms are created once when the module is first used, so every call below
     ''' reuses the same instances and whatever state they hold.
     ''' </summary>
-    Public ProfileWindow As New AuxSpreadHolder()
-    Public ModeWindow As New ClickMouseForm()
+    Public NumberFrameWindow As New AuxSpreadHolder()
+    Public ClickMouseWindow As New ClickMouseForm()
 
-    Public AboutWindow As New NumericWatchForm()
+    Public NumericWatchWindow As New NumericWatchForm()
     Public StxWindow As New SystemTestForm() ' 入出力フォーム
 
-    Public PanelWindow00 As New CircleZeroFrame()
-    Public PanelWindow01 As New CircleOneFrame()
-    Public PanelWindow02 As New CircleTwoFrame()
-    Public PanelWindow03 As New CircleThreeFrame()
-    Public PanelWindow04 As New CircleFourFrame()
-    Public PanelWindow05 As New BadgeForm5()
-    Public PanelWindow06 As New BadgeForm6()
-    Public PanelWindow07 As New BadgeForm7()
-    Public PanelWindow08 As New BadgeForm8()
+    Public FrameWindow00 As New CircleZeroFrame()
+    Public FrameWindow01 As New CircleOneFrame()
+    Public FrameWindow02 As New CircleTwoFrame()
+    Public FrameWindow03 As New CircleThreeFrame()
+    Public FrameWindow04 As New CircleFourFrame()
+    Public FrameWindow05 As New BadgeForm5()
+    Public FrameWindow06 As New BadgeForm6()
+    Public FrameWindow07 As New BadgeForm7()
+    Public FrameWindow08 As New BadgeForm8()
 
-    Public ModePanelWindow01 As New MarkerForm1()
-    Public ModePanelWindow02 As New MarkerForm2()
-    Public ModePanelWindow03 As New MarkerForm3()
-    Public ModePanelWindow04 As New MarkerForm4()
-    Public ModePanelWindow05 As New MarkerForm5()
-    Public ModePanelWindow06 As New MarkerForm6()
-    Public ModePanelWindow07 As New MarkerForm7()
-    Public ModePanelWindow08 As New CoordinateOverlayForm()
+    Public MarkerWindow01 As New MarkerForm1()
+    Public MarkerWindow02 As New MarkerForm2()
+    Public MarkerWindow03 As New MarkerForm3()
+    Public MarkerWindow04 As New MarkerForm4()
+    Public MarkerWindow05 As New MarkerForm5()
+    Public MarkerWindow06 As New MarkerForm6()
+    Public MarkerWindow07 As New MarkerForm7()
+    Public MarkerWindow08 As New CoordinateOverlayForm()
 
     ''' <summary>
     ''' The match on qKnd is case-sensitive, so "Stx1" or "AAA1" does nothing, and an unknown key is
@@ -109,11 +109,11 @@ Module FormLauncher
             .ShowDialog()
        End With
 
-        ' After these four calls AboutWindow, ModeWindow, ProfileWindow and MainWindow cannot be
+        ' After these four calls NumericWatchWindow, ClickMouseWindow, NumberFrameWindow and MainWindow cannot be
         ' shown again, so "aaa1" works once per run.
-        Call AboutWindow.Dispose()
-        Call ModeWindow.Dispose()
-        Call ProfileWindow.Dispose()
+        Call NumericWatchWindow.Dispose()
+        Call ClickMouseWindow.Dispose()
+        Call NumberFrameWindow.Dispose()
         Call MainWindow.Dispose()
     End Sub
 
@@ -131,65 +131,65 @@ Module FormLauncher
                 If bShow = _Show Then
                     ' Hide keeps the instance alive, so a later Show brings back the same panel.
                     ' These panels are never disposed here.
-                    Call PanelWindow00.Show()
+                    Call FrameWindow00.Show()
                 Else
-                    Call PanelWindow00.Hide()
+                    Call FrameWindow00.Hide()
                 End If
 
             Case 1
                 If bShow = _Show Then
-                    Call PanelWindow01.Show()
+                    Call FrameWindow01.Show()
                 Else
-                    Call PanelWindow01.Hide()
+                    Call FrameWindow01.Hide()
                 End If
 
             Case 2
                 If bShow = _Show Then
-                    Call PanelWindow02.Show()
+                    Call FrameWindow02.Show()
                 Else
-                    Call PanelWindow02.Hide()
+                    Call FrameWindow02.Hide()
                 End If
 
             Case 3
                 If bShow = _Show Then
-                    Call PanelWindow03.Show()
+                    Call FrameWindow03.Show()
                 Else
-                    Call PanelWindow03.Hide()
+                    Call FrameWindow03.Hide()
                 End If
 
             Case 4
                 If bShow = _Show Then
-                    Call PanelWindow04.Show()
+                    Call FrameWindow04.Show()
                 Else
-                    Call PanelWindow04.Hide()
+                    Call FrameWindow04.Hide()
                 End If
 
             Case 5
                 If bShow = _Show Then
-                    Call PanelWindow05.Show()
+                    Call FrameWindow05.Show()
                 Else
-                    Call PanelWindow05.Hide()
+                    Call FrameWindow05.Hide()
                 End If
 
             Case 6
                 If bShow = _Show Then
-                    Call PanelWindow06.Show()
+                    Call FrameWindow06.Show()
                 Else
-                    Call PanelWindow06.Hide()
+                    Call FrameWindow06.Hide()
                 End If
 
             Case 7
                 If bShow = _Show Then
-                    Call PanelWindow07.Show()
+                    Call FrameWindow07.Show()
                 Else
-                    Call PanelWindow07.Hide()
+                    Call FrameWindow07.Hide()
                 End If
 
             Case 8
                 If bShow = _Show Then
-                    Call PanelWindow08.Show()
+                    Call FrameWindow08.Show()
                 Else
-                    Call PanelWindow08.Hide()
+                    Call FrameWindow08.Hide()
                 End If
 
         End Select
@@ -207,58 +207,58 @@ Module FormLauncher
         Select Case nKnd
             Case 1
                 If bShow = _Show Then
-                    Call ModePanelWindow01.Show()
+                    Call MarkerWindow01.Show()
                 Else
-                    Call ModePanelWindow01.Hide()
+                    Call MarkerWindow01.Hide()
                 End If
 
             Case 2
                 If bShow = _Show Then
-                    Call ModePanelWindow02.Show()
+                    Call MarkerWindow02.Show()
                 Else
-                    Call ModePanelWindow02.Hide()
+                    Call MarkerWindow02.Hide()
                 End If
 
             Case 3
                 If bShow = _Show Then
-                    Call ModePanelWindow03.Show()
+                    Call MarkerWindow03.Show()
                 Else
-                    Call ModePanelWindow03.Hide()
+                    Call MarkerWindow03.Hide()
                 End If
 
             Case 4
                 If bShow = _Show Then
-                    Call ModePanelWindow04.Show()
+                    Call MarkerWindow04.Show()
                 Else
-                    Call ModePanelWindow04.Hide()
+                    Call MarkerWindow04.Hide()
                 End If
 
             Case 5
                 If bShow = _Show Then
-                    Call ModePanelWindow05.Show()
+                    Call MarkerWindow05.Show()
                 Else
-                    Call ModePanelWindow05.Hide()
+                    Call MarkerWindow05.Hide()
                 End If
 
             Case 6
                 If bShow = _Show Then
-                    Call ModePanelWindow06.Show()
+                    Call MarkerWindow06.Show()
                 Else
-                    Call ModePanelWindow06.Hide()
+                    Call MarkerWindow06.Hide()
                 End If
 
             Case 7
                 If bShow = _Show Then
-                    Call ModePanelWindow07.Show()
+                    Call MarkerWindow07.Show()
                 Else
-                    Call ModePanelWindow07.Hide()
+                    Call MarkerWindow07.Hide()
                 End If
 
             Case 8
                 If bShow = _Show Then
-                    Call ModePanelWindow08.Show()
+                    Call MarkerWindow08.Show()
                 Else
-                    Call ModePanelWindow08.Hide()
+                    Call MarkerWindow08.Hide()
                 End If
         End Select
 

@@ -148,7 +148,7 @@ Module InputHelper
     ReDim ReadRegions(FrameCount + 1)
 
     Dim nR As Integer
-    Dim oFrm As NumberWatch.AuxSpreadHolder : oFrm = FormLauncher.ProfileWindow
+    Dim oFrm As NumberWatch.AuxSpreadHolder : oFrm = FormLauncher.NumberFrameWindow
     For nR = 1 To FrameCount
       ReadRegions(nR).Exists = NumberWatch.SpreadHelper.bXss_GetChk(oFrm.XssAaf1, nR, z1AafRowExi)
       If ReadRegions(nR).Exists = True Then
@@ -182,7 +182,7 @@ Module InputHelper
     ReDim ClickRegions(FrameCount + 1)
 
     Dim nR As Integer
-    Dim oFrm As NumberWatch.ClickMouseForm : oFrm = FormLauncher.ModeWindow
+    Dim oFrm As NumberWatch.ClickMouseForm : oFrm = FormLauncher.ClickMouseWindow
     For nR = 1 To FrameCount
       ClickRegions(nR).Exists = NumberWatch.SpreadHelper.bXss_GetChk(oFrm.MouseSpread, nR, z1AamRowExi)
       If ClickRegions(nR).Exists = True Then
@@ -204,7 +204,7 @@ Module InputHelper
     ReDim ConditionRules(FrameCount + 1)
 
     Dim nR As Integer
-    Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.AboutWindow
+    Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.NumericWatchWindow
     ' Unlike the other two loaders, this reads every row without checking for an existing flag.
     For nR = 1 To FrameCount
       ConditionRules(nR).jCnd1Num = NumberWatch.SpreadHelper.jXss_GetNum(oFrm.ReadingSheet, nR, z1AaxRowCnd1Num)
@@ -752,7 +752,7 @@ Module InputHelper
     ' Kind 5 saves all three tables. Kinds 1, 2 and 3 each save one, and any other value saves
     ' nothing.
     If nKnd = 1 OrElse nKnd = 5 Then
-      Dim oFrm As NumberWatch.AuxSpreadHolder : oFrm = FormLauncher.ProfileWindow
+      Dim oFrm As NumberWatch.AuxSpreadHolder : oFrm = FormLauncher.NumberFrameWindow
       For nR = 1 To FrameCount
         ClipFirstNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.XssAaf1, nR, 1, nR, z1AafRowExi, False)
       Next
@@ -761,7 +761,7 @@ Module InputHelper
     End If
 
     If nKnd = 2 OrElse nKnd = 5 Then
-      Dim oFrm As NumberWatch.ClickMouseForm : oFrm = FormLauncher.ModeWindow
+      Dim oFrm As NumberWatch.ClickMouseForm : oFrm = FormLauncher.ClickMouseWindow
       For nR = 1 To FrameCount
         ClipMiddleNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.MouseSpread, nR, 1, nR, z1AamRowExi, False)
       Next
@@ -771,7 +771,7 @@ Module InputHelper
 
 
     If nKnd = 3 OrElse nKnd = 5 Then
-      Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.AboutWindow
+      Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.NumericWatchWindow
       For nR = 1 To FrameCount
         ClipLastNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, ConditionFormRowContinue, False)
       Next

@@ -36,9 +36,9 @@ Public Class MainForm
         ' All three are made visible first because ChangeView only resets another view's button
         ' and label colour when that window is visible. This way the first ChangeView leaves every
         ' button in a known state.
-        ProfileWindow.Visible = True
-        ModeWindow.Visible = True
-        AboutWindow.Visible = True
+        NumberFrameWindow.Visible = True
+        ClickMouseWindow.Visible = True
+        NumericWatchWindow.Visible = True
 
         ChangeView("aaf")
 
@@ -147,18 +147,18 @@ Public Class MainForm
 
                 Me.Text = "『数値見張り番』  「数値枠」"
 
-                If ModeWindow.Visible Then
-                    ModeWindow.Visible = False
+                If ClickMouseWindow.Visible Then
+                    ClickMouseWindow.Visible = False
                     MouseModeButton.Enabled = True
                     MouseModeLabel.BackColor = c1
                 End If
-                If AboutWindow.Visible Then
-                    AboutWindow.Visible = False
+                If NumericWatchWindow.Visible Then
+                    NumericWatchWindow.Visible = False
                     RunButton.Enabled = True
                     RunLabel.BackColor = c1
                 End If
 
-                ProfileWindow.Visible = True
+                NumberFrameWindow.Visible = True
 
                 NumberFrameButton.Enabled = False
                 NumberFrameLabel.BackColor = c2
@@ -168,18 +168,18 @@ Public Class MainForm
 
                 Me.Text = "『数値見張り番』  「クリックマウス」"
 
-                If ProfileWindow.Visible Then
-                    ProfileWindow.Visible = False
+                If NumberFrameWindow.Visible Then
+                    NumberFrameWindow.Visible = False
                     NumberFrameButton.Enabled = True
                     NumberFrameLabel.BackColor = c1
                 End If
-                If AboutWindow.Visible Then
-                    AboutWindow.Visible = False
+                If NumericWatchWindow.Visible Then
+                    NumericWatchWindow.Visible = False
                     RunButton.Enabled = True
                     RunLabel.BackColor = c1
                 End If
 
-                ModeWindow.Visible = True
+                ClickMouseWindow.Visible = True
 
                 MouseModeButton.Enabled = False
                 MouseModeLabel.BackColor = c2
@@ -189,18 +189,18 @@ Public Class MainForm
 
                 Me.Text = "『数値見張り番』  「見張り実行」"
 
-                If ProfileWindow.Visible Then
-                    ProfileWindow.Visible = False
+                If NumberFrameWindow.Visible Then
+                    NumberFrameWindow.Visible = False
                     NumberFrameButton.Enabled = True
                     NumberFrameLabel.BackColor = c1
                 End If
-                If ModeWindow.Visible Then
-                    ModeWindow.Visible = False
+                If ClickMouseWindow.Visible Then
+                    ClickMouseWindow.Visible = False
                     MouseModeButton.Enabled = True
                     MouseModeLabel.BackColor = c1
                 End If
 
-                AboutWindow.Visible = True
+                NumericWatchWindow.Visible = True
 
                 RunButton.Enabled = False
                 RunLabel.BackColor = c2
@@ -214,21 +214,21 @@ Public Class MainForm
 
             ' aXss_SetClpへの設定（クリップボードの複製するためのフレームの情報）
 
-            With ProfileWindow
+            With NumberFrameWindow
                 Dim j = .XssAaf1.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
                     Call aXss_SetClp(.XssAaf1, i, 1, i, j, ClipFirstNames(i), False, True)
                 Next i
             End With
 
-            With ModeWindow
+            With ClickMouseWindow
                 Dim j = .MouseSpread.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
                     Call aXss_SetClp(.MouseSpread, i, 1, i, j, ClipMiddleNames(i), False, True)
                 Next i
             End With
 
-            With AboutWindow
+            With NumericWatchWindow
                 Dim j = .ReadingSheet.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
                     Call aXss_SetClp(.ReadingSheet, i, 1, i, j, ClipLastNames(i), False, True)
@@ -244,7 +244,7 @@ Public Class MainForm
             ' On the number frame view, only checked frames get "af01" with True. Unchecked frames
             ' get no call at all here. Every other view sends False for all frames.
             Case "aaf"
-                With ProfileWindow
+                With NumberFrameWindow
                     Dim j = .XssAaf1.ActiveSheet.RowCount
                     For i = 1 To FrameCount
                         If bXss_GetChk(.XssAaf1, i, j) Then RunCommand("af01", i, True)
@@ -261,7 +261,7 @@ Public Class MainForm
         Select Case qKnd
 
             Case "aam"
-                With ModeWindow
+                With ClickMouseWindow
                     Dim j = .MouseSpread.ActiveSheet.RowCount
                     For i = 1 To FrameCount
                         If bXss_GetChk(.MouseSpread, i, j) Then RunCommand("am01", i, True)
@@ -279,19 +279,19 @@ Public Class MainForm
 
     Private Sub AttachChildForms()
 
-        With ProfileWindow
+        With NumberFrameWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
         End With
 
-        With ModeWindow
+        With ClickMouseWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
         End With
 
-        With AboutWindow
+        With NumericWatchWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
@@ -303,8 +303,8 @@ Public Class MainForm
     ''' The help key of the view on show, as ShowHelpFor takes it: "aaf1", "aam1" or "aax1".
     ''' </summary>
     Friend Function qAaa_HlpKnd() As String
-        If ProfileWindow.Visible Then Return "aaf1"
-        If ModeWindow.Visible Then Return "aam1"
+        If NumberFrameWindow.Visible Then Return "aaf1"
+        If ClickMouseWindow.Visible Then Return "aam1"
         Return "aax1"
     End Function
 

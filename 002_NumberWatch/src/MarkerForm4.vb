@@ -43,7 +43,7 @@ Public Class MarkerForm4
 
         Me.TopMost = True
 
-        With FormLauncher.ModeWindow
+        With FormLauncher.ClickMouseWindow
             Me.Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 4)
             Me.Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 5)
         End With
@@ -60,7 +60,7 @@ Public Class MarkerForm4
             Me.Top = 1
         End If
 
-        With FormLauncher.ModeWindow
+        With FormLauncher.ClickMouseWindow
             SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 4, Me.Left.ToString)
             SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 5, Me.Top.ToString)
         End With

@@ -164,7 +164,7 @@ Public Class NumericWatchForm
         Dim nFraEndA(AppStartup.FrameCount + 1) As Integer  'フラグ（読取チェック）
 
         For nF0 = 1 To AppStartup.FrameCount
-            If SpreadHelper.bXss_GetChk(FormLauncher.ProfileWindow.XssAaf1, nF0, AppStartup.z1AafRowExi) Then
+            If SpreadHelper.bXss_GetChk(FormLauncher.NumberFrameWindow.XssAaf1, nF0, AppStartup.z1AafRowExi) Then
                 '標準設定から
                 SpreadHelper.aXss_SetChk(ReadingSheet, nF0, AppStartup.z1AaxRowExe, True)
             Else
@@ -312,7 +312,8 @@ Loop1E: ''処理終了（メイン終了）
     Private Sub aAax_ExeBtn(ByVal bExe As Boolean)
         With Me
             Select Case bExe
-                ' The profile, mode and help buttons and the whole sheet are locked while reading.
+                ' The main window's view, number, settings and help buttons and the whole sheet are
+                ' locked while reading.
                 ' The rules loaded at the start of the run then stay in step with the sheet.
                 Case True
                     BtnExe1.Enabled = False

@@ -403,10 +403,10 @@ Public Class SystemTestForm
         ' This restores the settings loaded at Shown, not a fresh read of the file.
         aXss_SetClp(SpreadGrid, 1, z2RowLft, 1, z2RowSpe, q2Clp, False, True)
 
-        ' Window0Reset stays True only while PanelWindow00 takes the grid's position and size.
+        ' Window0Reset stays True only while FrameWindow00 takes the grid's position and size.
         Window0Reset = True
 
-        With PanelWindow00
+        With FrameWindow00
 
             .Left = nXss_GetNum(SpreadGrid, 1, z2RowLft)
             .Top = nXss_GetNum(SpreadGrid, 1, z2RowTop)
