@@ -9,7 +9,7 @@ Public Class NumberFrameTests
     Implements IDisposable
 
     Private ReadOnly qTmp As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "NumberFrameTests" & Guid.NewGuid.ToString("N"))).FullName
-    Private ReadOnly oOld As Object() = {AppStartup.FrameCount, AppStartup.Window0FileName, AppStartup.ClipFirstNames, AppStartup.FileFirstNames,
+    Private ReadOnly oOld As Object() = {AppStartup.FrameCount, AppStartup.Window0FileName, AppStartup.ReadClipboards, AppStartup.ReadFileNames,
         SettingsFile.o1Set, FormLauncher.NumberFrameWindow, FormLauncher.FrameWindow01, FormLauncher.StxWindow, FormLauncher.FrameWindow00,
         AppStartup.TextDataFilePath, AppStartup.q1FilStxPng, AppStartup.q1FilStzPng}
     Private ReadOnly oShown As New List(Of Form)
@@ -19,8 +19,8 @@ Public Class NumberFrameTests
         ' file, the OCR engine; and FormLauncher's windows as new at a program start.
         AppStartup.FrameCount = 1
         SettingsFile.o1Set.nCboAf0Opa = 5 : SettingsFile.o1Set.nCboAf0Clr = 6
-        AppStartup.ClipFirstNames = New String(9) {} : AppStartup.FileFirstNames = New String(9) {}
-        AppStartup.FileFirstNames(1) = Path.Combine(qTmp, "smb1xf01.lcl")
+        AppStartup.ReadClipboards = New String(9) {} : AppStartup.ReadFileNames = New String(9) {}
+        AppStartup.ReadFileNames(1) = Path.Combine(qTmp, "smb1xf01.lcl")
         AppStartup.Window0FileName = Path.Combine(qTmp, "w0.png")
         AppStartup.Window0Changed = True
         OcrHelper.aOcr_Exe(AppFileHelpers.q_AppPth(True))
@@ -33,7 +33,7 @@ Public Class NumberFrameTests
             oFrm.Dispose()
         Next
         AppStartup.FrameCount = CInt(oOld(0)) : AppStartup.Window0FileName = CStr(oOld(1))
-        AppStartup.ClipFirstNames = CType(oOld(2), String()) : AppStartup.FileFirstNames = CType(oOld(3), String())
+        AppStartup.ReadClipboards = CType(oOld(2), String()) : AppStartup.ReadFileNames = CType(oOld(3), String())
         SettingsFile.o1Set = CType(oOld(4), SettingsFile.SetStr)
         FormLauncher.NumberFrameWindow = CType(oOld(5), AuxSpreadHolder) : FormLauncher.FrameWindow01 = CType(oOld(6), CircleOneFrame)
         FormLauncher.StxWindow = CType(oOld(7), SystemTestForm) : FormLauncher.FrameWindow00 = CType(oOld(8), CircleZeroFrame)
@@ -62,8 +62,8 @@ Public Class NumberFrameTests
         Dim oAaf As AuxSpreadHolder = FormLauncher.NumberFrameWindow
         oAaf.StartPosition = FormStartPosition.Manual : oAaf.Location = Point.Empty
         ShowForm(oAaf)
-        AppStartup.ClipFirstNames(1) = String.Join(vbCrLf, {"", "", "", oRct.Left, oRct.Top, oRct.Width, oRct.Height, qUpb, qUpk, "0", "", "False"})
-        SpreadHelper.aXss_SetClp(oAaf.XssAaf1, 1, 1, 1, oAaf.XssAaf1.ActiveSheet.RowCount, AppStartup.ClipFirstNames(1), False, True)
+        AppStartup.ReadClipboards(1) = String.Join(vbCrLf, {"", "", "", oRct.Left, oRct.Top, oRct.Width, oRct.Height, qUpb, qUpk, "0", "", "False"})
+        SpreadHelper.aXss_SetClp(oAaf.XssAaf1, 1, 1, 1, oAaf.XssAaf1.ActiveSheet.RowCount, AppStartup.ReadClipboards(1), False, True)
         Return oAaf
     End Function
 

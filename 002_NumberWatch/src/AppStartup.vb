@@ -34,11 +34,11 @@ Module AppStartup
     ' データファイル接頭語
     Public Const FileHeader As String = "smb1x"
     ' クリップボードファイル接頭語
-    Public Const FileHeaderFirst As String = "smb1xf"
+    Public Const ReadFileHeader As String = "smb1xf"
     ' 数値ファイル接頭語
-    Public Const FileHeaderMiddle As String = "smb1xm"
+    Public Const ClickFileHeader As String = "smb1xm"
     ' メモファイル接頭語
-    Public Const FileHeaderLast As String = "smb1xx"
+    Public Const ConditionFileHeader As String = "smb1xx"
     ' ヘルプファイル
     Public Const HelpFileName As String = "smb1.chm"
     ' ライセンスファイル
@@ -113,13 +113,13 @@ Module AppStartup
     Public Const CreatePassword As String = "<SMTP_PASSWORD>"
     ' 
     ' クリップボードシート
-    Public ClipFirstNames() As String
-    Public ClipMiddleNames() As String
-    Public ClipLastNames() As String
+    Public ReadClipboards() As String
+    Public ClickClipboards() As String
+    Public ConditionClipboards() As String
     ' ファイルシート
-    Public FileFirstNames() As String
-    Public FileMiddleNames() As String
-    Public FileLastNames() As String
+    Public ReadFileNames() As String
+    Public ClickFileNames() As String
+    Public ConditionFileNames() As String
     ' Ａａｆセル行番号
     ' 表示チェック
     Public z1AafRowDsp As Integer = 1
@@ -425,12 +425,12 @@ AppExit:
 
         '
         ' ダイアログシート設定
-        ReDim ClipFirstNames(9)
-        ReDim ClipMiddleNames(9)
-        ReDim ClipLastNames(9)
-        ReDim FileFirstNames(9)
-        ReDim FileMiddleNames(9)
-        ReDim FileLastNames(9)
+        ReDim ReadClipboards(9)
+        ReDim ClickClipboards(9)
+        ReDim ConditionClipboards(9)
+        ReDim ReadFileNames(9)
+        ReDim ClickFileNames(9)
+        ReDim ConditionFileNames(9)
         '
         ' 文字コード取得ファイル及びパス
         TextDataFilePath = AppFileHelpers.q_AppPth(True) & TextDataFileName
@@ -524,13 +524,13 @@ AppExit:
             '
             For w = 1 To MaxFrameCount
                 ' ダイアログシート設定
-                ClipFirstNames(w) = InputHelper.DefaultReadClipboard()
-                ClipMiddleNames(w) = InputHelper.DefaultClickClipboard()
-                ClipLastNames(w) = InputHelper.DefaultConditionClipboard()
+                ReadClipboards(w) = InputHelper.DefaultReadClipboard()
+                ClickClipboards(w) = InputHelper.DefaultClickClipboard()
+                ConditionClipboards(w) = InputHelper.DefaultConditionClipboard()
                 Dim zFrm As String = AppFileHelpers.q_StrRit((w + 100).ToString, 2, 0)
-                FileFirstNames(w) = .qFolDatE & FileHeaderFirst & zFrm & LocalFileExtension
-                FileMiddleNames(w) = .qFolDatE & FileHeaderMiddle & zFrm & LocalFileExtension
-                FileLastNames(w) = .qFolDatE & FileHeaderLast & zFrm & LocalFileExtension
+                ReadFileNames(w) = .qFolDatE & ReadFileHeader & zFrm & LocalFileExtension
+                ClickFileNames(w) = .qFolDatE & ClickFileHeader & zFrm & LocalFileExtension
+                ConditionFileNames(w) = .qFolDatE & ConditionFileHeader & zFrm & LocalFileExtension
             Next
             ' 設定（自動初期化無しで２０２４年２月１０日に確定、つまり、一括置き換えした）
             With SettingsFile.o1Set

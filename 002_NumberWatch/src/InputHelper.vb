@@ -754,7 +754,7 @@ Module InputHelper
     If nKnd = 1 OrElse nKnd = 5 Then
       Dim oFrm As NumberWatch.AuxSpreadHolder : oFrm = FormLauncher.NumberFrameWindow
       For nR = 1 To FrameCount
-        ClipFirstNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.XssAaf1, nR, 1, nR, z1AafRowExi, False)
+        ReadClipboards(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.XssAaf1, nR, 1, nR, z1AafRowExi, False)
       Next
       oFrm = Nothing
       b0Dmy = NumberWatch.SettingsFile.SaveSettings("aaf")
@@ -763,7 +763,7 @@ Module InputHelper
     If nKnd = 2 OrElse nKnd = 5 Then
       Dim oFrm As NumberWatch.ClickMouseForm : oFrm = FormLauncher.ClickMouseWindow
       For nR = 1 To FrameCount
-        ClipMiddleNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.MouseSpread, nR, 1, nR, z1AamRowExi, False)
+        ClickClipboards(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.MouseSpread, nR, 1, nR, z1AamRowExi, False)
       Next
       oFrm = Nothing
       b0Dmy = NumberWatch.SettingsFile.SaveSettings("aam")
@@ -773,7 +773,7 @@ Module InputHelper
     If nKnd = 3 OrElse nKnd = 5 Then
       Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.NumericWatchWindow
       For nR = 1 To FrameCount
-        ClipLastNames(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, ConditionFormRowContinue, False)
+        ConditionClipboards(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, ConditionFormRowContinue, False)
       Next
       oFrm = Nothing
       b0Dmy = NumberWatch.SettingsFile.SaveSettings("aax")

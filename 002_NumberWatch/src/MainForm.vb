@@ -217,21 +217,21 @@ Public Class MainForm
             With NumberFrameWindow
                 Dim j = .XssAaf1.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
-                    Call aXss_SetClp(.XssAaf1, i, 1, i, j, ClipFirstNames(i), False, True)
+                    Call aXss_SetClp(.XssAaf1, i, 1, i, j, ReadClipboards(i), False, True)
                 Next i
             End With
 
             With ClickMouseWindow
                 Dim j = .MouseSpread.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
-                    Call aXss_SetClp(.MouseSpread, i, 1, i, j, ClipMiddleNames(i), False, True)
+                    Call aXss_SetClp(.MouseSpread, i, 1, i, j, ClickClipboards(i), False, True)
                 Next i
             End With
 
             With NumericWatchWindow
                 Dim j = .ReadingSheet.ActiveSheet.RowCount
                 For i = 1 To FrameCount 'フレーム数め
-                    Call aXss_SetClp(.ReadingSheet, i, 1, i, j, ClipLastNames(i), False, True)
+                    Call aXss_SetClp(.ReadingSheet, i, 1, i, j, ConditionClipboards(i), False, True)
                 Next i
             End With
 

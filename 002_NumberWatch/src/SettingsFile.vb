@@ -74,15 +74,15 @@ Module SettingsFile
         ' A slot whose file does not exist keeps its current clip text.
         For nIdx As Integer = 1 To 8
             Dim qDat As String = ""
-            If AppFileHelpers.b_Dir1(AppStartup.FileFirstNames(nIdx), bExist, nRetErr, qRetErr) Then
-                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr) Then
+            If AppFileHelpers.b_Dir1(AppStartup.ReadFileNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ReadFileNames(nIdx), qDat, nRetErr, qRetErr) Then
                     qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
                     ' A decode failure ends the load at this slot; clips for earlier slots have
                     ' already been replaced.
                     If bErr Then
                         Return False
                     End If
-                    AppStartup.ClipFirstNames(nIdx) = qDat
+                    AppStartup.ReadClipboards(nIdx) = qDat
                 End If
             End If
         Next
@@ -99,13 +99,13 @@ Module SettingsFile
         Dim bRet As Boolean
         For nIdx As Integer = 1 To 8
             Dim qDat As String = ""
-            If AppFileHelpers.b_Dir1(AppStartup.FileMiddleNames(nIdx), bExist, nRetErr, qRetErr) Then
-                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr) Then
+            If AppFileHelpers.b_Dir1(AppStartup.ClickFileNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ClickFileNames(nIdx), qDat, nRetErr, qRetErr) Then
                     qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
                     If bErr Then
                         Return False
                     End If
-                    AppStartup.ClipMiddleNames(nIdx) = qDat
+                    AppStartup.ClickClipboards(nIdx) = qDat
                 End If
             End If
         Next
@@ -121,13 +121,13 @@ Module SettingsFile
         Dim bRet As Boolean
         For nIdx As Integer = 1 To 8
             Dim qDat As String = ""
-            If AppFileHelpers.b_Dir1(AppStartup.FileLastNames(nIdx), bExist, nRetErr, qRetErr) Then
-                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr) Then
+            If AppFileHelpers.b_Dir1(AppStartup.ConditionFileNames(nIdx), bExist, nRetErr, qRetErr) Then
+                If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ConditionFileNames(nIdx), qDat, nRetErr, qRetErr) Then
                     qDat = AppFileHelpers.q_PwdDec(2, qDat, bErr)
                     If bErr Then
                         Return False
                     End If
-                    AppStartup.ClipLastNames(nIdx) = qDat
+                    AppStartup.ConditionClipboards(nIdx) = qDat
                 End If
             End If
         Next
@@ -197,11 +197,11 @@ Module SettingsFile
         ' The loop keeps going after a failed write, so the outcome depends on nRetErr after the
         ' last slot.
         For nIdx As Integer = 1 To AppStartup.FrameCount
-            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipFirstNames(nIdx), bErr)
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ReadClipboards(nIdx), bErr)
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileFirstNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.ReadFileNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True
@@ -214,11 +214,11 @@ Module SettingsFile
         Dim bRet As Boolean
         Dim qDat As String
         For nIdx As Integer = 1 To AppStartup.FrameCount
-            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipMiddleNames(nIdx), bErr)
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClickClipboards(nIdx), bErr)
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileMiddleNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.ClickFileNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True
@@ -231,11 +231,11 @@ Module SettingsFile
         Dim bRet As Boolean
         Dim qDat As String
         For nIdx As Integer = 1 To AppStartup.FrameCount
-            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ClipLastNames(nIdx), bErr)
+            qDat = AppFileHelpers.q_PwdEnc(2, AppStartup.ConditionClipboards(nIdx), bErr)
             If bErr Then
                 Return False
             End If
-            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.FileLastNames(nIdx), qDat, nRetErr, qRetErr)
+            AppFileHelpers.b0Dmy = AppFileHelpers.WriteFileText(AppStartup.ConditionFileNames(nIdx), qDat, nRetErr, qRetErr)
         Next
         If nRetErr = 0 Then
             bRet = True
