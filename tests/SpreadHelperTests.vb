@@ -23,11 +23,11 @@ Public Class SpreadHelperTests
     Private Shared Sub FormatReadingSheet(ByVal o As FpSpread, ByVal nFrames As Integer)
         o.ActiveSheet.ColumnCount = nFrames
         SpreadHelper.aXss_FmtNum(o, -1, AppStartup.z1AaxRowCnd1Num, True, True, True, True, 4, False, 0, 0, True)
-        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.ConditionFormRowCombo1, True)
-        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.ConditionFormRowCombo0, True)
+        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.z1AaxRowCnd1Cbo, True)
+        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.z1AaxRowCndCbo, True)
         SpreadHelper.aXss_FmtNum(o, -1, AppStartup.z1AaxRowCnd2Num, True, True, True, True, 4, False, 0, 0, True)
-        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.ConditionFormRowCombo2, True)
-        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.ConditionFormRowContinue, True)
+        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.z1AaxRowCnd2Cbo, True)
+        SpreadHelper.aXss_FmtCbo(o, -1, AppStartup.z1AaxRowCtn, True)
         For nRow As Integer = AppStartup.z1AaxRowNum To AppStartup.z1AaxRowSta
             SpreadHelper.aXss_FmtLbl(o, -1, nRow, True, False, Nothing)
         Next

@@ -120,7 +120,7 @@ Public Class WatchRunTests
             SettingsFile.o1Set.SourceEnabled = False
         End Try
         Assert.Equal("25", Row(AppStartup.z1AaxRowNum))
-        Assert.Equal("1", Row(AppStartup.ConditionFormRowCount))
+        Assert.Equal("1", Row(AppStartup.z1AaxRowCnt))
         Assert.Matches("^\d\d:\d\d:\d\d 適合\(1\)\r\n数値読取終了", Row(AppStartup.z1AaxRowSta))
         Assert.Equal(1, nClicks)
         Assert.False(SpreadHelper.bXss_GetChk(Sheet, 1, AppStartup.z1AaxRowExe))
@@ -134,7 +134,7 @@ Public Class WatchRunTests
         Dim oEnd As DateTime = DateTime.Now.AddMilliseconds(2000)
         Run("0.00", Sub() If DateTime.Now > oEnd Then FormLauncher.NumericWatchWindow.BtnStp1.PerformClick())
         Assert.Equal("0.00", Row(AppStartup.z1AaxRowNum))
-        Assert.Equal("", Row(AppStartup.ConditionFormRowCount))
+        Assert.Equal("", Row(AppStartup.z1AaxRowCnt))
         Assert.Equal(0, nClicks)
     End Sub
 
@@ -145,7 +145,7 @@ Public Class WatchRunTests
         Dim oTmr As Timer = FormLauncher.NumericWatchWindow.ResumeTimer1
         Dim nTicks As Integer
         Run("25", Sub()
-                      Select Case Row(AppStartup.ConditionFormRowCount)
+                      Select Case Row(AppStartup.z1AaxRowCnt)
                           Case "1"
                               ' Armed for 10 s, with the frame's run flag cleared; the test lets the time pass.
                               If oTmr.Interval = 10000 AndAlso Not SpreadHelper.bXss_GetChk(Sheet, 1, AppStartup.z1AaxRowExe) Then oTmr.Interval = 200
@@ -158,7 +158,7 @@ Public Class WatchRunTests
                       If nTicks = 100 Then FormLauncher.NumericWatchWindow.BtnStp1.PerformClick()
                   End Sub)
         oTmr.Enabled = False
-        Assert.Equal("2", Row(AppStartup.ConditionFormRowCount))
+        Assert.Equal("2", Row(AppStartup.z1AaxRowCnt))
         Assert.Equal(2, nClicks)
         Assert.Contains("10秒後に再開します", Row(AppStartup.z1AaxRowSta))
     End Sub
@@ -181,7 +181,7 @@ Public Class WatchRunTests
         ShowView(Function(m) m.RunButton)
         ' MainForm's first view change pastes each column's default like this.
         SpreadHelper.aXss_SetClp(Sheet, 2, 1, 2, Sheet.ActiveSheet.RowCount, InputHelper.DefaultConditionClipboard(), False, True)
-        Assert.Equal("0", SpreadHelper.qXss_GetTxt(Sheet, 2, AppStartup.ConditionFormRowCount))
+        Assert.Equal("0", SpreadHelper.qXss_GetTxt(Sheet, 2, AppStartup.z1AaxRowCnt))
         Assert.Equal("実行前", SpreadHelper.qXss_GetTxt(Sheet, 2, AppStartup.z1AaxRowSta))
     End Sub
 End Class

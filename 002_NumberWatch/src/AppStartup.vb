@@ -168,21 +168,21 @@ Module AppStartup
     ' 条件１数値ラベル
     Public z1AaxRowCnd1Num As Integer = 1
     ' 条件１コンボ
-    Public ConditionFormRowCombo1 As Integer = 2
+    Public z1AaxRowCnd1Cbo As Integer = 2
     ' 条件※１／２コンボ
-    Public ConditionFormRowCombo0 As Integer = 3
+    Public z1AaxRowCndCbo As Integer = 3
     ' 条件２数値ラベル
     Public z1AaxRowCnd2Num As Integer = 4
     ' 条件２コンボ
-    Public ConditionFormRowCombo2 As Integer = 5
+    Public z1AaxRowCnd2Cbo As Integer = 5
     ' 使用コンボ
-    Public ConditionFormRowContinue As Integer = 6
+    Public z1AaxRowCtn As Integer = 6
     ' システム内判定数値
     Public z1AaxRowCls As Integer = 7
     ' 枠数数値
     Public z1AaxRowNum As Integer = 8
     ' カウント数値
-    Public ConditionFormRowCount As Integer = 9
+    Public z1AaxRowCnt As Integer = 9
     ' 状態コンボ
     Public z1AaxRowSta As Integer = 10
     ' 実行コンボ

@@ -208,11 +208,11 @@ Module InputHelper
     ' Unlike the other two loaders, this reads every row without checking for an existing flag.
     For nR = 1 To FrameCount
       ConditionRules(nR).jCnd1Num = NumberWatch.SpreadHelper.jXss_GetNum(oFrm.ReadingSheet, nR, z1AaxRowCnd1Num)
-      ConditionRules(nR).Condition1Code = nZzc_AaxNum(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, ConditionFormRowCombo1))
-      ConditionRules(nR).ConditionMode = nZzc_AaxCnd(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, ConditionFormRowCombo0))
+      ConditionRules(nR).Condition1Code = nZzc_AaxNum(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, z1AaxRowCnd1Cbo))
+      ConditionRules(nR).ConditionMode = nZzc_AaxCnd(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, z1AaxRowCndCbo))
       ConditionRules(nR).jCnd2Num = NumberWatch.SpreadHelper.jXss_GetNum(oFrm.ReadingSheet, nR, z1AaxRowCnd2Num)
-      ConditionRules(nR).Condition2Code = nZzc_AaxNum(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, ConditionFormRowCombo2))
-      ConditionRules(nR).ContinueCode = nZzc_AaxCtn(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, ConditionFormRowContinue))
+      ConditionRules(nR).Condition2Code = nZzc_AaxNum(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, z1AaxRowCnd2Cbo))
+      ConditionRules(nR).ContinueCode = nZzc_AaxCtn(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.ReadingSheet, nR, z1AaxRowCtn))
     Next
     oFrm = Nothing
 
@@ -773,7 +773,7 @@ Module InputHelper
     If nKnd = 3 OrElse nKnd = 5 Then
       Dim oFrm As NumberWatch.NumericWatchForm : oFrm = FormLauncher.NumericWatchWindow
       For nR = 1 To FrameCount
-        ConditionClipboards(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, ConditionFormRowContinue, False)
+        ConditionClipboards(nR) = NumberWatch.SpreadHelper.qXss_GetClp(oFrm.ReadingSheet, nR, 1, nR, z1AaxRowCtn, False)
       Next
       oFrm = Nothing
       b0Dmy = NumberWatch.SettingsFile.SaveSettings("aax")

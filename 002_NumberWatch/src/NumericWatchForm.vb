@@ -423,7 +423,7 @@ Loop1E: ''処理終了（メイン終了）
         Select Case bCnd
             Case True
                 n2CntA(nCol) += 1
-                SpreadHelper.aXss_SetTxt(ReadingSheet, nCol, AppStartup.ConditionFormRowCount, n2CntA(nCol).ToString)
+                SpreadHelper.aXss_SetTxt(ReadingSheet, nCol, AppStartup.z1AaxRowCnt, n2CntA(nCol).ToString)
                 qSta = AppFileHelpers.q_Tme(-1) + " 適合(" + n2CntA(nCol).ToString + ")" + vbCrLf + qCtn + vbCrLf
 
                 'ステータス背景色
@@ -504,13 +504,13 @@ Loop1E: ''処理終了（メイン終了）
 
             '小数点以下４桁で統一
             SpreadHelper.aXss_FmtNum(ReadingSheet, -1, AppStartup.z1AaxRowCnd1Num, True, True, True, True, 4, False, 0, 0, True)
-            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.ConditionFormRowCombo1, True)    'より大きい～以下のリスト
-            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.ConditionFormRowCombo0, True)
+            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.z1AaxRowCnd1Cbo, True)    'より大きい～以下のリスト
+            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.z1AaxRowCndCbo, True)
 
             SpreadHelper.aXss_FmtNum(ReadingSheet, -1, AppStartup.z1AaxRowCnd2Num, True, True, True, True, 4, False, 0, 0, True)
-            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.ConditionFormRowCombo2, True)    'より大きい～以下のリスト
+            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.z1AaxRowCnd2Cbo, True)    'より大きい～以下のリスト
 
-            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.ConditionFormRowContinue, True)
+            SpreadHelper.aXss_FmtCbo(ReadingSheet, -1, AppStartup.z1AaxRowCtn, True)
 
             Dim nRow As Integer
             For nRow = AppStartup.z1AaxRowNum To AppStartup.z1AaxRowSta
