@@ -535,7 +535,7 @@ ENDRET:
                     & "エラー内容(" & nErr.ToString & ")： " & qErr & vbCrLf & vbCrLf _
                     & "お手数をおかけいたしますが、まずエラー対策をお願い申しあげます。"
             q0Ttl = "■ システムエラー ■"
-            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, z0MinCol, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
             GoTo ENDRET
         End If
 
@@ -546,7 +546,7 @@ ENDRET:
                     & "【正規の起動環境】・・・ハードディスク, SSD" & vbCrLf & vbCrLf _
                     & "インストールしている" & qAppNme & "の起動環境をご確認いただき、ご対応の程お願い申しあげます。"
             q0Ttl = "■ 起動環境エラー ■"
-            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, z0MinCol, True)
+            n0Dmy = MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
             GoTo ENDRET
         End If
 

@@ -954,13 +954,13 @@ Partial Module AppFileHelpers
                         vbCr & vbLf & vbCr & vbLf &
                         "弊社サイトのお問い合わせページで、（稼働対象OSについて）問い合わせますか？"
                 q0Ttl = "■ 稼働対象OS警告 ■"
-                If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, z0Len120, True) = 1 Then
+                If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 120, True) = 1 Then
                     '問い合わせページ表示
                     q0Msg = "弊社サイトを表示するため、ブラウザーを起動します。" &
                             vbCr & vbLf & vbCr & vbLf &
                             "ブラウザーを起動してよろしいですか？"
                     q0Ttl = "■ サイト表示 ■"
-                    If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, z0MinCol, True) = 1 Then
+                    If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 30, True) = 1 Then
                         Try
                             Process.Start(qUrlQst)
                         Catch ex As Exception
@@ -971,7 +971,7 @@ Partial Module AppFileHelpers
                                     vbCr & vbLf & vbCr & vbLf &
                                     "インターネット接続環境等をご確認ください。"
                                 q0Ttl = "■ ブラウザー起動エラー ■"
-                                n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, z0MinCol, True)
+                                n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
                             End With
                         End Try
                     End If

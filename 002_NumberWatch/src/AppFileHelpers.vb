@@ -7,7 +7,7 @@ Partial Module AppFileHelpers
 
     Public Const z0FlgTrue As String = "True"                                           '真
     ''' <summary>
-    ''' Also used as the FontDialog MaxSize and as the fixed line count SaveClipRows writes.
+    ''' Also the fixed line count SaveClipRows writes.
     ''' </summary>
     Public Const MaxClipRows As Integer = 99                                            '最大クラス数
     ''' <summary>
@@ -183,7 +183,7 @@ Partial Module AppFileHelpers
         ' their values from before the call, so a shorter file leaves earlier rows in place.
         For nLinNum = 1 To nMaxLin
             ' There is no Try here, so this throws out of the function if ClipRows is Nothing or
-            ' its upper bound is below nMaxLin. Callers ReDim it to at least MaxClipRows first.
+            ' its upper bound is below nMaxLin.
             ClipRows(nLinNum) = qClmAry(nLinNum)
         Next nLinNum
 
@@ -619,9 +619,8 @@ ExitRtn:
         Dim fnt As New System.Drawing.Font(qFntNme, sFntSiz)
         With fntDlg
             .Font = fnt
-            ' MaxClipRows (99) doubles as the largest selectable size, so the font range is 3 to
-            ' 99 and changing the row limit changes it too.
-            .MaxSize = MaxClipRows
+            ' The selectable font size range is 3 to 99.
+            .MaxSize = 99
             .MinSize = 3
             .FontMustExist = True
             .ShowEffects = False

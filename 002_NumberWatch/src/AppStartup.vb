@@ -271,7 +271,7 @@ Module AppStartup
                                 "（有料版は、無制限となります）" & vbCrLf & vbCrLf &
                                 "翌日になりますと リセットされ、無料版ご使用が可能となります。"
                         AppFileHelpers.q0Ttl = "■ 無料版 使用回数制限 ■"
-                        AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, z1Af0MinH, True)
+                        AppFileHelpers.n0Dmy = My.Forms.MessageBoxForm.n_MsgBox(3, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True)
                         GoTo AppExit
                     End If
             End Select
