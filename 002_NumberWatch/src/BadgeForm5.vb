@@ -59,11 +59,11 @@ Public Class BadgeForm5
     Me.Opacity = InputHelper.ReadRegionOpacity(SettingsFile.o1Set.nCboAf0Opa)
     Me.TopMost = True
     With FormLauncher.NumberFrameWindow
-      ' The grid row is z2Knd, and columns 4 to 7 hold left, top, width and height.
-      Me.Left = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 4)
-      Me.Top = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 5)
-      Me.Width = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 6)
-      Me.Height = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, 7)
+      ' The grid column is z2Knd, and rows 4 to 7 hold left, top, width and height.
+      Me.Left = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, z1AafRowLft)
+      Me.Top = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, z1AafRowTop)
+      Me.Width = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, z1AafRowWid)
+      Me.Height = SpreadHelper.nXss_GetNum(.XssAaf1, z2Knd, z1AafRowHei)
     End With
   End Sub
   Private Sub aFra_SetCoo()
@@ -71,10 +71,10 @@ Public Class BadgeForm5
     If Me.Left < 1 Then Me.Left = 1
     If Me.Top < 1 Then Me.Top = 1
     With FormLauncher.NumberFrameWindow
-      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 4, Me.Left.ToString)
-      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 5, Me.Top.ToString)
-      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 6, Me.Width.ToString)
-      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, 7, Me.Height.ToString)
+      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, z1AafRowLft, Me.Left.ToString)
+      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, z1AafRowTop, Me.Top.ToString)
+      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, z1AafRowWid, Me.Width.ToString)
+      SpreadHelper.aXss_SetTxt(.XssAaf1, z2Knd, z1AafRowHei, Me.Height.ToString)
     End With
     b2Fst = False
   End Sub

@@ -229,7 +229,7 @@ Public Class ClickMouseForm
         Dim s4Cpy As String = DefaultClickClipboard()
 
         '復帰位置にコピー
-        aXss_SetClp(MouseSpread, nCol, 1, nCol, z1AamRowExi, s4Cpy, False, True)
+        aXss_SetClp(MouseSpread, nCol, z1AamRowDsp, nCol, z1AamRowExi, s4Cpy, False, True)
 
         '移動
         With o1Frm

@@ -289,7 +289,7 @@ Module CloudClient
         Dim nFilS As Integer, qFilA() As String = Nothing
         With AppFileHelpers.o0App
             AppFileHelpers.a_FolDelMak(.qFolTmp)
-            If Not AppFileHelpers.b_Dir3(.qFolDatE & "smb1x*.*", nFilS, qFilA, nRetErr, qRetErr) Then Return False
+            If Not AppFileHelpers.b_Dir3(.qFolDatE & FileHeader & "*.*", nFilS, qFilA, nRetErr, qRetErr) Then Return False
             If Not ZipTools.bXc1_ZipFilPak(nFilS, qFilA, .qFolTmp, "YOUR_ZIP_PASSWORD", .qMacAdr, "", nRetErr, qRetErr) Then Return False
             If Not bSky_UplFilEch(.nSvrNbr, o0SksA(.nSvrNbr).qFtpEvrBak & .qNbx & "/", .qFolTmp, .qMacAdr & ".zip", nRetErr, qRetErr) Then Return False
             .qCldBak = AppFileHelpers.q_Dte(-1, False, 11)

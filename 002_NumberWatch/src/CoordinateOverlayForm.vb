@@ -58,9 +58,9 @@ Public Class CoordinateOverlayForm
         Opacity = InputHelper.ClickRegionOpacity(SettingsFile.o1Set.nCboAm0Opa)
         TopMost = True
         With FormLauncher.ClickMouseWindow
-            ' Columns 4 and 5 of row z2Knd hold Left and Top; aMfx_SetCoo writes the same cells.
-            Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 4)
-            Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 5)
+            ' Rows 4 and 5 of column z2Knd hold Left and Top; aMfx_SetCoo writes the same cells.
+            Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, z1AamRowLft)
+            Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, z1AamRowTop)
         End With
 
     End Sub
@@ -76,8 +76,8 @@ Public Class CoordinateOverlayForm
             Top = 1
         End If
         With FormLauncher.ClickMouseWindow
-            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 4, Left.ToString)
-            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 5, Top.ToString)
+            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, z1AamRowLft, Left.ToString)
+            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, z1AamRowTop, Top.ToString)
         End With
 
     End Sub

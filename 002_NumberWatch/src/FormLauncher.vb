@@ -367,8 +367,6 @@ Module FormLauncher
         '========================================================
         '  数値変化ツール起動
         '========================================================
-        Dim q1Push As String = ""
-
         ' q0Msg and q0Ttl are shared fields, and this overwrites whatever another caller left in
         ' them.
         AppFileHelpers.q0Msg = _
@@ -384,11 +382,10 @@ Module FormLauncher
         If My.Forms.MessageBoxForm.n_MsgBox(2, AppFileHelpers.q0Msg, AppFileHelpers.q0Ttl, 30, True) = 1 Then
             Try
                 ' 数値変化ツール
-                q1Push = "smb1"
                 ' The file name is appended directly to q_AppPth(True), so that path must already
                 ' end with a separator. "smb1" is passed as the command-line argument.
                 ' Process.Start returns without waiting for the tool to exit.
-                Call Process.Start(AppFileHelpers.q_AppPth(True) & "smb1num.exe", q1Push)
+                Call Process.Start(AppFileHelpers.q_AppPth(True) & z1ExeNum, z1AppId)
             Catch ex As Exception
                 ' Inside a Catch block Err is filled from the caught exception, so Err.Number and
                 ' Err.Description describe the failure to start.

@@ -158,11 +158,11 @@ Module InputHelper
         ReadRegions(nR).Height = NumberWatch.SpreadHelper.nXss_GetNum(oFrm.XssAaf1, nR, z1AafRowHei)
         ' The region is trimmed by 7 px on the left, 7 px on the right and 7 px at the bottom. The
         ' top stays as entered. For example, 1, 1, 80, 40 becomes Left 8, Width 66, Height 33.
-        ReadRegions(nR).Left += 7
+        ReadRegions(nR).Left += Window0AdjustLeft
         ' Width must be above 14 and height above 7. Otherwise aZzc_RedImg builds a bitmap with a
         ' size of zero or less.
-        ReadRegions(nR).Width -= 14
-        ReadRegions(nR).Height -= 7
+        ReadRegions(nR).Width += Window0AdjustWidth
+        ReadRegions(nR).Height += Window0AdjustHeight
         ' Both labels are turned into codes here. Only aZzc_RedImgUpb and aZzc_RedImgUpk give
         ' those codes meaning, so the two mappings must change together.
         ReadRegions(nR).UpbMode = ReadUpbToCode(NumberWatch.SpreadHelper.qXss_GetTxt(oFrm.XssAaf1, nR, z1AafRowUpb))
@@ -424,7 +424,7 @@ Module InputHelper
       Case Else : Exit Sub
     End Select
 
-    Call System.Windows.Forms.Help.ShowHelp(oFrm, "smb1.chm", _
+    Call System.Windows.Forms.Help.ShowHelp(oFrm, HelpFileName, _
     System.Windows.Forms.HelpNavigator.Topic, qStr)
 
   End Sub
@@ -693,9 +693,9 @@ Module InputHelper
         For i = 1 To 3
 
           Select Case i
-            Case 1 : qFilDat = "stx.dat"
-            Case 2 : qFilDat = "stx.png"
-            Case 3 : qFilDat = "stz.png"
+            Case 1 : qFilDat = TextDataFileName
+            Case 2 : qFilDat = z1FilStxPng
+            Case 3 : qFilDat = z1FilStzPng
           End Select
 
           qFilFrm = qFolRef & qFilDat
@@ -719,9 +719,9 @@ Module InputHelper
     For i = 1 To 3
 
       Select Case i
-        Case 1 : qFilDat = "stx.dat"
-        Case 2 : qFilDat = "stx.png"
-        Case 3 : qFilDat = "stz.png"
+        Case 1 : qFilDat = TextDataFileName
+        Case 2 : qFilDat = z1FilStxPng
+        Case 3 : qFilDat = z1FilStzPng
       End Select
 
       qFilFrm2 = q_AppPth(True) & qFilDat
@@ -797,7 +797,7 @@ Module InputHelper
 
     If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 30, True) = 1 Then
       Dim qUrl As String = "https://www.zenvovio.co.jp/upx/smb1/"
-      Dim qUpxFil As String = "smb1.upx"
+      Dim qUpxFil As String = UpxFileName
       Dim qAftVer As String = "0.0.0.00" '更新後バージョン
       Dim qAftFil As String = "smb1.exe" '更新でインストールされるファイル名
       Dim qSftDph As String = "『数値見張り番』"  '更新されるソフト正式名
@@ -1091,8 +1091,8 @@ Module InputHelper
     qFra = qDel & qDel & qDel _
              & 1.ToString & qDel _
              & 1.ToString & qDel _
-             & 80.ToString & qDel _
-             & 40.ToString & qDel _
+             & Window0FirstWidth.ToString & qDel _
+             & Window0FirstHeight.ToString & qDel _
              & "通常" & qDel _
              & "通常" & qDel _
              & 0.ToString & qDel _

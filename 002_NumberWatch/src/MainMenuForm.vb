@@ -103,7 +103,7 @@ Public Class MainMenuForm
     End Sub
 
     Private Sub BtnSpd1_Click(sender As Object, e As EventArgs) Handles BtnSpd1.Click
-        Call aSky_Spd("smb1")                                                    ' 通信速度確認
+        Call aSky_Spd(z1AppId)                                                       ' 通信速度確認
     End Sub
 
     Private Sub BtnStt1_Click(sender As Object, e As EventArgs) Handles BtnStt1.Click
@@ -162,7 +162,7 @@ Public Class MainMenuForm
 
             ' テーブル以外のファイルを全て移動
             Do
-                If Not CopyFilesByPattern(True, o0App.qFolDatE, "smb1x*.*", o0App.qFolTmp, n1Err, s1Err) Then
+                If Not CopyFilesByPattern(True, o0App.qFolDatE, FileHeader & "*.*", o0App.qFolTmp, n1Err, s1Err) Then
                     ' Pattern for every step: Continue Do repeats the same step when the user
                     ' chooses retry, otherwise jump to LblEnd for cleanup.
                     If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
@@ -173,7 +173,7 @@ Public Class MainMenuForm
 
             ' Zip 化するファイルのリストを作る
             Do
-                If Not b_Dir3(o0App.qFolDatE & "smb1x*.*", n1LopCnt, s1FilNam, n1Err, s1Err) Then
+                If Not b_Dir3(o0App.qFolDatE & FileHeader & "*.*", n1LopCnt, s1FilNam, n1Err, s1Err) Then
                     If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
                     GoTo LblEnd
                 End If
@@ -292,7 +292,7 @@ LblExp:
             ' 解凍したファイルを、データフォルダーに上書きコピー
             Do
                 ' Overwrites the existing smb1x*.* files in the data folder.
-                If Not CopyFilesByPattern(True, o0App.qFolTmp, "smb1x*.*", o0App.qFolDatE, n1Err, s1Err) Then
+                If Not CopyFilesByPattern(True, o0App.qFolTmp, FileHeader & "*.*", o0App.qFolDatE, n1Err, s1Err) Then
                     If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
                     GoTo LblEnd
                 End If

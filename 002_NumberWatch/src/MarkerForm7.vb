@@ -1,7 +1,7 @@
 Public Class MarkerForm7
 
     ''' <summary>
-    ''' Row in MouseSpread this marker reads and writes; column 4 holds left, column 5 top.
+    ''' Column in MouseSpread this marker reads and writes; row 4 holds left, row 5 top.
     ''' </summary>
     Const z2Knd As Integer = 7
 
@@ -29,7 +29,7 @@ Public Class MarkerForm7
         aMfx_SetCoo()
     End Sub
     Private Sub mfx_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        ' Writes back on first show, so the row matches the clamped position.
+        ' Writes back on first show, so the column matches the clamped position.
         aMfx_SetCoo()
     End Sub
 
@@ -43,15 +43,15 @@ Public Class MarkerForm7
         Me.TopMost = True
 
         With FormLauncher.ClickMouseWindow
-            Me.Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 4)
-            Me.Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, 5)
+            Me.Left = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, z1AamRowLft)
+            Me.Top = SpreadHelper.nXss_GetNum(.MouseSpread, z2Knd, z1AamRowTop)
         End With
 
     End Sub
 
     Private Sub aMfx_SetCoo()
 
-        ' Raised to 1 before saving, so the row never stores zero or negative coordinates.
+        ' Raised to 1 before saving, so the column never stores zero or negative coordinates.
         If Me.Left < 1 Then
             Me.Left = 1
         End If
@@ -60,8 +60,8 @@ Public Class MarkerForm7
         End If
 
         With FormLauncher.ClickMouseWindow
-            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 4, Me.Left.ToString)
-            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, 5, Me.Top.ToString)
+            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, z1AamRowLft, Me.Left.ToString)
+            SpreadHelper.aXss_SetTxt(.MouseSpread, z2Knd, z1AamRowTop, Me.Top.ToString)
         End With
 
     End Sub

@@ -72,7 +72,7 @@ Module SettingsFile
         Dim bExist As Boolean
         Dim bRet As Boolean
         ' A slot whose file does not exist keeps its current clip text.
-        For nIdx As Integer = 1 To 8
+        For nIdx As Integer = 1 To MaxFrameCount
             Dim qDat As String = ""
             If AppFileHelpers.b_Dir1(AppStartup.ReadFileNames(nIdx), bExist, nRetErr, qRetErr) Then
                 If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ReadFileNames(nIdx), qDat, nRetErr, qRetErr) Then
@@ -97,7 +97,7 @@ Module SettingsFile
         Dim bErr As Boolean
         Dim bExist As Boolean
         Dim bRet As Boolean
-        For nIdx As Integer = 1 To 8
+        For nIdx As Integer = 1 To MaxFrameCount
             Dim qDat As String = ""
             If AppFileHelpers.b_Dir1(AppStartup.ClickFileNames(nIdx), bExist, nRetErr, qRetErr) Then
                 If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ClickFileNames(nIdx), qDat, nRetErr, qRetErr) Then
@@ -119,7 +119,7 @@ Module SettingsFile
         Dim bErr As Boolean
         Dim bExist As Boolean
         Dim bRet As Boolean
-        For nIdx As Integer = 1 To 8
+        For nIdx As Integer = 1 To MaxFrameCount
             Dim qDat As String = ""
             If AppFileHelpers.b_Dir1(AppStartup.ConditionFileNames(nIdx), bExist, nRetErr, qRetErr) Then
                 If bExist AndAlso AppFileHelpers.ReadFileText(AppStartup.ConditionFileNames(nIdx), qDat, nRetErr, qRetErr) Then
@@ -141,7 +141,7 @@ Module SettingsFile
         Dim bExist As Boolean
         Dim bRet As Boolean
         Dim qPath As String = ""
-        qPath = AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl"
+        qPath = AppFileHelpers.o0App.qFolDatE & z1FilSet
         If AppFileHelpers.b_Dir1(qPath, bExist, nRetErr, qRetErr) Then
             ' No settings file yet counts as success and leaves o1Set as it was.
             If Not bExist Then
@@ -246,7 +246,7 @@ Module SettingsFile
     Private Function bZzf_SveSet(Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
         Dim bRet As Boolean = False
         Dim qPath As String = ""
-        qPath = AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl"
+        qPath = AppFileHelpers.o0App.qFolDatE & z1FilSet
         Try
             ' False overwrites the file instead of appending, so the file always holds exactly one
             ' set of lines.

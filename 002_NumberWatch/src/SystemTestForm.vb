@@ -259,9 +259,9 @@ Public Class SystemTestForm
             ' Inset the captured area from the grid values: 7 px off the left and right edges and
             ' 7 px off the bottom, with the top unchanged. For example, a grid value of
             ' 100,50,200,40 captures from (107,50) at 186×33.
-            .Left += 7
-            .Width += -14
-            .Height += -7
+            .Left += Window0AdjustLeft
+            .Width += Window0AdjustWidth
+            .Height += Window0AdjustHeight
 
             .UpbMode = ReadUpbToCode(qXss_GetTxt(SpreadGrid, 1, z2RowUpb))
             .UpkMode = ReadUpkToCode(qXss_GetTxt(SpreadGrid, 1, z2RowUpk))
