@@ -314,13 +314,12 @@ ENDRET:
     ''' <returns>取得情報（ True:正常, False:異常 ）</returns>
     ''' <remarks></remarks>
     Public Function b_FilTxtO(ByVal qPthFil As String, ByVal bUpd As Boolean, ByVal qTxt As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
-        Dim bChk As Boolean = True
         Dim bRet As Boolean = True
         Dim nFN As Integer = FreeFile()
 
         Try
             'テキスト書込み
-            If bUpd = bChk Then
+            If bUpd = True Then
                 ' Output mode creates or truncates the file. Append mode creates it if missing and
                 ' otherwise adds to the end.
                 FileOpen(nFN, qPthFil, OpenMode.Output)
@@ -353,14 +352,13 @@ ENDRET:
     ''' <returns>True:OK, False:NG</returns>
     ''' <remarks></remarks>
     Public Function b_FilTxtOA(ByVal qPthFil As String, ByVal bUpd As Boolean, ByVal nLinS As Integer, ByRef qLinA() As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
-        Dim bChk As Boolean = True
         Dim bRet As Boolean = True
         Dim nCnt As Integer = 0
         Dim nFN As Integer = FreeFile()
 
         'テキスト書き込み
         Try
-            If bUpd = bChk Then
+            If bUpd = True Then
                 FileOpen(nFN, qPthFil, OpenMode.Output)
             Else
                 FileOpen(nFN, qPthFil, OpenMode.Append)
@@ -395,13 +393,12 @@ ENDRET:
     ''' （フォルダが存在しない場合は、自動的に作成する）
     ''' </remarks>
     Public Function CopyFolder(ByVal bOverWrite As Boolean, ByVal qFolOrg As String, ByVal qFolCpy As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
-        Dim bChk As Boolean = True
         Dim bRet As Boolean = True
 
         Try
             ' Without overwrite, CopyDirectory throws when a file already exists in the target.
             ' With overwrite, it merges into the target.
-            If bOverWrite = bChk Then
+            If bOverWrite = True Then
                 My.Computer.FileSystem.CopyDirectory(qFolOrg, qFolCpy, True)
             Else
                 My.Computer.FileSystem.CopyDirectory(qFolOrg, qFolCpy)
@@ -626,7 +623,7 @@ ENDRET:
     ''' 画像サイズ変更（縮小版）
     ''' </summary>
     ''' <param name="nKndImg">画像種類（下記のとおり）</param>
-    ''' <param name="nKndSIz">サイズ指定種類（下記のとおり）</param>
+    ''' <param name="nKndSiz">サイズ指定種類（下記のとおり）</param>
     ''' <param name="sSizWid">幅</param>
     ''' <param name="sSizHei">高さ</param>
     ''' <param name="qImgOrg">変更前画像</param>
@@ -649,63 +646,63 @@ ENDRET:
     '''       １　幅、高さの指定値
     '''       ２　幅、高さそれぞれの比率
     ''' </remarks>
-    Public Function b_ImgChgThumbnail(ByVal nKndImg As Integer, ByVal nKndSIz As Integer, ByVal sSizWid As Single, ByVal sSizHei As Single, ByVal qImgOrg As String, ByVal qImgChg As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
+    Public Function b_ImgChgThumbnail(ByVal nKndImg As Integer, ByVal nKndSiz As Integer, ByVal sSizWid As Single, ByVal sSizHei As Single, ByVal qImgOrg As String, ByVal qImgChg As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
         Dim bRet As Boolean = True
         Dim nSizWid As Integer = 0
-        Dim nSIzHei As Integer = 0
+        Dim nSizHei As Integer = 0
         Dim bmpImgOrg As Bitmap = Nothing
-        Dim siz As Image = Nothing
+        Dim oImgSiz As Image = Nothing
 
         Try
             bmpImgOrg = New Bitmap(qImgOrg)
 
-            Select Case nKndSIz
+            Select Case nKndSiz
                 Case 2 '幅、高さそれぞれの比率
                     ' CInt rounds the products. For example, 800x600 with ratios 0.5 and 0.25
                     ' gives 400x150, and a ratio small enough to make a product below 0.5 gives 0.
                     nSizWid = CInt(bmpImgOrg.Width * sSizWid)
-                    nSIzHei = CInt(bmpImgOrg.Height * sSizHei)
+                    nSizHei = CInt(bmpImgOrg.Height * sSizHei)
                 Case Else '幅、高さの指定値
                     nSizWid = CInt(sSizWid)
-                    nSIzHei = CInt(sSizHei)
+                    nSizHei = CInt(sSizHei)
             End Select
 
             ' Width and height are scaled independently, so the aspect ratio is kept only if the
             ' caller passes matching values. If the source holds an embedded thumbnail,
             ' GetThumbnailImage may scale that instead of the full image.
-            siz = bmpImgOrg.GetThumbnailImage(nSizWid, nSIzHei, Nothing, IntPtr.Zero)
+            oImgSiz = bmpImgOrg.GetThumbnailImage(nSizWid, nSizHei, Nothing, IntPtr.Zero)
 
             'サイズ変更で保存
             Select Case nKndImg
                 Case 2
-                    siz.Save(qImgChg, ImageFormat.Emf)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Emf)                                  '変換後のファイルの形式
                 Case 3
-                    siz.Save(qImgChg, ImageFormat.Exif)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Exif)                                  '変換後のファイルの形式
                 Case 4
-                    siz.Save(qImgChg, ImageFormat.Gif)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Gif)                                  '変換後のファイルの形式
                 Case 5
-                    siz.Save(qImgChg, ImageFormat.Icon)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Icon)                                  '変換後のファイルの形式
                 Case 6
-                    siz.Save(qImgChg, ImageFormat.Jpeg)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Jpeg)                                  '変換後のファイルの形式
                 Case 7
-                    siz.Save(qImgChg, ImageFormat.Png)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Png)                                  '変換後のファイルの形式
                 Case 8
-                    siz.Save(qImgChg, ImageFormat.Tiff)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Tiff)                                  '変換後のファイルの形式
                 Case 9
-                    siz.Save(qImgChg, ImageFormat.Wmf)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Wmf)                                  '変換後のファイルの形式
                 Case Else
-                    siz.Save(qImgChg, ImageFormat.Bmp)                                  '変換後のファイルの形式
+                    oImgSiz.Save(qImgChg, ImageFormat.Bmp)                                  '変換後のファイルの形式
             End Select
 
             bmpImgOrg.Dispose()
-            siz.Dispose()
+            oImgSiz.Dispose()
         Catch ex As Exception
             With Err()
                 nRetErr = .Number
                 qRetErr = .Description
             End With
             If bmpImgOrg IsNot Nothing Then bmpImgOrg.Dispose()
-            If siz IsNot Nothing Then siz.Dispose()
+            If oImgSiz IsNot Nothing Then oImgSiz.Dispose()
             bRet = False
         End Try
 
@@ -722,14 +719,14 @@ ENDRET:
         Dim bRet As Boolean = False
         ' The pattern allows a top-level domain of 2 to 4 letters only, so longer ones are
         ' rejected. Passing Nothing makes Regex.IsMatch throw.
-        Dim qPatpattern As String = ""
+        Dim qPat As String = ""
 
         ' 半角の英大文字小文字・数字、ドット、ハイフン、プラス、アンダーバー
         ' @、ドメインは半角英のみの、メールアドレスの書式とします。
-        qPatpattern = "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$"
+        qPat = "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$"
 
         ' 比較
-        If System.Text.RegularExpressions.Regex.IsMatch(qAdr, qPatpattern, System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+        If System.Text.RegularExpressions.Regex.IsMatch(qAdr, qPat, System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
             bRet = True
         End If
 

@@ -16,8 +16,6 @@ Partial Module AppFileHelpers
     '例外表示メッセージ
     Public Const z0PgeErr As String = "ページが見つかりません！"
 
-    'ダイアログ用メッセージ・タイトル
-
 #Region "WebFTP"
     '-------------------------------------------------------------------------------
     '　機能：WebFTPファイル複写処理
@@ -231,7 +229,7 @@ Partial Module AppFileHelpers
     '　　　：(I/O)qRetErr    - エラー説明
     '　戻値：正常:true   異常:false
     '-------------------------------------------------------------------------------
-    Public Function FtpDownloadFiles(ByVal qSvr As String,
+    Public Function b_WebFtpDwlMlt(ByVal qSvr As String,
                                      ByVal qLgi As String,
                                      ByVal qPwd As String,
                                      ByVal qPthLcl As String,
@@ -246,7 +244,7 @@ Partial Module AppFileHelpers
         Dim qPth As String
 
         'パラメーター初期化
-        FtpDownloadFiles = False
+        b_WebFtpDwlMlt = False
         i = 0
         qUrlSvr = ""
         qPthSvr = ""
@@ -278,7 +276,7 @@ Partial Module AppFileHelpers
             Exit Function
         End Try
 
-        FtpDownloadFiles = True
+        b_WebFtpDwlMlt = True
 
     End Function
 
@@ -798,7 +796,6 @@ Partial Module AppFileHelpers
             End If
             sr.Close()
             st.Close()
-            st.Close()
             sr.Dispose()
             st.Dispose()
             wc.Dispose()
@@ -891,7 +888,7 @@ Partial Module AppFileHelpers
             For i = 1 To nLinS
                 If qChkVerA(i) <> "" Then
                     If i = 1 Then   '### 製造パッケージバージョン取得
-                        qChkVer = CStr(qChkVerA(i)).TrimEnd
+                        qChkVer = qChkVerA(i).TrimEnd
                         If n_LenB(qChkVer) <> n_LenB(qAppVer) Then       'BYTE数で比較
                             Exit Function   '桁数が異なる時
                         End If

@@ -157,7 +157,7 @@ Partial Module AppFileHelpers
     End Sub
 
     '日付文字列（nDte：-1=本日 / yyyymmdd、nFmt 11 = yyyy/MM/dd、不正・0 は ""）
-    Public Function q_Dte(ByVal nDte As Integer, ByVal bXxx As Boolean, ByVal nFmt As Integer) As String
+    Public Function q_Dte(ByVal nDte As Integer, ByVal bDmy As Boolean, ByVal nFmt As Integer) As String
         Try
             Dim dDte As Date = If(nDte = -1, Today, New Date(nDte \ 10000, (nDte \ 100) Mod 100, nDte Mod 100))
             Return dDte.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture)

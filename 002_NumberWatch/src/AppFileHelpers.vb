@@ -249,7 +249,7 @@ Partial Module AppFileHelpers
         '
         '  戻り値：  True:正常     False:異常
         '----------------------------------------------------------------------------------------------------
-        Dim bSt As Boolean = False
+        Dim bSts As Boolean = False
         Dim nIconType As Integer = 0
         Const SHGFI_Icon As Integer = &H100
         Const SHGFI_LargeIcon As Integer = &H0
@@ -283,9 +283,9 @@ Partial Module AppFileHelpers
             GoTo ExitRtn
         End Try
 
-        bSt = True
+        bSts = True
 ExitRtn:
-        Return bSt
+        Return bSts
 
     End Function
 
@@ -645,14 +645,14 @@ ExitRtn:
 
 #Region "だいれくとりー系"
 
-    Public Function b_Dir1(ByVal qPathFil As String _
+    Public Function b_Dir1(ByVal qPthFil As String _
                                     , ByRef bRetExi As Boolean _
                                     , Optional ByRef nRetErr As Integer = 0 _
                                     , Optional ByRef qRetErr As String = "" _
                                     ) As Boolean
         '--------------------------------------------------------------------------------
         'ファイルの存在を確認する
-        'qPathFil = ファイル名付きパス    ByRef bRetExi= 結果 nRetErr= エラー時エラー番号 qRetErr= エラー時エラー内容
+        'qPthFil = ファイル名付きパス    ByRef bRetExi= 結果 nRetErr= エラー時エラー番号 qRetErr= エラー時エラー内容
         '戻り値：True=確認＆OK False=確認＆NG
         '--------------------------------------------------------------------------------
         Dim bSts As Boolean = True
@@ -661,7 +661,7 @@ ExitRtn:
         ' including the error path.
         bRetExi = False
         Try
-            If My.Computer.FileSystem.FileExists(qPathFil) = True Then
+            If My.Computer.FileSystem.FileExists(qPthFil) = True Then
                 bRetExi = True
             End If
 
@@ -683,7 +683,7 @@ ExitRtn:
                                    ) As Boolean
         '--------------------------------------------------------------------------------
         'ディレクトリの存在数を確認する
-        'qPathFil = ディレクトリ付きパス    ByRef nRetExiS= 結果ファイル数 nRetErr= エラー時エラー番号 qRetErr= エラー時エラー内容
+        'qPthFil = ディレクトリ付きパス    ByRef nRetExiS= 結果ファイル数 nRetErr= エラー時エラー番号 qRetErr= エラー時エラー内容
         '戻り値：True=確認＆OK False=確認＆NG
         '--------------------------------------------------------------------------------
         Dim bSts As Boolean = True
@@ -699,7 +699,7 @@ ExitRtn:
             qPth = q_AddYen(qPth)
             ' GetFiles throws for a directory that does not exist, and that is reported through
             ' the error fields with the count left at 0.
-            For Each s As String In Directory.GetFiles(qPth, qFil)
+            For Each qFilSpc As String In Directory.GetFiles(qPth, qFil)
                 nRetExiS = nRetExiS + 1
             Next
         Catch ex As Exception
@@ -721,7 +721,7 @@ ExitRtn:
                                    ) As Boolean
         '--------------------------------------------------------------------------------
         'ディレクトリの存在数と内容を確認する
-        'qPathFil = ディレクトリ付きパス   ByRef nRetExiS= 結果ファイル数 　ByRef qRetFilA() = 結果ファイル配列　
+        'qPthFil = ディレクトリ付きパス   ByRef nRetExiS= 結果ファイル数 　ByRef qRetFilA() = 結果ファイル配列　
         ' nRetErr= エラー時エラー番号 qRetErr= エラー時エラー内容
         '戻り値：True=確認＆OK False=確認＆NG
         '--------------------------------------------------------------------------------
@@ -741,7 +741,7 @@ ExitRtn:
                 Return False
             End If
             qPth = q_AddYen(qPth)
-            For Each s As String In Directory.GetFiles(qPth, qFil)
+            For Each qFilSpc As String In Directory.GetFiles(qPth, qFil)
                 nRetExiS = nRetExiS + 1
                 ' The array grows by z0Len01k when the count reaches its upper bound. For example,
                 ' the 1000th file raises the bound to 2000 before it is stored.
@@ -749,7 +749,7 @@ ExitRtn:
                     nMax = nMax + z0Len01k       '拡張
                     ReDim Preserve qRetFilA(nMax)
                 End If
-                qRetFilA(nRetExiS) = s
+                qRetFilA(nRetExiS) = qFilSpc
             Next
             ' This trims the array to an upper bound of count+1. Files sit at 1..nRetExiS and the
             ' last element is Nothing. With no matches the array has two elements, both Nothing.
@@ -1021,13 +1021,13 @@ ExitRtn:
         Try
             ' The same three-character extension matching applies here ("*.xls" also copies
             ' .xlsx). Copying stops at the first failure, and files already copied stay copied.
-            For Each sFil As String In Directory.GetFiles(qPth1, qFil1) 'ワイルドカード検索を行い、存在するパスのみ取得する
-                qFil2 = Path.GetFileName(sFil)
+            For Each qFilSpc As String In Directory.GetFiles(qPth1, qFil1) 'ワイルドカード検索を行い、存在するパスのみ取得する
+                qFil2 = Path.GetFileName(qFilSpc)
                 Select Case bOverWrite
                     Case True
-                        File.Copy(sFil, qPth2 & qFil2, True)
+                        File.Copy(qFilSpc, qPth2 & qFil2, True)
                     Case Else
-                        File.Copy(sFil, qPth2 & qFil2)
+                        File.Copy(qFilSpc, qPth2 & qFil2)
                 End Select
             Next
         Catch ex As Exception
@@ -1094,8 +1094,8 @@ ExitRtn:
             ' When the pattern's extension is exactly three characters, GetFiles also matches
             ' longer extensions, so "*.log" also deletes ".logx" files. Deleting stops at the
             ' first failure, and earlier deletions stay done. No matches returns True.
-            For Each sFil As String In Directory.GetFiles(qPth, qFil)
-                File.Delete(sFil)
+            For Each qFilSpc As String In Directory.GetFiles(qPth, qFil)
+                File.Delete(qFilSpc)
             Next
 
         Catch ex As Exception

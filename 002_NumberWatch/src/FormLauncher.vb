@@ -109,8 +109,8 @@ Module FormLauncher
             .ShowDialog()
        End With
 
-        ' After these four calls NumericWatchWindow, ClickMouseWindow, NumberFrameWindow and MainWindow cannot be
-        ' shown again, so "aaa1" works once per run.
+        ' After these four calls NumericWatchWindow, ClickMouseWindow, NumberFrameWindow and
+        ' MainWindow cannot be shown again, so "aaa1" works once per run.
         Call NumericWatchWindow.Dispose()
         Call ClickMouseWindow.Dispose()
         Call NumberFrameWindow.Dispose()

@@ -25,7 +25,7 @@ Module InputHelper
 
   '*******************************************************************
   'MOUSE_INPUT 構造体メンバー
-  Public Const MOUSE_MOVED As Integer = &H1 'マウスがどう移動したかに関する情報が .dxおよび.dyに含まれている
+  Public Const MOUSEEVENTF_MOVE As Integer = &H1 'マウスがどう移動したかに関する情報が .dxおよび.dyに含まれている
 
   ''' <summary>
   ''' The INPUT events built in PerformClick never set this flag or a move flag, so dx and dy are
@@ -228,8 +228,8 @@ Module InputHelper
 
     ' dx and dy are 0 and no move flag is set, so the click lands wherever the cursor is. That is
     ' why the cursor is moved before SendInput.
-    Dim oIptDwn(1) As INPUT
-    With oIptDwn(0)
+    Dim oIptLft(1) As INPUT
+    With oIptLft(0)
       .type = INPUT_MOUSE
       With .Mouse
         .dwFlags = MOUSEEVENTF_LEFTDOWN
@@ -241,7 +241,7 @@ Module InputHelper
       End With
     End With
 
-    With oIptDwn(1)
+    With oIptLft(1)
       .type = INPUT_MOUSE
       With .Mouse
         .dwFlags = MOUSEEVENTF_LEFTUP
@@ -253,8 +253,8 @@ Module InputHelper
       End With
     End With
 
-    Dim oIptDwn2(1) As INPUT
-    With oIptDwn2(0)
+    Dim oIptRit(1) As INPUT
+    With oIptRit(0)
       .type = INPUT_MOUSE
       With .Mouse
         .dwFlags = MOUSEEVENTF_RIGHTDOWN
@@ -266,7 +266,7 @@ Module InputHelper
       End With
     End With
 
-    With oIptDwn2(1)
+    With oIptRit(1)
       .type = INPUT_MOUSE
       With .Mouse
         .dwFlags = MOUSEEVENTF_RIGHTUP
@@ -300,28 +300,28 @@ Module InputHelper
     If oAam.ClickCode = 2 Then
       ' A count of 2 with the first element sends the down event and the up event that follows it
       ' in one call.
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
     End If
 
     If oAam.ClickCode = 3 Then
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
       ' Each repeat is a full down-up pair separated by the wait, so code 3 sends two pairs and
       ' code 4 sends three.
       Call AppFileHelpers.a_Sleep(sWait)
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
     End If
 
     If oAam.ClickCode = 4 Then
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
       Call AppFileHelpers.a_Sleep(sWait)
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
       Call AppFileHelpers.a_Sleep(sWait)
-      NumberWatch.InputHelper.SendInput(2, oIptDwn(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptLft(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptLft(0)))
     End If
 
     ' Code 1, which covers unknown labels, matches no branch and only moves the cursor.
     If oAam.ClickCode = 5 Then '右クリック
-      NumberWatch.InputHelper.SendInput(2, oIptDwn2(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptDwn2(0)))
+      NumberWatch.InputHelper.SendInput(2, oIptRit(0), System.Runtime.InteropServices.Marshal.SizeOf(oIptRit(0)))
     End If
 
     If oAam.bPosRtn = True Then
@@ -441,7 +441,7 @@ Module InputHelper
 
       qUrl = "https://www.zenvovio.co.jp/smb1/smb1mnt.dat"
 
-      bRet = b_WebHttpGet(1, qUrl, qGet, 0, "") '0：テストではない
+      bRet = b_WebHttpGet(1, qUrl, qGet, 0, "")
 
       If bRet = True Then qMnt = qGet
       ' A failed fetch and an empty reply both hide the label. Any non-empty text counts as
@@ -484,13 +484,13 @@ Module InputHelper
     Dim nW As Integer, nH As Integer
     Dim nGW As Integer, nGH As Integer, sBrt As Single
 
-    Dim nRwt As Integer : Dim nCnt As Integer : Dim oAfu As AafStr
+    Dim nRow As Integer : Dim nCol As Integer : Dim oAaf As AafStr
 
     ' nFra must lie between 1 and FrameCount, and ReadRegions must already be loaded.
-    oAfu = ReadRegions(nFra)
+    oAaf = ReadRegions(nFra)
 
-    Call aZzc_RedImgUpb(oAfu.UpbMode, oAfu.SpecialCode, _
-                        oAfu.Width, oAfu.Height, _
+    Call aZzc_RedImgUpb(oAaf.UpbMode, oAaf.SpecialCode, _
+                        oAaf.Width, oAaf.Height, _
                         nW, nH, nGW, nGH) 'ビットマップ幅,高さ（＝画像サイズ）
 
     ' With scale s, the bitmap is s times the region size. For example, a 66 x 33 region with code
@@ -501,8 +501,8 @@ Module InputHelper
     'データ帯域取得（＝画像の取得元）
     'ビットマップへ取得元のデータ帯域から転送したグラフィックに転送して取得
 
-    Call aZzc_ScrCpy(oGrf, New Rectangle(oAfu.Left, oAfu.nTop, _
-                         oAfu.Width, oAfu.Height))
+    Call aZzc_ScrCpy(oGrf, New Rectangle(oAaf.Left, oAaf.nTop, _
+                         oAaf.Width, oAaf.Height))
     ' Drawing the bitmap onto itself at s times its size leaves only its top-left Width x Height
     ' part visible, enlarged s times. That part is the region proper, so the result is the region
     ' magnified by s.
@@ -513,7 +513,7 @@ Module InputHelper
     '濃度調整（画像補正）
     '****************************************************
 
-    Call aZzc_RedImgUpk(oAfu.UpkMode, oAfu.SpecialCode, sBrt)
+    Call aZzc_RedImgUpk(oAaf.UpkMode, oAaf.SpecialCode, sBrt)
 
     ' A threshold of 0 means no conversion, and the colour bitmap is kept.
     If sBrt <> 0 Then
@@ -525,37 +525,37 @@ Module InputHelper
       With oBmp2
 
         'ビットマップデータをロックする
-        Dim revInfo As Imaging.BitmapData = .LockBits( _
+        Dim oBmd As Imaging.BitmapData = .LockBits( _
                                 new Rectangle(0, 0, .Width, .Height), _
                                 Imaging.ImageLockMode.WriteOnly, .PixelFormat)
 
         'ビットマップデータを配列に取得する
-        Dim bytes(revInfo.Stride * revInfo.Height - 1) As Byte
+        Dim bytes(oBmd.Stride * oBmd.Height - 1) As Byte
         '重要：stridは「走行距離」。一行あたりのBYTE数(必ず幅より大きい)
 
-        For nRwt = 0 To revInfo.Height - 1
+        For nRow = 0 To oBmd.Height - 1
           ' Bits are packed with the leftmost pixel in the high bit. For example, x = 10 goes to
           ' byte 1 of the row with mask 128 >> 2 = 32.
-          For nCnt = 0 To revInfo.Width - 1
+          For nCol = 0 To oBmd.Width - 1
             '現在の座標にある色を得る
             '白黒の明度(Brightness)を調べ閾値と比較し、1bitピクセルフォーマットに
             '変換
-            If sBrt <= oBmp.GetPixel(nCnt, nRwt).GetBrightness Then
-              'revInfo.Strideは一行あたりのBYTE数
-              Dim i As Integer = (nCnt >> 3) + (revInfo.Stride * nRwt)
+            If sBrt <= oBmp.GetPixel(nCol, nRow).GetBrightness Then
+              'oBmd.Strideは一行あたりのBYTE数
+              Dim i As Integer = (nCol >> 3) + (oBmd.Stride * nRow)
               ' A lower threshold sets more bits. Code 2 (0.2) therefore sets far more pixels than
               ' code 8 (0.8).
-              bytes(i) = CType(bytes(i) Or (CByte(128) >> (nCnt And 7)), Byte)
+              bytes(i) = bytes(i) Or (CByte(128) >> (nCol And 7))
             End If
           Next
         Next ''
 
         'Bitmapのオリジナルデータを変更する
         System.Runtime.InteropServices.Marshal.Copy(bytes, 0, _
-                                          revInfo.Scan0, bytes.Length)
+                                          oBmd.Scan0, bytes.Length)
 
         'ビットマップデータのロックを解除する
-        .UnlockBits(revInfo)
+        .UnlockBits(oBmd)
 
         ' From here on the 1-bit bitmap is the one shown and saved.
         oBmp.Dispose()
@@ -571,22 +571,22 @@ Module InputHelper
       oPic.Image = oBmp
     End If
 
-    Dim err_count As Integer = 0
+    Dim nErrCnt As Integer = 0
     Do
       Try
         ' Window0FileName is module state. A renamed path stays in effect for later calls.
         oBmp.Save(Window0FileName, Imaging.ImageFormat.Png)
         Exit Do
       Catch e As Exception
-        err_count += 1
+        nErrCnt += 1
         ' The save is tried at most 11 times in all. After the eleventh failure the loop ends
         ' quietly and no file is written.
-        If err_count > 10 Then
+        If nErrCnt > 10 Then
           Exit Do
         End If
         ' The retry count is part of the name, so each retry within one second still gets a
         ' different file name.
-        Window0FileName = "C:/TempWO/" & n_Dte("now").ToString & n_Tme("now").ToString & err_count.ToString & ".png"
+        Window0FileName = "C:/TempWO/" & n_Dte("now").ToString & n_Tme("now").ToString & nErrCnt.ToString & ".png"
       End Try
     Loop
 
@@ -798,13 +798,13 @@ Module InputHelper
     If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 30, True) = 1 Then
       Dim qUrl As String = "https://www.zenvovio.co.jp/upx/smb1/"
       Dim qUpxFil As String = UpxFileName
-      Dim qAftVer As String = "0.0.0.00" '更新後バージョン
+      Dim qAppVer As String = "0.0.0.00" '現在の版（強制更新のため最小）
       Dim qAftFil As String = "smb1.exe" '更新でインストールされるファイル名
       Dim qSftDph As String = "『数値見張り番』"  '更新されるソフト正式名
       Dim qSftAka As String = "" 'ソフト愛称
       Dim bZip As Boolean = False
 
-      If b_Upx3(qUrl, qUpxFil, qAftVer, qAftFil, qSftDph, qSftAka, bZip) = True Then
+      If b_Upx3(qUrl, qUpxFil, qAppVer, qAftFil, qSftDph, qSftAka, bZip) = True Then
 
         ' The end order is set before the form closes, so whatever loop reads FlowState stops.
         FlowState = "end" 'ループ終了オーダー
@@ -845,7 +845,7 @@ Module InputHelper
     Dim qUrl As String : Dim bRet As Boolean : Dim qGet As String = ""
 
     qUrl = "https://www.zenvovio.co.jp/smb1/smb1inf.dat"
-    bRet = b_WebHttpGet(1, qUrl, qGet, 0, "") '0：テストではない
+    bRet = b_WebHttpGet(1, qUrl, qGet, 0, "")
     If bRet = True Then
       qInf = qGet
       ' On failure qRetInf is left unchanged and the function returns False.
@@ -865,7 +865,7 @@ Module InputHelper
     Dim qUrl As String : Dim bRet As Boolean : Dim qGet As String = ""
 
     qUrl = "https://www.zenvovio.co.jp/smb1/smb1new.dat" '日付10キャラ
-    bRet = b_WebHttpGet(1, qUrl, qGet, 0, "") '0：テストではない
+    bRet = b_WebHttpGet(1, qUrl, qGet, 0, "")
 
     If bRet = True Then
       ' Longer text is cut to its first 10 characters. Shorter text passes through unchanged.
@@ -1031,8 +1031,7 @@ Module InputHelper
   End Function
 
   Public Function ReadRegionBackColor(ByVal nCboBak As Integer) As System.Drawing.Color
-    ReadRegionBackColor = Nothing
-    ' Code 1 and unknown codes give yellow. The Nothing assigned above is never returned.
+    ' Code 1 and unknown codes give yellow.
     Select Case nCboBak
       Case 2 : Return Color.Cyan
       Case 3 : Return Color.Lime
@@ -1047,7 +1046,6 @@ Module InputHelper
   End Function
 
   Public Function ClickRegionBackColor(ByVal nCboBak As Integer) As System.Drawing.Color
-    ClickRegionBackColor = Nothing
     Select Case nCboBak
       Case 2 : Return Color.Cyan
       Case 3 : Return Color.Lime

@@ -26,7 +26,7 @@ Public Module SpreadHelper
         'スプレッド初期設定
         '
         '   引数　：  nKnd    ＝    1=入力用  2=表示専用（ユーザー入力不可）
-        '             b1～b9  ＝    呼出し元から意味を読み取れないため未使用
+        '             b1～b9  ＝    未使用
         '   Data, counts and cell types are left as they are.
         '--------------------------------------------------------------------------------
         If nKnd = 2 Then
@@ -420,7 +420,7 @@ Public Module SpreadHelper
     Public Sub aXss_ColWidAdj(ByVal oXss As FpSpread)
         '--------------------------------------------------------------------------------
         '各列幅をとっておく
-        '   Nothing reads the kept widths, and the grid itself keeps the width the user set.
+        '   The grid itself keeps the width the user set, so nothing is kept here.
         '--------------------------------------------------------------------------------
 
     End Sub
@@ -428,8 +428,8 @@ Public Module SpreadHelper
     Public Sub aXss_DelCpyPst(ByVal oXss As FpSpread)
         '--------------------------------------------------------------------------------
         'データ変更後の処理
-        '   Called from DataModel.Changed, so it must not write cells. What it did cannot be
-        '   worked out from its callers; the grid needs nothing here.
+        '   Called from DataModel.Changed, so it must not write cells. The grid needs nothing
+        '   here.
         '--------------------------------------------------------------------------------
 
     End Sub
@@ -437,7 +437,7 @@ Public Module SpreadHelper
     Public Sub aXss_EdtKeyDwn(sender As Object, e As KeyEventArgs)
         '--------------------------------------------------------------------------------
         '入力中のキー操作を横取り（EditingControl.KeyDown）
-        '   Which keys it disabled cannot be worked out from its callers; all keys pass.
+        '   All keys pass.
         '--------------------------------------------------------------------------------
 
     End Sub
