@@ -53,7 +53,7 @@ Public Class StartupTests
         Directory.CreateDirectory(AppFileHelpers.o0App.qFolDatE)
         With SettingsFile.o1Set
             .nCboAf0Opa = 7 : .nCboAf0Clr = 2 : .nCboAm0Opa = 9 : .nCboAm0Clr = 3 : .nCboDblWait = 12
-            .SourceEnabled = True : .SourceFilePath = "/tmp/ベル.wav"
+            .SoundEnabled = True : .SoundFilePath = "/tmp/ベル.wav"
         End With
         Assert.True(SettingsFile.SaveSettings("set"))
         RunStep("aZza_Ini1")
@@ -61,8 +61,8 @@ Public Class StartupTests
         Assert.True(SettingsFile.LoadSettings("set"))
         With SettingsFile.o1Set
             Assert.Equal({7, 2, 9, 3, 12}, {.nCboAf0Opa, .nCboAf0Clr, .nCboAm0Opa, .nCboAm0Clr, .nCboDblWait})
-            Assert.True(.SourceEnabled)
-            Assert.Equal("/tmp/ベル.wav", .SourceFilePath)
+            Assert.True(.SoundEnabled)
+            Assert.Equal("/tmp/ベル.wav", .SoundFilePath)
         End With
         File.Delete(AppFileHelpers.o0App.qFolDatE & "smb1xset.lcl")
     End Sub
@@ -113,7 +113,7 @@ Public Class StartupTests
     End Sub
 
     Private Shared Function OsCheck() As Boolean
-        Return SystemTools.bSrt_WinVer(AppStartup.j1WinVerL, AppStartup.j1WinVerH, AppStartup.WindowsBuildMin, AppStartup.n1WinBldH,
+        Return SystemTools.bSrt_WinVer(AppStartup.j1WinVerL, AppStartup.j1WinVerH, AppStartup.n1WinBldL, AppStartup.n1WinBldH,
                                        AppStartup.z1AppNme, AppStartup.q1WinOsx, True, AppStartup.QuestionPageUrl)
     End Function
 End Class

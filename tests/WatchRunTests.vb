@@ -113,11 +113,11 @@ Public Class WatchRunTests
     Public Sub ARunReadsJudgesCountsShowsTheStatusClicksTheMarkerAndRetiresTheFrame()
         SetConditions("20", "以上", "AND判定", "0", "－")
         ClearColumn()
-        SettingsFile.o1Set.SourceEnabled = True             ' the default sound file is not on this host
+        SettingsFile.o1Set.SoundEnabled = True             ' the default sound file is not on this host
         Try
             Run("25")
         Finally
-            SettingsFile.o1Set.SourceEnabled = False
+            SettingsFile.o1Set.SoundEnabled = False
         End Try
         Assert.Equal("25", Row(AppStartup.z1AaxRowNum))
         Assert.Equal("1", Row(AppStartup.z1AaxRowCnt))

@@ -68,7 +68,7 @@ Partial Module AppFileHelpers
     Public Function IsValidPath(ByVal qPthFil As String) As Boolean
         Dim bRet As Boolean = False
 
-        ' Nothing throws here. Empty or blank-only input returns False.
+        ' Passing Nothing throws at Trim. Empty or blank-only input returns False.
         If qPthFil.Trim() <> "" Then
             Dim cInvalid As Char() = Path.GetInvalidPathChars()
 

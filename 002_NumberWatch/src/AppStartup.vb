@@ -25,7 +25,7 @@ Module AppStartup
     ' ファイル最小幅
     Public Const z1Af0MinW As Integer = 50
     ' 数値最大桁数
-    Public Const MenuWindowSize As Integer = 24
+    Public Const MaxNumberDigits As Integer = 24
     ' 
     ' 実行ファイル名
     Public Const z1ExeNum As String = "smb1num.exe"
@@ -200,7 +200,7 @@ Module AppStartup
     Public FrameCount As Integer = 0
     ' ＯＳビルド
     Public n1WinBldH As Integer = 0
-    Public WindowsBuildMin As Integer = 0
+    Public n1WinBldL As Integer = 0
     ' ＯＳバージョン
     Public j1WinVerH As Decimal = 0
     Public j1WinVerL As Decimal = 0
@@ -305,7 +305,7 @@ Module AppStartup
                 If AppFileHelpers.b_Upx3(UpxUrl, UpxFileName, AppFileHelpers.q_StrLft(z1AppVer, 8, 0), "smb1.exe", z1AppNme, AppFileHelpers.q0Msg, True) Then GoTo AppExit
             End If
             ' ＯＳバージョン、ＯＳビルドの確認
-            If SystemTools.bSrt_WinVer(j1WinVerL, j1WinVerH, WindowsBuildMin, n1WinBldH,
+            If SystemTools.bSrt_WinVer(j1WinVerL, j1WinVerH, n1WinBldL, n1WinBldH,
                                z1AppNme, q1WinOsx, True, QuestionPageUrl) Then
                 ' 
                 ' ウインドウロゴ画像取得（補正ファイル）
@@ -421,7 +421,7 @@ AppExit:
 
         ' 
         ' ステイトメント
-        Dim w As Integer
+        Dim nIdx As Integer
 
         '
         ' ダイアログシート設定
@@ -522,15 +522,15 @@ AppExit:
             ' 高さ
             .nMdiHei = 0
             '
-            For w = 1 To MaxFrameCount
+            For nIdx = 1 To MaxFrameCount
                 ' ダイアログシート設定
-                ReadClipboards(w) = InputHelper.DefaultReadClipboard()
-                ClickClipboards(w) = InputHelper.DefaultClickClipboard()
-                ConditionClipboards(w) = InputHelper.DefaultConditionClipboard()
-                Dim zFrm As String = AppFileHelpers.q_StrRit((w + 100).ToString, 2, 0)
-                ReadFileNames(w) = .qFolDatE & ReadFileHeader & zFrm & LocalFileExtension
-                ClickFileNames(w) = .qFolDatE & ClickFileHeader & zFrm & LocalFileExtension
-                ConditionFileNames(w) = .qFolDatE & ConditionFileHeader & zFrm & LocalFileExtension
+                ReadClipboards(nIdx) = InputHelper.DefaultReadClipboard()
+                ClickClipboards(nIdx) = InputHelper.DefaultClickClipboard()
+                ConditionClipboards(nIdx) = InputHelper.DefaultConditionClipboard()
+                Dim qFrm As String = AppFileHelpers.q_StrRit((nIdx + 100).ToString, 2, 0)
+                ReadFileNames(nIdx) = .qFolDatE & ReadFileHeader & qFrm & LocalFileExtension
+                ClickFileNames(nIdx) = .qFolDatE & ClickFileHeader & qFrm & LocalFileExtension
+                ConditionFileNames(nIdx) = .qFolDatE & ConditionFileHeader & qFrm & LocalFileExtension
             Next
             ' 設定（自動初期化無しで２０２４年２月１０日に確定、つまり、一括置き換えした）
             With SettingsFile.o1Set
@@ -545,9 +545,9 @@ AppExit:
                 ' ダブりクリック上限時間（のみ、初期値数値１０設定）　１（0.1秒）～
                 .nCboDblWait = 10
                 ' 音声再生の有無
-                .SourceEnabled = False
+                .SoundEnabled = False
                 ' 音声再生のファイルアドレス
-                .SourceFilePath = "C:\Windows\Media\Alarm05.wav"
+                .SoundFilePath = "C:\Windows\Media\Alarm05.wav"
             End With
         End With
 
@@ -561,7 +561,7 @@ AppExit:
         InputHelper.[Function].bAd1 = False
         j1WinVerL = "10.0"
         j1WinVerH = "11.0"
-        WindowsBuildMin = 10240 ' OS バージョン 10、サービスパック 1 ～
+        n1WinBldL = 10240 ' OS バージョン 10、サービスパック 1 ～
         n1WinBldH = 26101 ' 大型プレビューアプデ　一旦２６１００前
         q1WinOsx = "日本語 Windows 11(大型アップデート考慮制限) / Windows 10"
         '
@@ -637,7 +637,7 @@ AppExit:
         ' 
         ' ステイトメント
         Dim qRet As String = ""
-        Dim Dmy As Rectangle = Screen.PrimaryScreen.WorkingArea
+        Dim oWrkAra As Rectangle = Screen.PrimaryScreen.WorkingArea
 
         '
         ' レジストリから取得
@@ -760,13 +760,13 @@ AppExit:
             If qRet <> "" Then
                 .nMdiLft = AppFileHelpers.n_Cchg(qRet)
                 ' 0は、may be nothing等で使用（念のため）
-                If .nMdiLft < 1 OrElse .nMdiLft > Dmy.Width - z1Af0MinH Then .nMdiLft = 0
+                If .nMdiLft < 1 OrElse .nMdiLft > oWrkAra.Width - z1Af0MinH Then .nMdiLft = 0
             End If
             AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "top", qRet, 0, "")
             If qRet <> "" Then
                 .nMdiTop = AppFileHelpers.n_Cchg(qRet)
                 ' 0は、may be nothing等で使用（念のため）
-                If .nMdiTop < 1 OrElse .nMdiTop > Dmy.Height - z1Af0MinH Then .nMdiTop = 0
+                If .nMdiTop < 1 OrElse .nMdiTop > oWrkAra.Height - z1Af0MinH Then .nMdiTop = 0
             End If
             AppFileHelpers.b0Dmy = AppFileHelpers.b_Reg(1, z1AppId, "app", "wid", qRet, 0, "")
             If qRet <> "" AndAlso AppFileHelpers.n_Cchg(qRet) > 0 Then .nMdiWid = AppFileHelpers.n_Cchg(qRet)

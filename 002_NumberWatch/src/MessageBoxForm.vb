@@ -361,7 +361,7 @@ Exit_Function:
 
     End Sub
 
-    Private Sub BtnOkx1_Click(sender As Object, e As EventArgs) Handles OkButton.Click
+    Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
 
         ' OK and Yes both return 1, so callers cannot tell them apart.
         o0MsbT.nRet = 1
@@ -378,7 +378,7 @@ Exit_Function:
     '/ ===================================================================
     '/　モジュール名 ： タイマー処理
     '/ ===================================================================
-    Private Sub TmrClo1_Tick(sender As Object, e As EventArgs) Handles CloseTimer.Tick
+    Private Sub CloseTimer_Tick(sender As Object, e As EventArgs) Handles CloseTimer.Tick
 
         ' A single tick closes the dialog and leaves nRet at 0.
         Me.Close()
@@ -398,37 +398,36 @@ Exit_Function:
         '/ -------------------------------------------------------------------
         '/　変数定義
         '/ -------------------------------------------------------------------
-        Dim bOne As Boolean = True
-        Dim bTwo As Boolean = False
+        Dim bWid As Boolean = False
         '
         Dim nRow As Integer = 0
         Dim nLen As Integer = 0
         Dim nFil As Integer = 0
         Dim nFor As Integer = 0
         '
-        Dim zCol(0) As String
+        Dim qRowA(0) As String
 
         '¶ ボタン文字数チェック（はい•キャンセル）
-        If o0MsbT.nKnd = -2 Then bTwo = True
+        If o0MsbT.nKnd = -2 Then bWid = True
         '
         '¶ 改行数チェック
-        a_ClpAryRow(o0MsbT.qMsg, nRow, zCol)
+        a_ClpAryRow(o0MsbT.qMsg, nRow, qRowA)
         ' Height is counted in lines: every line plus one extra per full 90 of its n_LenB value.
         nFil = nRow
         For nFor = 1 To nRow
             '
-            nLen = n_LenB(zCol(nFor))
+            nLen = n_LenB(qRowA(nFor))
             ' A line over 50 also widens the dialog. Example: 3 lines, one with n_LenB 200, gives
             ' nFil 3 + 2 = 5, a height of 250 and a width of 650.
             If nLen > 50 Then
-                bTwo = True
+                bWid = True
                 nFil = nFil + (nLen \ 90)
             End If
             '
         Next
         '
         '¶ 幅指定
-        If bTwo = bOne Then
+        If bWid Then
             ' 650 makes room for three buttons (nKnd -2) or long lines. Otherwise the width is
             ' 450.
             nRetWid = 650

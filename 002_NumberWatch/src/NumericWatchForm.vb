@@ -379,9 +379,9 @@ Loop1E: ''処理終了（メイン終了）
 
     Private Sub aAax_ExeSou()
         With SettingsFile.o1Set
-            If .SourceEnabled Then
-                If Not .SourceFilePath = "" Then
-                    Call aAax_ExeSouPly(o2Player, .SourceFilePath)
+            If .SoundEnabled Then
+                If Not .SoundFilePath = "" Then
+                    Call aAax_ExeSouPly(o2Player, .SoundFilePath)
                 End If
             End If
         End With

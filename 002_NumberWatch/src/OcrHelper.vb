@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 
 Module OcrHelper
     '【暫定】日本語変換付き英数字取得処理（ＯＣＲ、命令送信版）
-    '　OCRエンジン（Debian の tesseract-ocr）へ命令を送り、画像の数値部分を取得する
+    '　OCRエンジン（tesseract-ocr）へ命令を送り、画像の数値部分を取得する
 
     Private Const z2OcrCmd As String = "tesseract"                                     'OCRエンジン
     Private Const z2OcrArg As String = " stdout --psm 7 -l eng -c tessedit_char_whitelist=0123456789.-,"
@@ -12,7 +12,7 @@ Module OcrHelper
     Private q2OcrSts As String = "未起動"   '状態
     Private q2OcrTxt As String = ""         '読取結果（エンジンの出力そのまま）
     Private q2OcrPng As String = ""         '最終読取画像
-    Private n2OcrMs As Long = 0             '最終読取時間（ミリ秒）
+    Private m2OcrMs As Long = 0             '最終読取時間（ミリ秒）
     Private o2OcrPrc As Process = Nothing   '実行中のエンジン
 
     'OCR開始：エンジンの有無と版を確認する（エラーは状態に記録）
@@ -38,7 +38,7 @@ Module OcrHelper
             q2OcrTxt = ""
             q2OcrSts = "エラー"
         End If
-        n2OcrMs = oSw.ElapsedMilliseconds
+        m2OcrMs = oSw.ElapsedMilliseconds
     End Sub
 
     'OCR数値：読取結果の数値部分（半角、符号・小数点付き、読めなければ""）
@@ -67,7 +67,7 @@ Module OcrHelper
         MessageBoxForm.n_MsgBox(1, "エンジン：" & If(q2OcrVer = "", "未導入", q2OcrVer) & vbCrLf &
                                    "状態：" & q2OcrSts & vbCrLf &
                                    "画像：" & q2OcrPng & vbCrLf &
-                                   "結果：" & q2OcrTxt.Trim & "（" & n2OcrMs & "ms）", "ＯＣＲ確認", 30)
+                                   "結果：" & q2OcrTxt.Trim & "（" & m2OcrMs & "ms）", "ＯＣＲ確認", 30)
     End Sub
 
     'OCR状態：状態表示用の短い文字列

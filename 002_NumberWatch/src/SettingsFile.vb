@@ -12,8 +12,8 @@ Module SettingsFile
         Public nCboAm0Opa As Integer
         Public nCboAm0Clr As Integer
         Public nCboDblWait As Integer
-        Public SourceEnabled As Boolean
-        Public SourceFilePath As String
+        Public SoundEnabled As Boolean
+        Public SoundFilePath As String
     End Structure
 
     ' 設定項目
@@ -158,8 +158,8 @@ Module SettingsFile
                     o1Set.nCboAm0Clr = CInt(oSr.ReadLine())
                     o1Set.nCboDblWait = CInt(oSr.ReadLine())
                     ' CBool accepts the "True"/"False" text that WriteLine produces for a Boolean.
-                    o1Set.SourceEnabled = CBool(oSr.ReadLine())
-                    o1Set.SourceFilePath = oSr.ReadLine()
+                    o1Set.SoundEnabled = CBool(oSr.ReadLine())
+                    o1Set.SoundFilePath = oSr.ReadLine()
                     oSr.Close()
                     oSr.Dispose()
                     oSr = Nothing
@@ -256,8 +256,8 @@ Module SettingsFile
             oSw.WriteLine(o1Set.nCboAm0Opa)
             oSw.WriteLine(o1Set.nCboAm0Clr)
             oSw.WriteLine(o1Set.nCboDblWait)
-            oSw.WriteLine(o1Set.SourceEnabled)
-            oSw.WriteLine(o1Set.SourceFilePath)
+            oSw.WriteLine(o1Set.SoundEnabled)
+            oSw.WriteLine(o1Set.SoundFilePath)
             oSw.Close()
             oSw.Dispose()
         Catch ex As Exception

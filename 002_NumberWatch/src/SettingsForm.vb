@@ -188,11 +188,11 @@ Public Class SettingsForm
         With XssSou1
             .SuspendLayout()
             With SettingsFile.o1Set
-                SpreadHelper.aXss_SetChk(XssSou1, 1, 1, .SourceEnabled)
+                SpreadHelper.aXss_SetChk(XssSou1, 1, 1, .SoundEnabled)
             End With
             .ResumeLayout()
         End With
-        LblSou1.Text = SettingsFile.o1Set.SourceFilePath
+        LblSou1.Text = SettingsFile.o1Set.SoundFilePath
         AppFileHelpers.b0Evt = True
     End Sub
     Private Sub aSet_SetDat()
@@ -202,9 +202,9 @@ Public Class SettingsForm
             .nCboAm0Opa = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 3)
             .nCboAm0Clr = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 4)
             .nCboDblWait = SpreadHelper.nXss_GetCboIdx(XssGen1, 1, 5)
-            .SourceEnabled = SpreadHelper.bXss_GetChk(XssSou1, 1, 1)
+            .SoundEnabled = SpreadHelper.bXss_GetChk(XssSou1, 1, 1)
             ' An empty path is saved as is, and playback then does nothing.
-            .SourceFilePath = LblSou1.Text
+            .SoundFilePath = LblSou1.Text
         End With
     End Sub
     Private Sub aSet_SouCls()

@@ -6,7 +6,7 @@ Module SystemTools
     '　強制シャットダウン (nKnd=1)
     '　強制再起動         (nKnd=2)
     Public Sub aSrt_PcEnd(ByVal nKnd As Integer)
-        Dim qOpt As Integer
+        Dim nOpt As Integer
         Dim qOpr As System.Management.ConnectionOptions
         Dim qScp As System.Management.ManagementScope
         Dim qQry As System.Management.ObjectQuery
@@ -17,11 +17,11 @@ Module SystemTools
         ' connecting.
         Select Case nKnd
             Case 0
-                qOpt = 4
+                nOpt = 4
             Case 1
-                qOpt = 5
+                nOpt = 5
             Case 2
-                qOpt = 6
+                nOpt = 6
             Case Else
                 Exit Sub
         End Select
@@ -43,7 +43,7 @@ Module SystemTools
             qPrm = qMoc.GetMethodParameters("Win32Shutdown")
             ' Flags carries the value mapped above, and Reserved is ignored by the method, so it
             ' is passed as 0.
-            qPrm("Flags") = qOpt
+            qPrm("Flags") = nOpt
             qPrm("Reserved") = 0
             'メソッドの実行 
             qMoc.InvokeMethod("Win32Shutdown", qPrm, Nothing)
@@ -59,7 +59,7 @@ Module SystemTools
     Public Function ChooseDefaultPrinterWmi() As Boolean
         ' Stays False if the dialog is cancelled or no WMI printer name equals the chosen name.
         Dim bSts As Boolean
-        Dim nSts As Long
+        Dim mSts As Long
         Dim qPrt As String
 
         ' ralteNix m Call API
@@ -86,8 +86,8 @@ Module SystemTools
                 If qMob("Name").ToString = qPrt Then
                     ' A SetDefaultPrinter returnValue of 0 means success. If several printers
                     ' match, the last result decides bSts.
-                    nSts = Convert.ToInt64(qMob.InvokeMethod("SetDefaultPrinter", Nothing, Nothing).Item("returnValue"))
-                    If nSts = 0 Then bSts = True Else bSts = False
+                    mSts = Convert.ToInt64(qMob.InvokeMethod("SetDefaultPrinter", Nothing, Nothing).Item("returnValue"))
+                    If mSts = 0 Then bSts = True Else bSts = False
                 End If
             Next
 
@@ -122,11 +122,11 @@ Module SystemTools
 
             ' WScript.Network is created late-bound by ProgID, so no COM reference is needed at
             ' build time.
-            Dim qMyt As Type = Type.GetTypeFromProgID("WScript.Network")
-            Dim qMyt1 As Object = Activator.CreateInstance(qMyt)
+            Dim oNetTyp As Type = Type.GetTypeFromProgID("WScript.Network")
+            Dim oNet As Object = Activator.CreateInstance(oNetTyp)
             ' Exceptions from this call are not caught here and go to the caller. bSts becomes
             ' True only after the call returns.
-            qMyt.InvokeMember("SetDefaultPrinter", Reflection.BindingFlags.InvokeMethod, Nothing, qMyt1, New Object() {qPrt})
+            oNetTyp.InvokeMember("SetDefaultPrinter", Reflection.BindingFlags.InvokeMethod, Nothing, oNet, New Object() {qPrt})
             bSts = True
         End If
 
@@ -143,7 +143,7 @@ Module SystemTools
         ' Same WMI path as ChooseDefaultPrinterWmi but without a dialog. Returns False when no
         ' printer has exactly the name qPrt.
         Dim bSts As Boolean
-        Dim nSts As Long
+        Dim mSts As Long
         Dim qMos As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer")
         Dim qMoc As System.Management.ManagementObjectCollection
         Dim qMob As System.Management.ManagementObject
@@ -151,8 +151,8 @@ Module SystemTools
         qMoc = qMos.Get
         For Each qMob In qMoc
             If qMob("Name").ToString = qPrt Then
-                nSts = Convert.ToInt64(qMob.InvokeMethod("SetDefaultPrinter", Nothing, Nothing).Item("returnValue"))
-                If nSts = 0 Then bSts = True Else bSts = False
+                mSts = Convert.ToInt64(qMob.InvokeMethod("SetDefaultPrinter", Nothing, Nothing).Item("returnValue"))
+                If mSts = 0 Then bSts = True Else bSts = False
             End If
         Next
 
@@ -325,8 +325,8 @@ Module SystemTools
                 ' The version is split on dots, and the first three parts fill major, minor and
                 ' build, e.g. "10.0.19045" gives 10, 0 and 19045. Later parts are ignored, and
                 ' outputs for missing parts are left unchanged.
-                Dim asVerA As String() = Split(qVer, ".")
-                For Each qWrk In asVerA
+                Dim qVerA As String() = Split(qVer, ".")
+                For Each qWrk In qVerA
                     nCnt += 1
                     Select Case nCnt
                         Case 1
@@ -337,7 +337,7 @@ Module SystemTools
                             nRetBld = n_Cchg(qWrk)
                     End Select
 
-                Next 'For Each qWrk In asVerA
+                Next 'For Each qWrk In qVerA
             End If
             objItems = Nothing
         Catch ex As Exception

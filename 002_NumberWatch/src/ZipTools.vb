@@ -67,7 +67,7 @@ Module ZipTools
         Try
             '
             Dim zip As New C1.C1Zip.C1ZipFile
-            ' ZIPファイルを開く 
+            ' ZIPファイルを作成する
             zip.Create(qRetFil)
             ' The password is set before any entry is added, so every entry added below uses it.
             zip.Password = qPwd
