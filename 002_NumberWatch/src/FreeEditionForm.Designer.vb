@@ -45,7 +45,7 @@ Partial Class FreeEditionForm
         Me.LblTtl1 = New System.Windows.Forms.Label()
         Me.BtnUpd1 = New System.Windows.Forms.Button()
         Me.BtnSitS = New System.Windows.Forms.Button()
-        Me.HelpButton = New System.Windows.Forms.Button()
+        Me.BtnHlp1 = New System.Windows.Forms.Button()
         Me.BtnSitW = New System.Windows.Forms.Button()
         Me.BtnEnd1 = New System.Windows.Forms.Button()
         Me.PicTtl1 = New System.Windows.Forms.PictureBox()
@@ -347,16 +347,16 @@ Partial Class FreeEditionForm
         Me.BtnSitS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BtnSitS.UseVisualStyleBackColor = true
         '
-        'HelpButton
+        'BtnHlp1
         '
-        Me.HelpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
-        Me.HelpButton.AutoSize = true
-        Me.HelpButton.Image = CType(resources.GetObject("BtnHlp1.Image"),System.Drawing.Image)
-        Me.HelpButton.Location = New System.Drawing.Point(733, 2)
-        Me.HelpButton.Name = "HelpButton"
-        Me.HelpButton.Size = New System.Drawing.Size(40, 38)
-        Me.HelpButton.TabIndex = 91
-        Me.HelpButton.UseVisualStyleBackColor = true
+        Me.BtnHlp1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
+        Me.BtnHlp1.AutoSize = true
+        Me.BtnHlp1.Image = CType(resources.GetObject("BtnHlp1.Image"),System.Drawing.Image)
+        Me.BtnHlp1.Location = New System.Drawing.Point(733, 2)
+        Me.BtnHlp1.Name = "BtnHlp1"
+        Me.BtnHlp1.Size = New System.Drawing.Size(40, 38)
+        Me.BtnHlp1.TabIndex = 91
+        Me.BtnHlp1.UseVisualStyleBackColor = true
         '
         'BtnSitW
         '
@@ -528,7 +528,7 @@ Partial Class FreeEditionForm
         Me.Controls.Add(Me.LblTtl1)
         Me.Controls.Add(Me.BtnUpd1)
         Me.Controls.Add(Me.BtnSitS)
-        Me.Controls.Add(Me.HelpButton)
+        Me.Controls.Add(Me.BtnHlp1)
         Me.Controls.Add(Me.BtnSitW)
         Me.Controls.Add(Me.BtnEnd1)
         Me.Controls.Add(Me.PicTtl1)
@@ -571,7 +571,7 @@ End Sub
     Friend WithEvents LblTtl1 As Label
     Friend WithEvents BtnUpd1 As Button
     Friend WithEvents BtnSitS As Button
-    Friend WithEvents HelpButton As Button
+    Friend WithEvents BtnHlp1 As Button
     Friend WithEvents BtnSitW As Button
     Friend WithEvents BtnEnd1 As Button
     Friend WithEvents PicTtl1 As PictureBox

@@ -75,8 +75,8 @@ Public Class FreeEditionForm
         OpenInstallFolder(Me, 1)
     End Sub
 
-    Private Sub HelpButton_Click(
-             sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub BtnHlp1_Click(
+             sender As Object, e As EventArgs) Handles BtnHlp1.Click
         ShowHelpFor(Me, "fre1")
     End Sub
 
@@ -224,7 +224,7 @@ Public Class FreeEditionForm
     ''' </summary>
     Private Sub aFre_Prp()
         StyleForm(Me, StatusLabel, z2FrmTtl, "　最新情報取得中です・・・")
-        a_TolTip(HelpButton, "表示しているウインドウのヘルプを表示します", 500, 5000)
+        a_TolTip(BtnHlp1, "表示しているウインドウのヘルプを表示します", 500, 5000)
         LblTtl1.Text = "数値を見張り、数値を判断するユーティリティソフト"
         VersionLabel.Text = "詳細バージョン番号：" & q_StrLen("1.0.0.02.a", 8)
     End Sub

@@ -28,7 +28,7 @@ Partial Class InitialConnectionForm
         Me.BtnFol1 = New System.Windows.Forms.Button()
         Me.LblTtl1 = New System.Windows.Forms.Label()
         Me.BtnUpd1 = New System.Windows.Forms.Button()
-        Me.HelpButton = New System.Windows.Forms.Button()
+        Me.BtnHlp1 = New System.Windows.Forms.Button()
         Me.BtnSitW = New System.Windows.Forms.Button()
         Me.BtnSitS = New System.Windows.Forms.Button()
         Me.BtnEnd1 = New System.Windows.Forms.Button()
@@ -125,16 +125,16 @@ Partial Class InitialConnectionForm
         Me.BtnUpd1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BtnUpd1.UseVisualStyleBackColor = True
         '
-        'HelpButton
+        'BtnHlp1
         '
-        Me.HelpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HelpButton.AutoSize = True
-        Me.HelpButton.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
-        Me.HelpButton.Location = New System.Drawing.Point(733, 4)
-        Me.HelpButton.Name = "HelpButton"
-        Me.HelpButton.Size = New System.Drawing.Size(40, 38)
-        Me.HelpButton.TabIndex = 7
-        Me.HelpButton.UseVisualStyleBackColor = True
+        Me.BtnHlp1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnHlp1.AutoSize = True
+        Me.BtnHlp1.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
+        Me.BtnHlp1.Location = New System.Drawing.Point(733, 4)
+        Me.BtnHlp1.Name = "BtnHlp1"
+        Me.BtnHlp1.Size = New System.Drawing.Size(40, 38)
+        Me.BtnHlp1.TabIndex = 7
+        Me.BtnHlp1.UseVisualStyleBackColor = True
         '
         'BtnSitW
         '
@@ -541,7 +541,7 @@ Partial Class InitialConnectionForm
         Me.Controls.Add(Me.LblTtl1)
         Me.Controls.Add(Me.BtnUpd1)
         Me.Controls.Add(Me.BtnSitS)
-        Me.Controls.Add(Me.HelpButton)
+        Me.Controls.Add(Me.BtnHlp1)
         Me.Controls.Add(Me.BtnSitW)
         Me.Controls.Add(Me.BtnEnd1)
         Me.Controls.Add(Me.PicTtl1)
@@ -571,7 +571,7 @@ Partial Class InitialConnectionForm
     Friend WithEvents BtnFol1 As System.Windows.Forms.Button
     Friend WithEvents LblTtl1 As System.Windows.Forms.Label
     Friend WithEvents BtnUpd1 As System.Windows.Forms.Button
-    Friend WithEvents HelpButton As System.Windows.Forms.Button
+    Friend WithEvents BtnHlp1 As System.Windows.Forms.Button
     Friend WithEvents BtnSitW As System.Windows.Forms.Button
     Friend WithEvents BtnSitS As System.Windows.Forms.Button
     Friend WithEvents BtnEnd1 As System.Windows.Forms.Button

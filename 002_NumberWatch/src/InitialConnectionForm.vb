@@ -114,7 +114,7 @@ Public Class InitialConnectionForm
         InputHelper.OpenInstallFolder(Me, 1)
 
     End Sub
-    Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub BtnHlp1_Click(sender As Object, e As EventArgs) Handles BtnHlp1.Click
         '
         'ヘルプボタン押下時処理
         '
@@ -332,7 +332,7 @@ Public Class InitialConnectionForm
         InputHelper.StyleForm(Me, StatusLabel, z2FrmTtl, "　最新情報取得中です・・・")
 
         'ツールチップ
-        a_TolTip(HelpButton, "表示しているウインドウのヘルプを表示します", 500, 5000)
+        a_TolTip(BtnHlp1, "表示しているウインドウのヘルプを表示します", 500, 5000)
 
         'フォーム
         LblTtl1.Text = "数値を見張り、数値を判断するユーティリティソフト"

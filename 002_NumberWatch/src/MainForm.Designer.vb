@@ -33,7 +33,7 @@ Partial Class MainForm
         Me.MouseModeLabel = New System.Windows.Forms.Label()
         Me.NumberFrameButton = New System.Windows.Forms.Button()
         Me.NumberFrameLabel = New System.Windows.Forms.Label()
-        Me.HelpButton = New System.Windows.Forms.Button()
+        Me.BtnHlp1 = New System.Windows.Forms.Button()
         Me.MaintenanceLabel = New System.Windows.Forms.Label()
         Me.BackgroundLabel = New System.Windows.Forms.Label()
         Me.StaStr1 = New System.Windows.Forms.StatusStrip()
@@ -73,7 +73,7 @@ Partial Class MainForm
         Me.PnlTop1.Controls.Add(Me.MouseModeLabel)
         Me.PnlTop1.Controls.Add(Me.NumberFrameButton)
         Me.PnlTop1.Controls.Add(Me.NumberFrameLabel)
-        Me.PnlTop1.Controls.Add(Me.HelpButton)
+        Me.PnlTop1.Controls.Add(Me.BtnHlp1)
         Me.PnlTop1.Controls.Add(Me.MaintenanceLabel)
         Me.PnlTop1.Controls.Add(Me.BackgroundLabel)
         Me.PnlTop1.Dock = System.Windows.Forms.DockStyle.Top
@@ -175,18 +175,18 @@ Partial Class MainForm
         Me.NumberFrameLabel.Text = "数値枠"
         Me.NumberFrameLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'HelpButton
+        'BtnHlp1
         '
-        Me.HelpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HelpButton.AutoSize = True
-        Me.HelpButton.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
-        Me.HelpButton.Location = New System.Drawing.Point(473, 3)
-        Me.HelpButton.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.HelpButton.Name = "HelpButton"
-        Me.HelpButton.Size = New System.Drawing.Size(47, 41)
-        Me.HelpButton.TabIndex = 21
-        Me.HelpButton.TabStop = False
-        Me.HelpButton.UseVisualStyleBackColor = True
+        Me.BtnHlp1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnHlp1.AutoSize = True
+        Me.BtnHlp1.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
+        Me.BtnHlp1.Location = New System.Drawing.Point(473, 3)
+        Me.BtnHlp1.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.BtnHlp1.Name = "BtnHlp1"
+        Me.BtnHlp1.Size = New System.Drawing.Size(47, 41)
+        Me.BtnHlp1.TabIndex = 21
+        Me.BtnHlp1.TabStop = False
+        Me.BtnHlp1.UseVisualStyleBackColor = True
         '
         'MaintenanceLabel
         '
@@ -419,7 +419,7 @@ Partial Class MainForm
     Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents MaintenanceLabel As Label
     Friend WithEvents MaintenanceTimer As Timer
-    Friend WithEvents HelpButton As Button
+    Friend WithEvents BtnHlp1 As Button
     Friend WithEvents MouseModeButton As Button
     Friend WithEvents MouseModeLabel As Label
     Friend WithEvents NumberFrameButton As Button

@@ -1,8 +1,8 @@
 Public Class MainForm
 
     ''' <summary>
-    ''' Set only after the first ChangeView, so the clipboard copy ranges are bound once, with the
-    ''' row counts each sheet has at that moment.
+    ''' True until the first ChangeView, so the clipboard copy ranges are bound once, with the row
+    ''' counts each sheet has at that moment.
     ''' </summary>
     Dim isFirstChange As Boolean = True
 
@@ -99,13 +99,9 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub BtnHlp1_Click(sender As Object, e As EventArgs) Handles BtnHlp1.Click
 
-        Dim oFrm As Form = MainWindow
-        ShowHelpFor(oFrm, qAaa_HlpKnd())
-        ' MainWindow is put back after the help call, so whatever ShowHelpFor leaves in it does
-        ' not last.
-        MainWindow = oFrm
+        ShowHelpFor(MainWindow, qAaa_HlpKnd())
 
     End Sub
 
@@ -138,8 +134,8 @@ Public Class MainForm
 
         Dim i As Integer
 
-        Dim c1 As Color = Color.RosyBrown
-        Dim c2 As Color = Color.MistyRose
+        Dim kOff As Color = Color.RosyBrown
+        Dim kOn As Color = Color.MistyRose
 
         Select Case qKnd
 
@@ -150,18 +146,18 @@ Public Class MainForm
                 If ClickMouseWindow.Visible Then
                     ClickMouseWindow.Visible = False
                     MouseModeButton.Enabled = True
-                    MouseModeLabel.BackColor = c1
+                    MouseModeLabel.BackColor = kOff
                 End If
                 If NumericWatchWindow.Visible Then
                     NumericWatchWindow.Visible = False
                     RunButton.Enabled = True
-                    RunLabel.BackColor = c1
+                    RunLabel.BackColor = kOff
                 End If
 
                 NumberFrameWindow.Visible = True
 
                 NumberFrameButton.Enabled = False
-                NumberFrameLabel.BackColor = c2
+                NumberFrameLabel.BackColor = kOn
                 StatusLabel.Text = "　数値枠フォームを、読み取りたい数値に配置してください。"
 
             Case "aam"
@@ -171,18 +167,18 @@ Public Class MainForm
                 If NumberFrameWindow.Visible Then
                     NumberFrameWindow.Visible = False
                     NumberFrameButton.Enabled = True
-                    NumberFrameLabel.BackColor = c1
+                    NumberFrameLabel.BackColor = kOff
                 End If
                 If NumericWatchWindow.Visible Then
                     NumericWatchWindow.Visible = False
                     RunButton.Enabled = True
-                    RunLabel.BackColor = c1
+                    RunLabel.BackColor = kOff
                 End If
 
                 ClickMouseWindow.Visible = True
 
                 MouseModeButton.Enabled = False
-                MouseModeLabel.BackColor = c2
+                MouseModeLabel.BackColor = kOn
                 StatusLabel.Text = "　クリックマウスフォームを、クリックしたい位置に配置してください。"
 
             Case "aax"
@@ -192,18 +188,18 @@ Public Class MainForm
                 If NumberFrameWindow.Visible Then
                     NumberFrameWindow.Visible = False
                     NumberFrameButton.Enabled = True
-                    NumberFrameLabel.BackColor = c1
+                    NumberFrameLabel.BackColor = kOff
                 End If
                 If ClickMouseWindow.Visible Then
                     ClickMouseWindow.Visible = False
                     MouseModeButton.Enabled = True
-                    MouseModeLabel.BackColor = c1
+                    MouseModeLabel.BackColor = kOff
                 End If
 
                 NumericWatchWindow.Visible = True
 
                 RunButton.Enabled = False
-                RunLabel.BackColor = c2
+                RunLabel.BackColor = kOn
                 StatusLabel.Text = "　［数値読取実行］で数値見張り実行、［数値読取停止］で実行停止します。"
 
         End Select
@@ -317,7 +313,7 @@ Public Class MainForm
 
     Private Sub PrepareForm()
 
-        a_TolTip(HelpButton, "表示しているウインドウのヘルプを表示します", 500, 5000)
+        a_TolTip(BtnHlp1, "表示しているウインドウのヘルプを表示します", 500, 5000)
         a_TolTip(NumberFrameButton, "数値枠フォームを配置します", 500, 5000)
         a_TolTip(MouseModeButton, "クリックマウスフォームを配置します", 500, 5000)
         a_TolTip(RunButton, "数値の見張りを実行します", 500, 5000)

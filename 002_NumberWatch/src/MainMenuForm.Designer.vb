@@ -24,7 +24,7 @@ Partial Class MainMenuForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainMenuForm))
-        Me.HelpButton = New System.Windows.Forms.Button()
+        Me.BtnHlp1 = New System.Windows.Forms.Button()
         Me.StaStr1 = New System.Windows.Forms.StatusStrip()
         Me.StatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
@@ -65,16 +65,16 @@ Partial Class MainMenuForm
         CType(Me.PicTtl1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'HelpButton
+        'BtnHlp1
         '
-        Me.HelpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HelpButton.AutoSize = True
-        Me.HelpButton.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
-        Me.HelpButton.Location = New System.Drawing.Point(733, 4)
-        Me.HelpButton.Name = "HelpButton"
-        Me.HelpButton.Size = New System.Drawing.Size(40, 38)
-        Me.HelpButton.TabIndex = 510
-        Me.HelpButton.UseVisualStyleBackColor = True
+        Me.BtnHlp1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnHlp1.AutoSize = True
+        Me.BtnHlp1.Image = CType(resources.GetObject("BtnHlp1.Image"), System.Drawing.Image)
+        Me.BtnHlp1.Location = New System.Drawing.Point(733, 4)
+        Me.BtnHlp1.Name = "BtnHlp1"
+        Me.BtnHlp1.Size = New System.Drawing.Size(40, 38)
+        Me.BtnHlp1.TabIndex = 510
+        Me.BtnHlp1.UseVisualStyleBackColor = True
         '
         'StaStr1
         '
@@ -494,7 +494,7 @@ Partial Class MainMenuForm
         Me.Controls.Add(Me.ManageGroup)
         Me.Controls.Add(Me.PermitGroup)
         Me.Controls.Add(Me.StatusGroup)
-        Me.Controls.Add(Me.HelpButton)
+        Me.Controls.Add(Me.BtnHlp1)
         Me.Controls.Add(Me.StaStr1)
         Me.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -513,7 +513,7 @@ Partial Class MainMenuForm
         Me.PerformLayout()
 
     End Sub
-    Friend Shadows WithEvents HelpButton As System.Windows.Forms.Button
+    Friend WithEvents BtnHlp1 As System.Windows.Forms.Button
     Friend WithEvents StaStr1 As System.Windows.Forms.StatusStrip
     Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel

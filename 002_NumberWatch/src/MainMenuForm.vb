@@ -59,7 +59,7 @@ Public Class MainMenuForm
         Call aFst_CldBak()
     End Sub
 
-    Private Sub BtnEnd1_Click_1(sender As Object, e As EventArgs) Handles BtnEnd1.Click
+    Private Sub BtnEnd1_Click(sender As Object, e As EventArgs) Handles BtnEnd1.Click
         Me.Close()
     End Sub
 
@@ -67,7 +67,7 @@ Public Class MainMenuForm
         Call OpenInstallFolder(Me, 1)                                            ' ソフトフォルダーを開く
     End Sub
 
-    Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub BtnHlp1_Click(sender As Object, e As EventArgs) Handles BtnHlp1.Click
         Call ShowHelpFor(Me, "fst2")                                             ' Helpを開く
     End Sub
 
@@ -363,7 +363,7 @@ LblEnd:
 
         Call StyleForm(Me, StatusLabel, z2FrmTtl, z2FrmMsg)                      ' 共通初期設定
 
-        Call a_TolTip(HelpButton, "表示しているウインドウのヘルプを表示します", 500, 5000)
+        Call a_TolTip(BtnHlp1, "表示しているウインドウのヘルプを表示します", 500, 5000)
 
         ' Both labels are overwritten here, so the designer texts are never shown; change the
         ' version string in this method.

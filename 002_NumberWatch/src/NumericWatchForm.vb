@@ -286,11 +286,11 @@ Loop1:  ''処理終了（メイン）まで繰返し
             End If
 
             'フリーズ対策（0.3秒）
-            Dim nRet As Integer
+            Dim nLop As Integer
             ' Sleeps 0.1 s and pumps messages three times per frame. Without a_DoEvents the stop
             ' button, resume timers, trial timer and sound timer could never fire while this loop
             ' runs.
-            For nRet = 1 To 3
+            For nLop = 1 To 3
                 Call AppFileHelpers.a_Sleep(0.1)
                 Call AppFileHelpers.a_DoEvents()
             Next
@@ -325,7 +325,7 @@ Loop1E: ''処理終了（メイン終了）
                         .MouseModeButton.Enabled = False
                         .BtnNum1.Enabled = False
                         .BtnSet1.Enabled = False
-                        .HelpButton.Enabled = False
+                        .BtnHlp1.Enabled = False
                     End With
 
                     'スプレッド（見張り情報入力はロック）
@@ -340,7 +340,7 @@ Loop1E: ''処理終了（メイン終了）
                         .MouseModeButton.Enabled = True
                         .BtnNum1.Enabled = True
                         .BtnSet1.Enabled = True
-                        .HelpButton.Enabled = True
+                        .BtnHlp1.Enabled = True
                     End With
 
                     'スプレッド

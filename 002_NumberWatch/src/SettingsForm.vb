@@ -6,10 +6,9 @@ Public Class SettingsForm
 #Region "イベント"
     Private Sub set1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Me.Focus()
-        Dim q0Msg As String = "保存"
         ' Case -1 saves first and keeps the form open if saving fails. Case 0 cancels the close.
         ' Any other result closes without saving.
-        Select Case MessageBoxForm.n_UnloadCnf(b2Chg, q0Msg)
+        Select Case MessageBoxForm.n_UnloadCnf(b2Chg, "保存")
             Case -1
                 If bSet_Sve() = False Then
                     e.Cancel = True

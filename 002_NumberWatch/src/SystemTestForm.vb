@@ -273,15 +273,11 @@ Public Class SystemTestForm
 
         aStx_RedImg() '補正・読取
 
-        Dim q0Num As String
-
         ' This must run after aStx_RedImg, because the OCR reads Window0FileName, which a failed
         ' save may have renamed.
         Call aOcr_CtlInn(Window0FileName)  'OCR実行
 
-        q0Num = qOcr_CtlNum()
-
-        LblNum1.Text = q0Num
+        LblNum1.Text = qOcr_CtlNum()
 
         Call RunCommand("af01", 0, True)
 
@@ -467,7 +463,7 @@ Public Class SystemTestForm
     Private Function bStx_Sve() As Boolean
 
         Dim q1FilNme As String, n0Ern As Integer, q0Ern As String, q1FilCnt As String
-        Dim b1Ret As Boolean = True, b1Sve As Boolean
+        Dim b1Sve As Boolean
 
         'システムテスト用ファイル生成
 
@@ -509,9 +505,8 @@ LOOP00:
 
 ERR00:
 
-        ' b1Ret is always True, so success is shown only when b1Sve was reached. Any GoTo ERR00
-        ' leaves it False.
-        If b1Sve = b1Ret Then
+        ' Success is shown only when b1Sve was reached. Any GoTo ERR00 leaves it False.
+        If b1Sve Then
 
             q0Msg = "保存しました。"
             q0Ttl = "■ 保存成功 ■"
