@@ -137,7 +137,7 @@ Public Class AuxSpreadHolder
         End If
 #End Region
 
-        Dim sNum As String
+        Dim qNum As String
         LblNum1.Text = "読取中です・・・"
         ' The frame is hidden during the capture so its own window is not copied into the image;
         ' it is shown again once the number is read.
@@ -150,43 +150,43 @@ Public Class AuxSpreadHolder
 
         aZzc_RedImg(nCol, PicHid1)                                  '画像のコピー
         aOcr_CtlInn(Window0FileName)
-        sNum = qOcr_CtlNum()                                '１回目　実行
-        LblNum1.Text = sNum
+        qNum = qOcr_CtlNum()                                '１回目　実行
+        LblNum1.Text = qNum
         RunCommand("af01", nCol, True)                           '選択されたフォームを再表示する
     End Sub
     Private Sub aAaf_Rst(nCol As Integer)                                               'その枠のデータをリセットする
 #Region "対象となる数値枠フォームの文字と変数をコピーする"
-        Dim sMst As String, oFrm As Form
+        Dim qMst As String, oFrm As Form
         Select Case nCol
             Case 1
-                sMst = "①" : oFrm = FrameWindow01
+                qMst = "①" : oFrm = FrameWindow01
             Case 2
-                sMst = "②" : oFrm = FrameWindow02
+                qMst = "②" : oFrm = FrameWindow02
             Case 3
-                sMst = "③" : oFrm = FrameWindow03
+                qMst = "③" : oFrm = FrameWindow03
             Case 4
-                sMst = "④" : oFrm = FrameWindow04
+                qMst = "④" : oFrm = FrameWindow04
             Case 5
-                sMst = "⑤" : oFrm = FrameWindow05
+                qMst = "⑤" : oFrm = FrameWindow05
             Case 6
-                sMst = "⑥" : oFrm = FrameWindow06
+                qMst = "⑥" : oFrm = FrameWindow06
             Case 7
-                sMst = "⑦" : oFrm = FrameWindow07
+                qMst = "⑦" : oFrm = FrameWindow07
             Case 8
-                sMst = "⑧" : oFrm = FrameWindow08
+                qMst = "⑧" : oFrm = FrameWindow08
             Case Else
                 ' Any other column does nothing.
                 Exit Sub
         End Select
 #End Region
-        q0Msg = "数値枠" & sMst & "のデータをリセットします。" & vbCrLf & "リセットしてよろしいですか？"
+        q0Msg = "数値枠" & qMst & "のデータをリセットします。" & vbCrLf & "リセットしてよろしいですか？"
         q0Ttl = "■ リセット ■"
         ' Only a return value of 1 goes ahead with the reset.
         If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 120, True) = 1 Then
-            Dim sClp As String = DefaultReadClipboard()
+            Dim qClp As String = DefaultReadClipboard()
             ' Default text is pasted over this column from the show row down to the exists row;
             ' the frame then takes its position from the reset cells.
-            aXss_SetClp(XssAaf1, nCol, z1AafRowDsp, nCol, z1AafRowExi, sClp, False, True)                '一旦クリップボードにコピーする
+            aXss_SetClp(XssAaf1, nCol, z1AafRowDsp, nCol, z1AafRowExi, qClp, False, True)                '一旦クリップボードにコピーする
             Window0Changed = False                    '修正フラグをいったん元に戻す
             With oFrm
                 .Left = nXss_GetNum(XssAaf1, nCol, z1AafRowLft)

@@ -50,28 +50,23 @@ Public Class BackupPromptForm
     End Sub
 
     Private Sub aSky_CldBak(ByVal bDiaEnd As Boolean)
-        Dim bDebug As Boolean = True
-
-        Dim b32wsh As Boolean = False
+        Dim bUpl As Boolean = False
         Dim nErrSky As Integer = 0
-        Dim sErrSky As String = ""
-        Dim vReturn As Object
+        Dim qErrSky As String = ""
 
         ' The upload call blocks, and hiding first means no other button can be clicked meanwhile.
         Me.Hide()                                                               'フォーム非表示
 
-        vReturn = CloudClient.bSky_UplCldBak3(nErrSky, sErrSky)                 'クラウドバックアップ(ZIP・メールパス指定)
-        b32wsh = CBool(vReturn)                                                 'クラウドバックアップ終了コード（成功:=True+失敗:=False）
+        bUpl = CloudClient.bSky_UplCldBak3(nErrSky, qErrSky)                   'クラウドバックアップ(ZIP・メールパス指定) 終了コード（成功:=True+失敗:=False）
 
-        If b32wsh = True Then                                                   'ZIP・メール正常終了でクラウドバックアップしないマクロ処理に移行
+        If bUpl = True Then                                                   'ZIP・メール正常終了でクラウドバックアップしないマクロ処理に移行
             ' Left unchanged on failure, so this flag only ever records a successful upload.
             b0CldBak = True
         End If
 
         ' With False the dialog closes with no result message, on success or failure alike.
         If bDiaEnd = True Then
-            ' bDebug is always True here, so this branch is the success case.
-            If b32wsh = bDebug Then
+            If bUpl = True Then
                 q0Msg = "クラウドバックアップが成功しました。"
                 q0Ttl = "■ クラウドバックアップ成功 ■"
                 n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 900, True)

@@ -54,7 +54,7 @@ Public Class BadgeForm5
 
   Private Sub aFra_Prp()
     ' This is set before the size is restored, so a stored size under 50 by 30 is raised to it.
-    Me.MinimumSize = New Size(50,30)
+    Me.MinimumSize = New Size(z1Af0MinW, z1Af0MinH)
     Me.BackColor = InputHelper.ReadRegionBackColor(SettingsFile.o1Set.nCboAf0Clr)
     Me.Opacity = InputHelper.ReadRegionOpacity(SettingsFile.o1Set.nCboAf0Opa)
     Me.TopMost = True

@@ -40,7 +40,7 @@ Public Class ClickMouseForm
         ' mode the z1AamRowExi row is shown at height 20 instead of the designer's 10.
         If b_Dev() Then
 
-            '8.40訂正：テストクリック表示
+            'テストクリック表示
             With MouseSpread.ActiveSheet.Rows(z1AamRowExi - 1)
                 .Height = 20
                 .Visible = True
@@ -185,54 +185,54 @@ Public Class ClickMouseForm
     '******************************************************************
     Private Sub aAam_Rst(ByVal nCol As Integer)
 
-        Dim s4Num As String
-        Dim o1Frm As System.Windows.Forms.Form
+        Dim qMst As String
+        Dim oFrm As System.Windows.Forms.Form
 
         ' Only columns 1 to 8 have a window. Any other column returns before the prompt.
         Select Case nCol
             Case Is = 1
-                s4Num = "①"
-                o1Frm = MarkerWindow01
+                qMst = "①"
+                oFrm = MarkerWindow01
             Case Is = 2
-                s4Num = "②"
-                o1Frm = MarkerWindow02
+                qMst = "②"
+                oFrm = MarkerWindow02
             Case Is = 3
-                s4Num = "③"
-                o1Frm = MarkerWindow03
+                qMst = "③"
+                oFrm = MarkerWindow03
             Case Is = 4
-                s4Num = "④"
-                o1Frm = MarkerWindow04
+                qMst = "④"
+                oFrm = MarkerWindow04
             Case Is = 5
-                s4Num = "⑤"
-                o1Frm = MarkerWindow05
+                qMst = "⑤"
+                oFrm = MarkerWindow05
             Case Is = 6
-                s4Num = "⑥"
-                o1Frm = MarkerWindow06
+                qMst = "⑥"
+                oFrm = MarkerWindow06
             Case Is = 7
-                s4Num = "⑦"
-                o1Frm = MarkerWindow07
+                qMst = "⑦"
+                oFrm = MarkerWindow07
             Case Is = 8
-                s4Num = "⑧"
-                o1Frm = MarkerWindow08
+                qMst = "⑧"
+                oFrm = MarkerWindow08
             Case Else
                 Exit Sub
         End Select
 
         '確認メッセージ
-        q0Msg = "クリックマウスフォーム" & ( s4Num ) & "のデータをリセットします。" & vbNewLine & _
+        q0Msg = "クリックマウスフォーム" & ( qMst ) & "のデータをリセットします。" & vbNewLine & _
                 "リセットしてよろしいですか？"
         q0Ttl = "■ リセット ■"
         ' Only a reply of 1 goes on. Any other reply leaves the grid and the window unchanged.
         If My.Forms.MessageBoxForm.n_MsgBox(2, q0Msg, q0Ttl, 120, True) <> 1 Then Exit Sub
 
         '復帰位置のコピー元をクリップボードにコピー
-        Dim s4Cpy As String = DefaultClickClipboard()
+        Dim qClp As String = DefaultClickClipboard()
 
         '復帰位置にコピー
-        aXss_SetClp(MouseSpread, nCol, z1AamRowDsp, nCol, z1AamRowExi, s4Cpy, False, True)
+        aXss_SetClp(MouseSpread, nCol, z1AamRowDsp, nCol, z1AamRowExi, qClp, False, True)
 
         '移動
-        With o1Frm
+        With oFrm
             .Left = nXss_GetNum(MouseSpread, nCol, z1AamRowLft)
             .Top = nXss_GetNum(MouseSpread, nCol, z1AamRowTop)
             ' A reset always ends with the marker hidden and its existence check cleared.

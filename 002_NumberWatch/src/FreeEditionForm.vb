@@ -131,12 +131,11 @@ Public Class FreeEditionForm
     ''' </summary>
     Private Sub aFre_Inf(
                 bFst As Boolean)
-        Dim bRet As Boolean = True
         Dim q_Val As String = ""
         Dim q_New As String = ""
 
         With TxtInf1                    '### 設定し HTML情報取得
-            If bZzc_GetInf(q_Val) = bRet Then
+            If bZzc_GetInf(q_Val) Then
                 .ForeColor = Color.Black
                 .Text = q_Val
             ElseIf bFst Then
@@ -304,17 +303,17 @@ Public Class FreeEditionForm
 
     Private Function bFre_Stx() As Boolean
         Dim q_Fld As String = TextDataFilePath
-        Dim isFil As Boolean
-        Dim iPth As Integer = 0
-        Dim cPth As String = ""
+        Dim bExi As Boolean
+        Dim nErr As Integer = 0
+        Dim qErr As String = ""
 
         ' Returns True only if neither path passes b_Dir1 as a non-file.
-        If Not b_Dir1(q_Fld, isFil, iPth, cPth) OrElse isFil Then
+        If Not b_Dir1(q_Fld, bExi, nErr, qErr) OrElse bExi Then
             Dim q_Png As String = q1FilStxPng
             ' These are reset so the second check does not reuse values from the first.
-            iPth = 0
-            cPth = ""
-            If Not b_Dir1(q_Png, isFil, iPth, cPth) OrElse isFil Then
+            nErr = 0
+            qErr = ""
+            If Not b_Dir1(q_Png, bExi, nErr, qErr) OrElse bExi Then
                 bFre_Stx = True             '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
             End If
         End If

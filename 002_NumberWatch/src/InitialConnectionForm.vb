@@ -261,11 +261,10 @@ Public Class InitialConnectionForm
         'インフォメーション取得（数分おきにオート実行）
         '
         '①インフォメーション
-        Dim b0Dmy As Boolean = True
         Dim qInf As String = ""         'インフォメーション
         Dim qNew As String = ""         'NEW
         With TxtInf1
-            If InputHelper.bZzc_GetInf(qInf) = b0Dmy Then
+            If InputHelper.bZzc_GetInf(qInf) Then
                 .ForeColor = Color.Black
                 .Text = qInf
             Else
