@@ -131,15 +131,15 @@ Public Class MainMenuForm
     ' ============================================================ バックアップ
     Private Sub aFst_CldBak()
         Dim n1LopCnt As Integer
-        Dim s1FilNam(0) As String
-        Dim s1FtpDir As String
-        Dim s1ZipNam As String
+        Dim q1FilNam(0) As String
+        Dim q1FtpDir As String
+        Dim q1ZipNam As String
 
-        Dim sMemo As String
+        Dim qMemo As String
 
-        Dim n1Err As Integer : Dim s1Err As String
+        Dim n1Err As Integer : Dim q1Err As String
 
-        sMemo = StatusLabel.Text
+        qMemo = StatusLabel.Text
 
         ' 確認
         q0Msg = "データ紛失回避に備え、このPCの『数値見張り番』データを、弊社クラウドサーバーへバックアップします。" & vbCrLf
@@ -162,10 +162,10 @@ Public Class MainMenuForm
 
             ' テーブル以外のファイルを全て移動
             Do
-                If Not CopyFilesByPattern(True, o0App.qFolDatE, FileHeader & "*.*", o0App.qFolTmp, n1Err, s1Err) Then
+                If Not CopyFilesByPattern(True, o0App.qFolDatE, FileHeader & "*.*", o0App.qFolTmp, n1Err, q1Err) Then
                     ' Pattern for every step: Continue Do repeats the same step when the user
                     ' chooses retry, otherwise jump to LblEnd for cleanup.
-                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
+                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", q1Err) Then Continue Do
                     GoTo LblEnd
                 End If
                 Exit Do
@@ -173,8 +173,8 @@ Public Class MainMenuForm
 
             ' Zip 化するファイルのリストを作る
             Do
-                If Not b_Dir3(o0App.qFolDatE & FileHeader & "*.*", n1LopCnt, s1FilNam, n1Err, s1Err) Then
-                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
+                If Not b_Dir3(o0App.qFolDatE & FileHeader & "*.*", n1LopCnt, q1FilNam, n1Err, q1Err) Then
+                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", q1Err) Then Continue Do
                     GoTo LblEnd
                 End If
                 Exit Do
@@ -184,8 +184,8 @@ Public Class MainMenuForm
             Do
                 ' The archive password must match the one in aFst_CldRes, or the restore cannot
                 ' extract it.
-                If Not bXc1_ZipFilPak(n1LopCnt, s1FilNam, o0App.qFolTmp, "YOUR_ZIP_PASSWORD", o0App.qMacAdr, "", n1Err, s1Err) Then
-                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
+                If Not bXc1_ZipFilPak(n1LopCnt, q1FilNam, o0App.qFolTmp, "YOUR_ZIP_PASSWORD", o0App.qMacAdr, "", n1Err, q1Err) Then
+                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", q1Err) Then Continue Do
                     GoTo LblEnd
                 End If
                 Exit Do
@@ -193,13 +193,13 @@ Public Class MainMenuForm
 
             With o0App
                 ' クラウドサーバーにアップロード
-                s1FtpDir = o0SksA(.nSvrNbr).qFtpEvrBak & .qNbx & "/"
+                q1FtpDir = o0SksA(.nSvrNbr).qFtpEvrBak & .qNbx & "/"
                 ' The remote path is the server's backup folder plus qNbx, and the file name comes
                 ' from qMacAdr. For example, base "bak/" and qNbx "123" give "bak/123/" plus
                 ' qMacAdr & ".zip". Restore rebuilds the same name, so only this PC finds its
                 ' backup.
-                s1ZipNam = .qMacAdr & ".zip"
-                If bSky_UplFilEch(.nSvrNbr, s1FtpDir, .qFolTmp, s1ZipNam, n1Err, s1Err) Then
+                q1ZipNam = .qMacAdr & ".zip"
+                If bSky_UplFilEch(.nSvrNbr, q1FtpDir, .qFolTmp, q1ZipNam, n1Err, q1Err) Then
 
                     ' Written only after the upload has succeeded.
                     o0App.qCldBak = q_Dte(-1, False, 11)    ' リストアできるよう、書き込む
@@ -208,7 +208,7 @@ Public Class MainMenuForm
                     q0Ttl = "■ バックアップ ■"
                     n0Dmy = MessageBoxForm.n_MsgBox(1, q0Msg, q0Ttl, 30, True)
                 Else
-                    Call MessageBoxForm.a_ErrDsp(n1Err, "クラウドエラー", s1Err)
+                    Call MessageBoxForm.a_ErrDsp(n1Err, "クラウドエラー", q1Err)
                 End If
             End With
 
@@ -221,18 +221,18 @@ LblEnd:
         ' ---------------------------------------------- 後処理
         Call a_FolDelMak(o0App.qFolTmp)   ' データ格納用一時フォルダーを作る
 
-        StatusLabel.Text = sMemo
+        StatusLabel.Text = qMemo
         Me.Cursor = Cursors.Default
     End Sub
 
     ' ============================================================ リストア
     Private Sub aFst_CldRes()
-        Dim s1FtpDir As String
-        Dim s1ZipNam As String
-        Dim n1Err As Integer : Dim s1Err As String
-        Dim s1FilNam(0 To 2) As String
-        Dim sMemo As String
-        sMemo = StatusLabel.Text
+        Dim q1FtpDir As String
+        Dim q1ZipNam As String
+        Dim n1Err As Integer : Dim q1Err As String
+        Dim q1FilNam(0 To 2) As String
+        Dim qMemo As String
+        qMemo = StatusLabel.Text
 
         ' ----------------------------------- 確認
         q0Msg = "弊社クラウドサーバーから、バックアップデータをリストア（復元）します。" & vbCrLf
@@ -254,10 +254,10 @@ LblEnd:
             ' asks whether to try again.
             Do
                 With o0App
-                    s1FtpDir = o0SksA(.nSvrNbr).qFtpEvrBak & .qNbx & "/"
-                    s1ZipNam = .qMacAdr & ".zip"
+                    q1FtpDir = o0SksA(.nSvrNbr).qFtpEvrBak & .qNbx & "/"
+                    q1ZipNam = .qMacAdr & ".zip"
 
-                    If b_WebFtpDwl(s1FtpDir, o0SksA(.nSvrNbr).qFtpLgi, o0SksA(.nSvrNbr).qFtpPwd, .qFolTmp, s1ZipNam, n1Err, s1Err) Then
+                    If b_WebFtpDwl(q1FtpDir, o0SksA(.nSvrNbr).qFtpLgi, o0SksA(.nSvrNbr).qFtpPwd, .qFolTmp, q1ZipNam, n1Err, q1Err) Then
                         GoTo LblExp
                     Else
                         ' Code 5 from the download is handled as "no backup exists for this PC".
@@ -272,7 +272,7 @@ LblEnd:
                         End If
                     End If
                 End With
-            Loop While MessageBoxForm.b_ErrRetry(n1Err, "クラウドエラー", s1Err)
+            Loop While MessageBoxForm.b_ErrRetry(n1Err, "クラウドエラー", q1Err)
             ' Reached only when the user declines a retry.
             GoTo LblEnd
 
@@ -281,9 +281,9 @@ LblExp:
             Do
                 ' The list is 1-based: slot 1 holds the archive path and the count passed is 1, so
                 ' slots 0 and 2 stay unused.
-                s1FilNam(1) = o0App.qFolTmp & s1ZipNam
-                If Not bXc1_ZipFilExp(1, s1FilNam, o0App.qFolTmp, "YOUR_ZIP_PASSWORD", n1Err, s1Err) Then
-                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
+                q1FilNam(1) = o0App.qFolTmp & q1ZipNam
+                If Not bXc1_ZipFilExp(1, q1FilNam, o0App.qFolTmp, "YOUR_ZIP_PASSWORD", n1Err, q1Err) Then
+                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", q1Err) Then Continue Do
                     GoTo LblEnd
                 End If
                 Exit Do
@@ -292,8 +292,8 @@ LblExp:
             ' 解凍したファイルを、データフォルダーに上書きコピー
             Do
                 ' Overwrites the existing smb1x*.* files in the data folder.
-                If Not CopyFilesByPattern(True, o0App.qFolTmp, FileHeader & "*.*", o0App.qFolDatE, n1Err, s1Err) Then
-                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", s1Err) Then Continue Do
+                If Not CopyFilesByPattern(True, o0App.qFolTmp, FileHeader & "*.*", o0App.qFolDatE, n1Err, q1Err) Then
+                    If MessageBoxForm.b_ErrRetry(n1Err, "ファイルエラー", q1Err) Then Continue Do
                     GoTo LblEnd
                 End If
                 Exit Do
@@ -314,7 +314,7 @@ LblEnd:
         ' ---------------------------------------------- 後処理
         Call a_FolDelMak(o0App.qFolTmp)   ' データ格納用一時フォルダーを作る
 
-        StatusLabel.Text = sMemo
+        StatusLabel.Text = qMemo
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -377,12 +377,12 @@ LblEnd:
 
         q0Msg = "現在のパスワードを入力してください。"
         q0Ttl = "■ パスワード入力 ■"
-        Dim s1Pwd As String
-        s1Pwd = PasswordForm.ShowPasswordDialog(q0Msg, q0Ttl, "", False)         ' パスワード
+        Dim q1Pwd As String
+        q1Pwd = PasswordForm.ShowPasswordDialog(q0Msg, q0Ttl, "", False)         ' パスワード
 
         ' An empty reply is treated as cancel, and nothing happens.
-        If s1Pwd <> "" Then
-            If s1Pwd <> o0App.qPwd Then
+        If q1Pwd <> "" Then
+            If q1Pwd <> o0App.qPwd Then
 
                 q0Msg = "パスワードが異なります。"
                 q0Ttl = "■ パスワード不合致 ■"
