@@ -13,7 +13,6 @@ Partial Module AppFileHelpers
     ''' Growth step for the line array in b_FilTxtIA.
     ''' </summary>
     Public Const z0Len10k As Integer = 10000    'サイズ： 10,000
-    Public Const z0MinCol As Integer = 30       '最小列数： 30
 
     ''' <summary>
     ''' Read only through CBool in b_MailSend. Nothing counts as False.

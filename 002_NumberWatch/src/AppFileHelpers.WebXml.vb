@@ -10,9 +10,6 @@ Imports FarPoint.Win.Spread.CellType
 
 Partial Module AppFileHelpers
 
-    '共通定数
-    Public Const z0Len120 As Integer = 120                  '文字列サイズ
-
     '例外表示メッセージ
     Public Const z0PgeErr As String = "ページが見つかりません！"
 
